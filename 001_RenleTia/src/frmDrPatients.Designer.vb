@@ -1,0 +1,254 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmDrPatients
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.OptClosed = New System.Windows.Forms.RadioButton()
+        Me.optAll = New System.Windows.Forms.RadioButton()
+        Me.optPending = New System.Windows.Forms.RadioButton()
+        Me.dtpkTo = New System.Windows.Forms.DateTimePicker()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dtpkFrom = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.cmdClose = New System.Windows.Forms.Button()
+        Me.cmdShow = New System.Windows.Forms.Button()
+        Me.lblHdr = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.lblCount = New System.Windows.Forms.Label()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'DataGridView1
+        '
+        DataGridViewCellStyle17.BackColor = System.Drawing.Color.Silver
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle17
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DataGridView1.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
+        Me.DataGridView1.ColumnHeadersHeight = 32
+        Me.DataGridView1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.DataGridView1.GridColor = System.Drawing.Color.White
+        Me.DataGridView1.Location = New System.Drawing.Point(13, 111)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        DataGridViewCellStyle18.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.DataGridView1.RowsDefaultCellStyle = DataGridViewCellStyle18
+        Me.DataGridView1.Size = New System.Drawing.Size(986, 204)
+        Me.DataGridView1.TabIndex = 63
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(2, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(113, Byte), Integer))
+        Me.Panel1.Controls.Add(Me.OptClosed)
+        Me.Panel1.Controls.Add(Me.optAll)
+        Me.Panel1.Controls.Add(Me.optPending)
+        Me.Panel1.Controls.Add(Me.dtpkTo)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.dtpkFrom)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.cmdClose)
+        Me.Panel1.Controls.Add(Me.cmdShow)
+        Me.Panel1.Location = New System.Drawing.Point(12, 51)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1110, 54)
+        Me.Panel1.TabIndex = 61
+        '
+        'OptClosed
+        '
+        Me.OptClosed.AutoSize = True
+        Me.OptClosed.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.OptClosed.ForeColor = System.Drawing.Color.White
+        Me.OptClosed.Location = New System.Drawing.Point(556, 17)
+        Me.OptClosed.Name = "OptClosed"
+        Me.OptClosed.Size = New System.Drawing.Size(138, 21)
+        Me.OptClosed.TabIndex = 17
+        Me.OptClosed.Text = "Consultation done"
+        Me.OptClosed.UseVisualStyleBackColor = True
+        '
+        'optAll
+        '
+        Me.optAll.AutoSize = True
+        Me.optAll.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.optAll.ForeColor = System.Drawing.Color.White
+        Me.optAll.Location = New System.Drawing.Point(721, 17)
+        Me.optAll.Name = "optAll"
+        Me.optAll.Size = New System.Drawing.Size(41, 21)
+        Me.optAll.TabIndex = 16
+        Me.optAll.Text = "All"
+        Me.optAll.UseVisualStyleBackColor = True
+        '
+        'optPending
+        '
+        Me.optPending.AutoSize = True
+        Me.optPending.Checked = True
+        Me.optPending.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.optPending.ForeColor = System.Drawing.Color.White
+        Me.optPending.Location = New System.Drawing.Point(369, 17)
+        Me.optPending.Name = "optPending"
+        Me.optPending.Size = New System.Drawing.Size(178, 21)
+        Me.optPending.TabIndex = 15
+        Me.optPending.TabStop = True
+        Me.optPending.Text = "Pending for Consultation"
+        Me.optPending.UseVisualStyleBackColor = True
+        '
+        'dtpkTo
+        '
+        Me.dtpkTo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpkTo.Location = New System.Drawing.Point(253, 16)
+        Me.dtpkTo.Name = "dtpkTo"
+        Me.dtpkTo.Size = New System.Drawing.Size(96, 24)
+        Me.dtpkTo.TabIndex = 14
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(193, 21)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(54, 17)
+        Me.Label1.TabIndex = 13
+        Me.Label1.Text = "To Date"
+        '
+        'dtpkFrom
+        '
+        Me.dtpkFrom.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpkFrom.Location = New System.Drawing.Point(90, 16)
+        Me.dtpkFrom.Name = "dtpkFrom"
+        Me.dtpkFrom.Size = New System.Drawing.Size(96, 24)
+        Me.dtpkFrom.TabIndex = 12
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.Label2.ForeColor = System.Drawing.Color.White
+        Me.Label2.Location = New System.Drawing.Point(12, 18)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(72, 17)
+        Me.Label2.TabIndex = 11
+        Me.Label2.Text = "From Date"
+        '
+        'cmdClose
+        '
+        Me.cmdClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdClose.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.cmdClose.ForeColor = System.Drawing.Color.White
+        Me.cmdClose.Location = New System.Drawing.Point(990, 7)
+        Me.cmdClose.Name = "cmdClose"
+        Me.cmdClose.Size = New System.Drawing.Size(108, 31)
+        Me.cmdClose.TabIndex = 4
+        Me.cmdClose.Text = "Close"
+        Me.cmdClose.UseVisualStyleBackColor = True
+        '
+        'cmdShow
+        '
+        Me.cmdShow.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdShow.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdShow.ForeColor = System.Drawing.Color.White
+        Me.cmdShow.Location = New System.Drawing.Point(839, 7)
+        Me.cmdShow.Name = "cmdShow"
+        Me.cmdShow.Size = New System.Drawing.Size(145, 31)
+        Me.cmdShow.TabIndex = 3
+        Me.cmdShow.Text = "Refresh Queue"
+        Me.cmdShow.UseVisualStyleBackColor = True
+        '
+        'lblHdr
+        '
+        Me.lblHdr.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.lblHdr.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblHdr.Font = New System.Drawing.Font("Segoe UI Semibold", 24.0!, System.Drawing.FontStyle.Bold)
+        Me.lblHdr.ForeColor = System.Drawing.Color.White
+        Me.lblHdr.Location = New System.Drawing.Point(0, 0)
+        Me.lblHdr.Name = "lblHdr"
+        Me.lblHdr.Size = New System.Drawing.Size(1122, 48)
+        Me.lblHdr.TabIndex = 62
+        Me.lblHdr.Text = "My Patient List"
+        Me.lblHdr.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.Panel2.Controls.Add(Me.lblCount)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel2.Location = New System.Drawing.Point(0, 505)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1122, 39)
+        Me.Panel2.TabIndex = 64
+        '
+        'lblCount
+        '
+        Me.lblCount.BackColor = System.Drawing.Color.Transparent
+        Me.lblCount.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.lblCount.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.lblCount.ForeColor = System.Drawing.Color.White
+        Me.lblCount.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCount.Location = New System.Drawing.Point(442, 7)
+        Me.lblCount.Name = "lblCount"
+        Me.lblCount.Padding = New System.Windows.Forms.Padding(10, 0, 0, 0)
+        Me.lblCount.Size = New System.Drawing.Size(283, 25)
+        Me.lblCount.TabIndex = 54
+        Me.lblCount.Text = "Total Count"
+        Me.lblCount.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'frmDrPatients
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1122, 544)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.lblHdr)
+        Me.Controls.Add(Me.Panel2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmDrPatients"
+        Me.Text = "Consultant Wise Patient List"
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmdClose As System.Windows.Forms.Button
+    Friend WithEvents cmdShow As System.Windows.Forms.Button
+    Friend WithEvents lblHdr As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblCount As System.Windows.Forms.Label
+    Friend WithEvents OptClosed As System.Windows.Forms.RadioButton
+    Friend WithEvents optAll As System.Windows.Forms.RadioButton
+    Friend WithEvents optPending As System.Windows.Forms.RadioButton
+    Friend WithEvents dtpkTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtpkFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

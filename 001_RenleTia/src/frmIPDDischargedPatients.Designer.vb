@@ -1,0 +1,261 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmIPDDischargedPatients
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.lblCount = New System.Windows.Forms.Label()
+        Me.cmdNewVisit = New System.Windows.Forms.Button()
+        Me.cmdShow = New System.Windows.Forms.Button()
+        Me.cmdClose = New System.Windows.Forms.Button()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.dtpkTo = New System.Windows.Forms.DateTimePicker()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dtpkFrom = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lblHdr = New System.Windows.Forms.Label()
+        Me.optPending = New System.Windows.Forms.RadioButton()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.DataGridViewImageColumn1 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.Panel2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.Panel2.Controls.Add(Me.lblCount)
+        Me.Panel2.Controls.Add(Me.cmdNewVisit)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel2.Location = New System.Drawing.Point(0, 485)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(965, 39)
+        Me.Panel2.TabIndex = 69
+        '
+        'lblCount
+        '
+        Me.lblCount.BackColor = System.Drawing.Color.Transparent
+        Me.lblCount.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.lblCount.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCount.ForeColor = System.Drawing.Color.White
+        Me.lblCount.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCount.Location = New System.Drawing.Point(451, 7)
+        Me.lblCount.Name = "lblCount"
+        Me.lblCount.Padding = New System.Windows.Forms.Padding(10, 0, 0, 0)
+        Me.lblCount.Size = New System.Drawing.Size(274, 25)
+        Me.lblCount.TabIndex = 54
+        Me.lblCount.Text = "Total Count"
+        Me.lblCount.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cmdNewVisit
+        '
+        Me.cmdNewVisit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdNewVisit.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdNewVisit.ForeColor = System.Drawing.Color.White
+        Me.cmdNewVisit.Location = New System.Drawing.Point(22, 4)
+        Me.cmdNewVisit.Name = "cmdNewVisit"
+        Me.cmdNewVisit.Size = New System.Drawing.Size(139, 31)
+        Me.cmdNewVisit.TabIndex = 53
+        Me.cmdNewVisit.Text = "&New IPD Admission"
+        Me.cmdNewVisit.UseVisualStyleBackColor = True
+        '
+        'cmdShow
+        '
+        Me.cmdShow.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdShow.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdShow.ForeColor = System.Drawing.Color.White
+        Me.cmdShow.Location = New System.Drawing.Point(753, 11)
+        Me.cmdShow.Name = "cmdShow"
+        Me.cmdShow.Size = New System.Drawing.Size(99, 31)
+        Me.cmdShow.TabIndex = 3
+        Me.cmdShow.Text = "Show Data"
+        Me.cmdShow.UseVisualStyleBackColor = True
+        '
+        'cmdClose
+        '
+        Me.cmdClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdClose.Font = New System.Drawing.Font("Bookman Old Style", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdClose.ForeColor = System.Drawing.Color.White
+        Me.cmdClose.Location = New System.Drawing.Point(867, 11)
+        Me.cmdClose.Name = "cmdClose"
+        Me.cmdClose.Size = New System.Drawing.Size(99, 31)
+        Me.cmdClose.TabIndex = 4
+        Me.cmdClose.Text = "Close"
+        Me.cmdClose.UseVisualStyleBackColor = True
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(2, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(113, Byte), Integer))
+        Me.Panel1.Controls.Add(Me.dtpkTo)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.dtpkFrom)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.cmdClose)
+        Me.Panel1.Controls.Add(Me.cmdShow)
+        Me.Panel1.Location = New System.Drawing.Point(-2, 51)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(977, 54)
+        Me.Panel1.TabIndex = 66
+        '
+        'dtpkTo
+        '
+        Me.dtpkTo.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpkTo.Location = New System.Drawing.Point(356, 11)
+        Me.dtpkTo.Name = "dtpkTo"
+        Me.dtpkTo.Size = New System.Drawing.Size(104, 27)
+        Me.dtpkTo.TabIndex = 77
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(257, 13)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(72, 21)
+        Me.Label1.TabIndex = 76
+        Me.Label1.Text = "To Date"
+        '
+        'dtpkFrom
+        '
+        Me.dtpkFrom.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpkFrom.Location = New System.Drawing.Point(148, 11)
+        Me.dtpkFrom.Name = "dtpkFrom"
+        Me.dtpkFrom.Size = New System.Drawing.Size(103, 27)
+        Me.dtpkFrom.TabIndex = 75
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.White
+        Me.Label2.Location = New System.Drawing.Point(23, 13)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(92, 21)
+        Me.Label2.TabIndex = 74
+        Me.Label2.Text = "From Date"
+        '
+        'lblHdr
+        '
+        Me.lblHdr.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.lblHdr.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblHdr.Font = New System.Drawing.Font("Bookman Old Style", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHdr.ForeColor = System.Drawing.Color.White
+        Me.lblHdr.Location = New System.Drawing.Point(0, 0)
+        Me.lblHdr.Name = "lblHdr"
+        Me.lblHdr.Size = New System.Drawing.Size(965, 48)
+        Me.lblHdr.TabIndex = 67
+        Me.lblHdr.Text = "Discharged Patient List"
+        Me.lblHdr.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'optPending
+        '
+        Me.optPending.AutoSize = True
+        Me.optPending.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optPending.Location = New System.Drawing.Point(412, 15)
+        Me.optPending.Name = "optPending"
+        Me.optPending.Size = New System.Drawing.Size(81, 21)
+        Me.optPending.TabIndex = 65
+        Me.optPending.TabStop = True
+        Me.optPending.Text = "Admitted"
+        Me.optPending.UseVisualStyleBackColor = True
+        '
+        'DataGridView1
+        '
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.Silver
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DataGridView1.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
+        Me.DataGridView1.ColumnHeadersHeight = 32
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
+        Me.DataGridView1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.DataGridView1.GridColor = System.Drawing.Color.White
+        Me.DataGridView1.Location = New System.Drawing.Point(9, 111)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        Me.DataGridView1.RowHeadersVisible = False
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.DataGridView1.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.DataGridView1.Size = New System.Drawing.Size(944, 357)
+        Me.DataGridView1.TabIndex = 68
+        '
+        'DataGridViewImageColumn1
+        '
+        Me.DataGridViewImageColumn1.HeaderText = "Edit"
+        Me.DataGridViewImageColumn1.Image = My.Resources.Resources.edit
+        Me.DataGridViewImageColumn1.Name = "DataGridViewImageColumn1"
+        Me.DataGridViewImageColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridViewImageColumn1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        '
+        'Column1
+        '
+        Me.Column1.HeaderText = "Edit"
+        Me.Column1.Image = My.Resources.Resources.edit
+        Me.Column1.Name = "Column1"
+        Me.Column1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.Column1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        '
+        'frmIPDDischargedPatients
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(965, 524)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.lblHdr)
+        Me.Controls.Add(Me.optPending)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
+        Me.Name = "frmIPDDischargedPatients"
+        Me.Text = "Discharged Patients"
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblCount As System.Windows.Forms.Label
+    Friend WithEvents cmdNewVisit As System.Windows.Forms.Button
+    Friend WithEvents cmdShow As System.Windows.Forms.Button
+    Friend WithEvents cmdClose As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblHdr As System.Windows.Forms.Label
+    Friend WithEvents optPending As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents dtpkTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtpkFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+End Class

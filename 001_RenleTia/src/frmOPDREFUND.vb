@@ -1,0 +1,258 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' Refund screen: finds the paid registration, OPD or IPD entry and records the refund as a
+''' PaymentDetail row. frmId 1 adds a new refund and frmId 2 rewrites an existing one.
+''' </summary>
+Public Class frmOPDREFUND
+    Private StrSql As String
+    Public ID As Long
+    Public frmId As Integer
+    Public lOPDId As Long
+    Public lPaymentID As Long
+    Private lPaymentNo As Long
+    Private lRefundSrno As String
+    Private lSelectionTag As String
+    Private lPatientID As Long
+    Public lPaidAmt As Double
+
+    Private Sub frmOPDREFUND_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ''//TO Fill Payment Mode Combo
+        StrSql = "SELECT      PYTMODEID,  PYTTYPE " & _
+        "FROM    paymentmode "
+        ' SelectedValue of this combo is PYTMODEID, which is saved as PAYMENTMODEID.
+        objFun.FillCombo(StrSql, cmbPayMode, "PYTTYPE", "PYTMODEID")
+        If frmId = 2 Then
+            frmId = 2
+            Call ShowRecord(Val(ID))
+        Else
+            frmId = 1
+            ' The lookup runs only for numbers longer than two characters, the same rule as when
+            ' leaving the field.
+            If Len(txtOPDNo.Text) > 2 Then
+                Call ShowDetail(txtOPDNo.Text)
+            End If
+        End If
+    End Sub
+
+    Private Sub ShowRecord(ByVal pItemID As Long)
+        On Error GoTo err1
+
+        Dim dtItem As DataTable
+        StrSql = " SELECT "
+        StrSql = StrSql & "  CONSULTANTID, Prefix, CONSULTANTNAME, CONSULTANTADDRESS,"
+        StrSql = StrSql & "  CONSULTANTADDRESS1, CONSULTANTCITY, CONSULTANTSTATEID,"
+        StrSql = StrSql & "  CONSULTANTPIN, CONSULTANTPHONE1, CONSULTANTPHONE2,"
+        StrSql = StrSql & "  CONSULTANTOPDRATE, CONSULTANTREVISITRATE, CONSULTANTHALFVISITRATE,"
+        StrSql = StrSql & "  CONSULTANTIPDRATE, CONSULTANTNIGHTRATE, CONSULTANTEMERGENCYRATE,"
+        StrSql = StrSql & "  CONSULTANTTYPEID, CONSULTANTSPECIALITY, CONSULTANTEMAILID,"
+        StrSql = StrSql & "  CONSULTANTVISITTYPE, CONSULTANTDOB, CONSULTANTDOJ,"
+        StrSql = StrSql & "  c.DEPTID, c.NOTINUSE, REFERENCEONLY,"
+        StrSql = StrSql & "  DrSpl1, DrSpl2, c.DispOrder, EmpUserId"
+        StrSql = StrSql & "  FROM consultantmaster c,departmentmaster d "
+        StrSql = StrSql & "  Where c.deptid=d.deptid and c.branchid=d.branchid"
+        StrSql = StrSql & "  And c.ConsultantID=" & ID & ""
+        StrSql = StrSql & "  AND C.Branchid=" & Val(Boid)
+
+        dtItem = objFun.GetDataTable(StrSql)
+        If dtItem.Rows.Count > 0 Then
+        End If
+        Exit Sub
+err1:
+        MsgBox(Err.Description)
+    End Sub
+
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        On Error GoTo err1
+        If Validata() = False Then Exit Sub
+        StrSql = ""
+        If frmId = 1 Then
+            lPaymentID = objFun.GetNextIdbyTable("PaymentID", "PAYMENTDETAIL", "")
+            ' PaymentID comes from the whole table, but the receipt number is counted only among
+            ' refund rows of this branch and financial year.
+            lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PAYMENTDETAIL", " Where TRANSNAME='REF' AND Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
+            lRefundSrno = "REF" & Trim(objFun.Pad(lPaymentNo, 5, "L", "0"))
+        ElseIf frmId = 2 Then
+            ' In edit mode the existing row is deleted first so that the insert below writes it
+            ' again under the same lPaymentID.
+            StrSql = " DELETE FROM PAYMENTDETAIL WHERE PaymentDetail=" & Val(lPaymentID) & " AND BRANCHID=" & Boid & ""
+            objFun.SaveStrSqlFun(StrSql)
+        End If
+        StrSql = " Insert into PaymentDetail(TRANSID,PAYMENTTYPEID,"
+        StrSql = StrSql & " PAIDAMOUNT, BRANCHID, CompanyID, userId, "
+        StrSql = StrSql & " EDATE, CHQNO, "
+        StrSql = StrSql & " CHQDT,TRANSNAME,"
+        StrSql = StrSql & " RECEIPTNO,PAYMENTMODEID,Paymentid,"
+        StrSql = StrSql & " RPREFIX,OLDRECEIPTNO,"
+        StrSql = StrSql & " PYTREMARKS ,RECEIPTDATE   "
+        StrSql = StrSql & " ) Values ( "
+        StrSql = StrSql & " " & Val(lOPDId) & "," & Val(20000006) & ", "
+        StrSql = StrSql & " " & Val(txtRefundAmt.Text) & "," & Val(Boid) & ", "
+        StrSql = StrSql & " " & Val(CompanyID) & "," & Val(lUserId) & ","
+        ' The values must follow the column list above. EDATE is today, while CHQDT and
+        ' RECEIPTDATE both take the refund date picked on screen.
+        StrSql = StrSql & " '" & Format(Now.Date, DateFormatMySqlSave) & "','0',"
+        StrSql = StrSql & " '" & Format(dtpkRefundDate.Value, DateFormatMySqlSave) & "',"
+        ' TRANSNAME comes from the option chosen on screen. lSelectionTag is set only by the three
+        ' option buttons.
+        If lSelectionTag = "R" Then
+            StrSql = StrSql & " 'REG',"
+        ElseIf lSelectionTag = "O" Then
+            StrSql = StrSql & " 'OPD',"
+        ElseIf lSelectionTag = "I" Then
+            StrSql = StrSql & " 'IPD',"
+        End If
+        StrSql = StrSql & " " & lPaymentNo & "," & Val(cmbPayMode.SelectedValue) & " ,"
+        StrSql = StrSql & " " & lPaymentID & ",'REF',"
+        ' Remarks are free text inside a quoted literal, so they are escaped.
+        StrSql = StrSql & " '" & lRefundSrno & "','" & MySqlHelper.EscapeString(txtRemarks.Text) & "','" & Format(dtpkRefundDate.Value, DateFormatMySqlSave) & "')"
+        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' SaveStrSqlFun returns text, and any non-empty text is treated as a failed save.
+        If Len(StrSql) > 0 Then
+            MsgBox(Err.Description)
+        Else
+            MsgBox("Refund Receipt Number " & lRefundSrno & " Generated", MsgBoxStyle.Information)
+            Me.Close()
+        End If
+
+        Exit Sub
+err1:
+        MsgBox(Err.Description)
+    End Sub
+
+    ''' <summary>
+    ''' Collects every failed check and shows them together in one message. Returns False if any
+    ''' check fails.
+    ''' </summary>
+    Private Function Validata() As Boolean
+        Dim lMessage As String
+        Validata = True
+        lMessage = "Please resolve following errors" & vbCrLf
+        If Len(Trim(txtOPDNo.Text)) = 0 Then
+            Validata = False
+            lMessage = lMessage & " OPD No Can't be blank" & vbCrLf
+        End If
+
+        If Len(Trim(txtRefundAmt.Text)) = 0 Then
+            Validata = False
+            lMessage = lMessage & " Refund Amount Can't be blank" & vbCrLf
+        End If
+        ' Val reads digits only up to the first character it cannot parse, so "1,200" counts as 1.
+        ' An empty paid box counts as 0, so any refund above zero fails here.
+        If Val(txtRefundAmt.Text) > Val(txtPaid.Text) Then
+            Validata = False
+            lMessage = lMessage & " Refund Amount Can't be more than Paid Amount" & vbCrLf
+        End If
+        If Len(Trim(txtRemarks.Text)) = 0 Then
+            Validata = False
+            lMessage = lMessage & " Reason for Refund Can't be blank" & vbCrLf
+        End If
+        If Validata = False Then
+            MsgBox(lMessage)
+        End If
+    End Function
+
+    Private Sub cmdClose_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ShowDetail(ByVal pOPDSrNo As String)
+        ''//To show already entered OPD Detail
+        Dim dtItem As DataTable
+        Dim StrSql As String
+        ' Nothing is looked up until Registration, OPD or IPD has been picked.
+        If lSelectionTag = "" Then
+            MsgBox("Please select Registration / OPD /IPD Option", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If lSelectionTag = "R" Then
+            ' Registration returns RegAmount in every amount column, so total equals paid and the
+            ' balance is always 0.
+            StrSql = " Select R.RegID,PatientID,RegAmount as SAmt,0,RegAmount as DAMT,RegAmount as NAMT,RegAmount as paidamount"
+            StrSql = StrSql & " FROM Registration R,PaymentDetail p"
+            StrSql = StrSql & "  Where R.BRANCHID=" & Boid & "  AND REGSRNO='" & MySqlHelper.EscapeString(pOPDSrNo) & "' "
+            StrSql = StrSql & " and R.paymentid=p.paymentid and R.branchid=p.branchid "
+            dtItem = objFun.GetDataTable(StrSql)
+            If dtItem.Rows.Count > 0 Then
+                lOPDId = dtItem.Rows(0).Item("RegID")
+                txtTotalAmount.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("SAmt"), "N")
+                txtPaid.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("paidamount"), "N")
+                ' Balance is total minus paid, so a total of 500 with 300 paid shows 200.
+                txtBal.Text = Val(txtTotalAmount.Text) - Val(txtPaid.Text)
+                lPatientID = dtItem.Rows(0).Item("PatientID")
+            End If
+        ElseIf lSelectionTag = "O" Then
+            ' Grouping by paidamount can return one row per distinct paid amount. Only the first
+            ' row is shown.
+            StrSql = " Select ID.OPDID,PatientID,sum(Amount) as SAmt,0,sum(DISCAMT) as DAMT, sum(NETAMT) as NAMT,paidamount"
+            StrSql = StrSql & " FROM OPDDETAIL ID,SERVICEMASTER S,PaymentDetail p,OPDHeader OD "
+            StrSql = StrSql & "  Where id.SERVICEID = s.SERVICEID And id.BRANCHID = s.BRANCHID "
+            StrSql = StrSql & " AND ID.BRANCHID=" & Boid & "  AND oD.OPDSRNO='" & MySqlHelper.EscapeString(pOPDSrNo) & "' "
+            StrSql = StrSql & " and id.paymentid=p.paymentid and id.branchid=p.branchid "
+            StrSql = StrSql & " and od.opdid=id.opdid and od.branchid=id.branchid "
+            StrSql = StrSql & " group by  ID.OPDID,paidamount,PatientID"
+            dtItem = objFun.GetDataTable(StrSql)
+            If dtItem.Rows.Count > 0 Then
+                lOPDId = dtItem.Rows(0).Item("OPDID")
+                txtTotalAmount.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("SAmt"), "N")
+                txtPaid.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("paidamount"), "N")
+                txtBal.Text = Val(txtTotalAmount.Text) - Val(txtPaid.Text)
+                lPatientID = dtItem.Rows(0).Item("PatientID")
+                StrSql = "Select Pa"
+            End If
+        ElseIf lSelectionTag = "I" Then
+            ' IPD records are matched on OLDIPDNO.
+            StrSql = " Select OD.IPDID,PatientID,IPDAMT SAmt,OD.PAIDAMT AS paidamount"
+            StrSql = StrSql & " FROM  IPDHeader OD "
+            StrSql = StrSql & "  Where  OD.BRANCHID=" & Boid & "  AND OD.OLDIPDNO='" & MySqlHelper.EscapeString(pOPDSrNo) & "' "
+            dtItem = objFun.GetDataTable(StrSql)
+            If dtItem.Rows.Count > 0 Then
+                lOPDId = dtItem.Rows(0).Item("IPDID")
+                txtTotalAmount.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("SAmt"), "N")
+                txtPaid.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("paidamount"), "N")
+                txtBal.Text = Val(txtTotalAmount.Text) - Val(txtPaid.Text)
+                lPatientID = dtItem.Rows(0).Item("PatientID")
+            End If
+        End If
+        ' When no row matches, the amount boxes and lPatientID keep their earlier values.
+        If lPatientID > 0 Then
+            lblPatient.Text = GetPatientInfoStr(lPatientID)
+        End If
+
+
+    End Sub
+
+    Private Sub txtOPDNo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtOPDNo.Validated
+        ' Any error during the lookup is ignored and focus moves on.
+        On Error GoTo err1
+        If Len(txtOPDNo.Text) > 2 Then
+            Call ShowDetail(txtOPDNo.Text)
+        End If
+        Exit Sub
+err1:
+
+    End Sub
+
+    Private Sub frmOPDREFUND_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' Enter reaches this handler first because KeyPreview is set on the form.
+        If e.KeyCode = Keys.Enter Then
+            SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))
+        End If
+    End Sub
+
+    Private Sub optReg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optReg.CheckedChanged
+        lSelectionTag = "R"
+    End Sub
+
+    Private Sub optOPD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optOPD.CheckedChanged
+        lSelectionTag = "O"
+    End Sub
+
+    Private Sub opdIPD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opdIPD.CheckedChanged
+        lSelectionTag = "I"
+    End Sub
+
+    Private Sub frmOPDREFUND_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        ' The height follows frmMain, less its PanelHeader and Panel9 heights.
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+    End Sub
+End Class

@@ -1,0 +1,297 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmServiceList
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.lblHdr = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.cmbUserRole = New System.Windows.Forms.ComboBox()
+        Me.optKOTOnly = New System.Windows.Forms.RadioButton()
+        Me.optAll = New System.Windows.Forms.RadioButton()
+        Me.cmdClose = New System.Windows.Forms.Button()
+        Me.cmdShow = New System.Windows.Forms.Button()
+        Me.OptInv = New System.Windows.Forms.RadioButton()
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.cmdUser = New System.Windows.Forms.Button()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtServiceName = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Panel1.SuspendLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(2, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(113, Byte), Integer))
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.txtServiceName)
+        Me.Panel1.Controls.Add(Me.lblHdr)
+        Me.Panel1.Controls.Add(Me.Label8)
+        Me.Panel1.Controls.Add(Me.cmbUserRole)
+        Me.Panel1.Controls.Add(Me.optKOTOnly)
+        Me.Panel1.Controls.Add(Me.optAll)
+        Me.Panel1.Controls.Add(Me.cmdClose)
+        Me.Panel1.Controls.Add(Me.cmdShow)
+        Me.Panel1.Controls.Add(Me.OptInv)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1172, 114)
+        Me.Panel1.TabIndex = 131
+        '
+        'lblHdr
+        '
+        Me.lblHdr.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.lblHdr.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblHdr.Font = New System.Drawing.Font("Bookman Old Style", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHdr.ForeColor = System.Drawing.SystemColors.ControlLightLight
+        Me.lblHdr.Location = New System.Drawing.Point(0, 0)
+        Me.lblHdr.Name = "lblHdr"
+        Me.lblHdr.Size = New System.Drawing.Size(1172, 48)
+        Me.lblHdr.TabIndex = 142
+        Me.lblHdr.Text = "Services List"
+        Me.lblHdr.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label8
+        '
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.Color.White
+        Me.Label8.Location = New System.Drawing.Point(24, 71)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(95, 25)
+        Me.Label8.TabIndex = 141
+        Me.Label8.Text = "Department"
+        '
+        'cmbUserRole
+        '
+        Me.cmbUserRole.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.cmbUserRole.ForeColor = System.Drawing.Color.Black
+        Me.cmbUserRole.FormattingEnabled = True
+        Me.cmbUserRole.Location = New System.Drawing.Point(125, 70)
+        Me.cmbUserRole.Name = "cmbUserRole"
+        Me.cmbUserRole.Size = New System.Drawing.Size(148, 25)
+        Me.cmbUserRole.TabIndex = 140
+        '
+        'optKOTOnly
+        '
+        Me.optKOTOnly.AutoSize = True
+        Me.optKOTOnly.Checked = True
+        Me.optKOTOnly.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optKOTOnly.ForeColor = System.Drawing.Color.White
+        Me.optKOTOnly.Location = New System.Drawing.Point(596, 77)
+        Me.optKOTOnly.Name = "optKOTOnly"
+        Me.optKOTOnly.Size = New System.Drawing.Size(64, 21)
+        Me.optKOTOnly.TabIndex = 8
+        Me.optKOTOnly.TabStop = True
+        Me.optKOTOnly.Text = "Active"
+        Me.optKOTOnly.UseVisualStyleBackColor = True
+        '
+        'optAll
+        '
+        Me.optAll.AutoSize = True
+        Me.optAll.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optAll.ForeColor = System.Drawing.Color.White
+        Me.optAll.Location = New System.Drawing.Point(803, 77)
+        Me.optAll.Name = "optAll"
+        Me.optAll.Size = New System.Drawing.Size(41, 21)
+        Me.optAll.TabIndex = 7
+        Me.optAll.TabStop = True
+        Me.optAll.Text = "All"
+        Me.optAll.UseVisualStyleBackColor = True
+        '
+        'cmdClose
+        '
+        Me.cmdClose.BackColor = System.Drawing.Color.White
+        Me.cmdClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdClose.Font = New System.Drawing.Font("Lucida Sans", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.cmdClose.ForeColor = System.Drawing.Color.Crimson
+        Me.cmdClose.Location = New System.Drawing.Point(976, 70)
+        Me.cmdClose.Name = "cmdClose"
+        Me.cmdClose.Size = New System.Drawing.Size(108, 31)
+        Me.cmdClose.TabIndex = 4
+        Me.cmdClose.Text = "Close"
+        Me.cmdClose.UseVisualStyleBackColor = False
+        '
+        'cmdShow
+        '
+        Me.cmdShow.BackColor = System.Drawing.Color.White
+        Me.cmdShow.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdShow.Font = New System.Drawing.Font("Lucida Sans", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.cmdShow.ForeColor = System.Drawing.Color.Crimson
+        Me.cmdShow.Location = New System.Drawing.Point(862, 70)
+        Me.cmdShow.Name = "cmdShow"
+        Me.cmdShow.Size = New System.Drawing.Size(108, 31)
+        Me.cmdShow.TabIndex = 3
+        Me.cmdShow.Text = "Show Data"
+        Me.cmdShow.UseVisualStyleBackColor = False
+        '
+        'OptInv
+        '
+        Me.OptInv.AutoSize = True
+        Me.OptInv.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.OptInv.ForeColor = System.Drawing.Color.White
+        Me.OptInv.Location = New System.Drawing.Point(685, 77)
+        Me.OptInv.Name = "OptInv"
+        Me.OptInv.Size = New System.Drawing.Size(98, 21)
+        Me.OptInv.TabIndex = 2
+        Me.OptInv.TabStop = True
+        Me.OptInv.Text = "Suspended"
+        Me.OptInv.UseVisualStyleBackColor = True
+        '
+        'DataGridView1
+        '
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.Silver
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.DataGridView1.BackgroundColor = System.Drawing.Color.White
+        Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DataGridView1.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle5.Padding = New System.Windows.Forms.Padding(0, 0, 3, 3)
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridView1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
+        Me.DataGridView1.ColumnHeadersHeight = 35
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DataGridView1.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.DataGridView1.EnableHeadersVisualStyles = False
+        Me.DataGridView1.GridColor = System.Drawing.Color.White
+        Me.DataGridView1.Location = New System.Drawing.Point(7, 15)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        Me.DataGridView1.RowHeadersVisible = False
+        DataGridViewCellStyle6.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.DataGridView1.RowsDefaultCellStyle = DataGridViewCellStyle6
+        Me.DataGridView1.Size = New System.Drawing.Size(986, 338)
+        Me.DataGridView1.TabIndex = 59
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.DataGridView1)
+        Me.Panel2.Location = New System.Drawing.Point(12, 132)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1034, 300)
+        Me.Panel2.TabIndex = 135
+        '
+        'cmdUser
+        '
+        Me.cmdUser.BackColor = System.Drawing.Color.White
+        Me.cmdUser.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdUser.Font = New System.Drawing.Font("Lucida Sans", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.cmdUser.ForeColor = System.Drawing.Color.Crimson
+        Me.cmdUser.Location = New System.Drawing.Point(58, 3)
+        Me.cmdUser.Name = "cmdUser"
+        Me.cmdUser.Size = New System.Drawing.Size(144, 31)
+        Me.cmdUser.TabIndex = 116
+        Me.cmdUser.Text = "Add Service"
+        Me.cmdUser.UseVisualStyleBackColor = False
+        '
+        'Panel3
+        '
+        Me.Panel3.BackColor = System.Drawing.Color.FromArgb(CType(CType(2, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(113, Byte), Integer))
+        Me.Panel3.Controls.Add(Me.cmdUser)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel3.Location = New System.Drawing.Point(0, 486)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(1172, 39)
+        Me.Panel3.TabIndex = 134
+        '
+        'Label4
+        '
+        Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label4.Font = New System.Drawing.Font("Bookman Old Style", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.SystemColors.ControlLightLight
+        Me.Label4.Location = New System.Drawing.Point(0, 525)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(1172, 10)
+        Me.Label4.TabIndex = 133
+        Me.Label4.Text = " "
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'txtServiceName
+        '
+        Me.txtServiceName.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtServiceName.Location = New System.Drawing.Point(424, 73)
+        Me.txtServiceName.Name = "txtServiceName"
+        Me.txtServiceName.Size = New System.Drawing.Size(142, 26)
+        Me.txtServiceName.TabIndex = 143
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(289, 71)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(106, 25)
+        Me.Label1.TabIndex = 144
+        Me.Label1.Text = "Service Name"
+        '
+        'frmServiceList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1172, 535)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.Label4)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
+        Me.Name = "frmServiceList"
+        Me.Text = "frmServiceList"
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel3.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents optKOTOnly As System.Windows.Forms.RadioButton
+    Friend WithEvents optAll As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdClose As System.Windows.Forms.Button
+    Friend WithEvents cmdShow As System.Windows.Forms.Button
+    Friend WithEvents OptInv As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdUser As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmbUserRole As System.Windows.Forms.ComboBox
+    Friend WithEvents lblHdr As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtServiceName As System.Windows.Forms.TextBox
+End Class

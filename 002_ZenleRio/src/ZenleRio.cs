@@ -1,0 +1,1257 @@
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+using MySql.Data.MySqlClient;
+using System;
+using System.Data;
+using System.Drawing;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Runtime.CompilerServices;
+using System.Security.Cryptography;
+using System.Text;
+using System.Windows.Forms;
+
+namespace ZenleRio
+{
+    public class ZenleRio
+    {
+        // Variables.
+        public MySqlConnection adocn;
+        public string conString;
+        private int NoOfSpaces;
+
+        // Constructor.
+        public ZenleRio()
+        {
+            adocn = new MySqlConnection();
+        }
+
+        public void openCon()
+        {
+            this.adocn = new MySqlConnection();
+            this.adocn = new MySqlConnection(this.conString);
+
+            try
+            {
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                int num = (int)Interaction.MsgBox((object)ex.Message, MsgBoxStyle.OkOnly, (object)null);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        public void SetCase(TextBox pctrl) =>
+            pctrl.Text = Strings.StrConv(pctrl.Text, VbStrConv.ProperCase, 0);
+
+        public DataTable GetDataTable(string pStrSql)
+        {
+            DataTable dataTable1 = default(DataTable);
+            if (this.adocn.State == ConnectionState.Closed)
+            {
+                this.openCon();
+            }
+
+            try
+            {
+                MySqlDataAdapter mySqlDataAdapter = new MySqlDataAdapter(pStrSql, this.adocn);
+                DataTable dataTable2 = new DataTable();
+                mySqlDataAdapter.Fill(dataTable2);
+                dataTable1 = dataTable2;
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                int num = (int)Interaction.MsgBox((object)ex.Message, MsgBoxStyle.OkOnly, (object)null);
+                ProjectData.ClearProjectError();
+            }
+            return dataTable1;
+        }
+
+        public string Pad(string ToPadString, int MaxLength, string Pad_RLC, string pPadChar)
+        {
+            string str;
+            if (Strings.Len(ToPadString) < MaxLength)
+            {
+                string strLeft = "";
+                string Left = Pad_RLC;
+                if (Operators.CompareString(Left, "L", false) == 0)
+                {
+                    int LenVariabl;
+                    if (Strings.Len(ToPadString) < MaxLength)
+                    {
+                        int num = checked(MaxLength - Strings.Len(ToPadString));
+                        LenVariabl = 0;
+                        while (LenVariabl < num)
+                        {
+                            strLeft += pPadChar;
+                            checked { ++LenVariabl; }
+                        }
+                    }
+                    str = strLeft + ToPadString;
+                }
+                else if (Operators.CompareString(Left, "R", false) == 0)
+                {
+                    if (Strings.Len(ToPadString) < MaxLength)
+                    {
+                        int num = checked(MaxLength - Strings.Len(ToPadString));
+                        for (int LenVariabl = 0; LenVariabl < num; ++LenVariabl)
+                            strLeft += pPadChar;
+                    }
+                    str = ToPadString + strLeft;
+                }
+                else
+                {
+                    str = null;
+                    if (Operators.CompareString(Left, "C", false) == 0)
+                    {
+                        string centered = ToPadString;
+                        if (Conversion.Int(checked(MaxLength - Strings.Len(ToPadString)) / 2.0) > 0.0)
+                            centered = Strings.Space(checked((int)Math.Round(Conversion.Int((double)(MaxLength - Strings.Len(ToPadString)) / 2.0)))) + ToPadString;
+                        if (Strings.Len(centered) < MaxLength)
+                            str = centered + Strings.Space(checked(MaxLength - Strings.Len(centered)));
+                    }
+                }
+            }
+            else
+                str = ToPadString;
+            return str;
+        }
+
+
+        public object CenterTextStr(string Inp, int Wid)
+        {
+            string centered = "";
+            int num1, num2;
+            num1 = checked(((int)Math.Round(((double)Wid - (double)Strings.Len(Inp)) / 2.0)));
+            num2 = checked((num1 + Strings.Len(Inp)));
+
+            if (num1 > 0)
+                centered = Pad(Inp, num2, "L", " ");
+
+            return RuntimeHelpers.GetObjectValue(centered);
+        }
+
+        public void SetGridFormatting(DataGridView Cntrl, int pFont = 0, int pHdrHeight = 0)
+        {
+            DataGridViewAutoSizeRowsMode autoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells;
+            checked
+            {
+                Cntrl.AutoSizeRowsMode = autoSizeRowsMode;
+                Cntrl.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True;
+                Padding padding = new Padding(4, 4, 2, 4);
+                Cntrl.RowTemplate.DefaultCellStyle.Padding = padding;
+                Cntrl.CellBorderStyle = DataGridViewCellBorderStyle.None;
+                Cntrl.BackgroundColor = Color.WhiteSmoke;
+                Cntrl.DefaultCellStyle.SelectionBackColor = Color.Orange;
+                Cntrl.DefaultCellStyle.SelectionForeColor = Color.White;
+                Cntrl.DefaultCellStyle.WrapMode = DataGridViewTriState.True;
+                Cntrl.SelectionMode = DataGridViewSelectionMode.FullRowSelect;
+                Cntrl.AllowUserToResizeColumns = false;
+                Cntrl.RowsDefaultCellStyle.BackColor = Color.White;
+                Cntrl.AlternatingRowsDefaultCellStyle.BackColor = Color.WhiteSmoke;
+                Cntrl.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
+                if (Conversion.Val((object)pHdrHeight) > 2.0)
+                    Cntrl.ColumnHeadersHeight = pHdrHeight;
+                Cntrl.RowTemplate.DefaultCellStyle.Padding = padding;
+                Cntrl.DefaultCellStyle.SelectionBackColor = Color.Gold;
+                Cntrl.DefaultCellStyle.SelectionForeColor = Color.White;
+                Cntrl.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None;
+                Cntrl.ColumnHeadersDefaultCellStyle.ForeColor = Color.White;
+                Cntrl.ColumnHeadersDefaultCellStyle.BackColor = Color.FromArgb(2, 150, 169);
+                Cntrl.RowHeadersDefaultCellStyle.BackColor = Color.FromArgb(2, 150, 169);
+                Cntrl.AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(239, 243, 246);
+                Cntrl.ColumnHeadersDefaultCellStyle.Font = new Font("Century Gothic", 11f, FontStyle.Regular);
+                Padding a = new Padding(0, 3, 0, 3);
+                Cntrl.ColumnHeadersDefaultCellStyle.Padding = a;
+                if (Conversion.Val((object)pFont) > 2.0)
+                    Cntrl.DefaultCellStyle.Font = new Font("Century Gothic", (float)pFont);
+                else
+                {
+                    Cntrl.DefaultCellStyle.Font = new Font("Century Gothic", 11f);
+                }
+                Cntrl.BorderStyle = BorderStyle.None;
+                Cntrl.RowHeadersVisible = false;
+                Cntrl.EnableHeadersVisualStyles = false;
+            }
+        }
+
+
+        public string Encrypt(string clearText)
+        {
+            byte[] bytes = Encoding.Unicode.GetBytes(clearText);
+            using (Aes aes1 = Aes.Create())
+            {
+                using (Rfc2898DeriveBytes rfc2898DeriveBytes = new Rfc2898DeriveBytes("ENCRYPTION_KEY_PLACEHOLDER", Encoding.ASCII.GetBytes("SALT_PLACEHOLDER")))
+                {
+                    aes1.Key = rfc2898DeriveBytes.GetBytes(32);
+                    aes1.IV = rfc2898DeriveBytes.GetBytes(16);
+                    using (MemoryStream memoryStream = new MemoryStream())
+                    {
+                        using (CryptoStream cryptoStream = new CryptoStream((Stream)memoryStream, aes1.CreateEncryptor(), CryptoStreamMode.Write))
+                        {
+                            cryptoStream.Write(bytes, 0, bytes.Length);
+                            cryptoStream.Close();
+                        }
+                        clearText = Convert.ToBase64String(memoryStream.ToArray());
+                    }
+                }
+            }
+            return clearText;
+        }
+
+        public string Decrypt(string cipherText)
+        {
+            byte[] buffer = Convert.FromBase64String(cipherText);
+            using (Aes aes1 = Aes.Create())
+            {
+                using (Rfc2898DeriveBytes rfc2898DeriveBytes = new Rfc2898DeriveBytes("ENCRYPTION_KEY_PLACEHOLDER", Encoding.ASCII.GetBytes("SALT_PLACEHOLDER")))
+                {
+                    aes1.Key = rfc2898DeriveBytes.GetBytes(32);
+                    aes1.IV = rfc2898DeriveBytes.GetBytes(16);
+                    using (MemoryStream memoryStream = new MemoryStream())
+                    {
+                        using (CryptoStream cryptoStream = new CryptoStream((Stream)memoryStream, aes1.CreateDecryptor(), CryptoStreamMode.Write))
+                        {
+                            cryptoStream.Write(buffer, 0, buffer.Length);
+                            cryptoStream.Close();
+                        }
+                        cipherText = Encoding.Unicode.GetString(memoryStream.ToArray());
+                    }
+                }
+            }
+            return cipherText;
+        }
+
+
+        public string FillGridView(string StrSql, DataGridView Cntrl, short pSrNo = 0)
+        {
+            string str = (string)null;
+
+            MySqlCommand cmd = new MySqlCommand(StrSql, this.adocn);
+            MySqlDataAdapter mySqlDataAdapter = new MySqlDataAdapter(cmd);
+            DataTable dataTable;
+
+            try
+            {
+                mySqlDataAdapter = new MySqlDataAdapter(StrSql, this.adocn);
+                dataTable = new DataTable();
+                mySqlDataAdapter.Fill(dataTable);
+                Cntrl.DataSource = (object)dataTable;
+
+                DataGridViewAutoSizeRowsMode autoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells;
+                Cntrl.AutoSizeRowsMode = autoSizeRowsMode;
+                Cntrl.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True;
+                Cntrl.CellBorderStyle = DataGridViewCellBorderStyle.None;
+                Cntrl.BackgroundColor = Color.WhiteSmoke;
+                Cntrl.DefaultCellStyle.SelectionBackColor = Color.Orange;
+                Cntrl.DefaultCellStyle.SelectionForeColor = Color.White;
+                Cntrl.DefaultCellStyle.WrapMode = DataGridViewTriState.True;
+                Cntrl.SelectionMode = DataGridViewSelectionMode.FullRowSelect;
+                Cntrl.AllowUserToResizeColumns = false;
+                Cntrl.RowsDefaultCellStyle.BackColor = Color.White;
+                Cntrl.AlternatingRowsDefaultCellStyle.BackColor = Color.WhiteSmoke;
+                Cntrl.DefaultCellStyle.Font = new Font("Century Gothic", 11f);
+                Cntrl.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
+                Padding padding1 = new Padding(2, 4, 2, 4);
+                Cntrl.RowTemplate.DefaultCellStyle.Padding = padding1;
+                Cntrl.DefaultCellStyle.SelectionBackColor = Color.Gold;
+                Cntrl.DefaultCellStyle.SelectionForeColor = Color.White;
+                Cntrl.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None;
+                Cntrl.ColumnHeadersDefaultCellStyle.ForeColor = Color.White;
+                Cntrl.ColumnHeadersDefaultCellStyle.BackColor = Color.FromArgb(2, 150, 169);
+                Cntrl.RowHeadersDefaultCellStyle.BackColor = Color.FromArgb(2, 150, 169);
+                Cntrl.AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(239, 243, 246);
+                Cntrl.BorderStyle = BorderStyle.None;
+                Cntrl.RowHeadersVisible = false;
+                Cntrl.EnableHeadersVisualStyles = false;
+                mySqlDataAdapter.Dispose();
+                cmd.Dispose();
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                str = ex.Message;
+                ProjectData.ClearProjectError();
+            }
+            return str;
+        }
+
+        public string Repl(string TString, int tLen)
+        {
+            string repeated = null;
+            checked
+            {
+                int Index = 1;
+                while (Index <= tLen)
+                {
+                    repeated += TString;
+                    ++Index;
+                }
+                return repeated;
+            }
+        }
+
+
+        public object LeftJustify(int Inp, int Wid)
+        {
+            if (Conversions.ToBoolean(this.CheckNullSetValue((object)Inp, "N")))
+                return (object)checked(Strings.Space(Wid));
+            checked
+            {
+                if (Strings.Len((object)Inp) > Wid)
+                    Inp = Conversions.ToInteger(Strings.Left(Conversions.ToString(Inp), Wid));
+                this.NoOfSpaces = checked(Wid - Strings.Len((object)Inp));
+                if (this.NoOfSpaces < 0)
+                    this.NoOfSpaces = 0;
+                return (object)(Conversions.ToString(Inp) + checked(Strings.Space(this.NoOfSpaces)));
+            }
+        }
+
+        public object RightJustify(int Inp, int Wid)
+        {
+            if (Conversions.ToBoolean(this.CheckNullSetValue((object)Inp, "N")))
+                return (object)checked(Strings.Space(Wid));
+            checked
+            {
+                if (Strings.Len((object)Inp) > Wid)
+                    Inp = Conversions.ToInteger(Strings.Right(Conversions.ToString(Inp), Wid));
+                this.NoOfSpaces = checked(Wid - Strings.Len((object)Inp));
+                if (this.NoOfSpaces < 0)
+                    this.NoOfSpaces = 0;
+                return (object)(checked(Strings.Space(this.NoOfSpaces)) + Conversions.ToString(Inp));
+            }
+        }
+
+        public object CenterText(int Inp, int Wid)
+        {
+            if (Conversions.ToBoolean(this.CheckNullSetValue((object)Inp, "N")))
+                return (object)checked(Strings.Space(Wid));
+            checked
+            {
+                this.NoOfSpaces = Wid - Strings.Len((object)Inp);
+                int Left;
+                int Right;
+                if (this.NoOfSpaces > 0)
+                {
+                    int num = this.NoOfSpaces / 2;
+                    Left = Conversions.ToInteger(Strings.Space(num));
+                    Right = Conversions.ToInteger(Strings.Space(this.NoOfSpaces - num));
+                }
+                else
+                {
+                    Left = Conversions.ToInteger("");
+                    Right = Conversions.ToInteger("");
+                }
+                return (object)(Conversions.ToString(Left) + Conversions.ToString(Inp) + Conversions.ToString(Right));
+            }
+        }
+
+        public string SaveStrSqlFun(string pStr)
+        {
+            if (this.adocn.State == ConnectionState.Closed)
+                this.adocn.Open();
+            string str;
+            MySqlTransaction mySqlTransaction = this.adocn.BeginTransaction();
+            try
+            {
+                MySqlCommand mySqlCommand = new MySqlCommand(pStr, this.adocn);
+                mySqlCommand.Connection = this.adocn;
+                mySqlCommand.Transaction = mySqlTransaction;
+                mySqlCommand.ExecuteNonQuery();
+                mySqlTransaction.Commit();
+                mySqlCommand.Dispose();
+                str = "";
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                mySqlTransaction.Rollback();
+                str = ex.Message;
+                ProjectData.ClearProjectError();
+            }
+            return str;
+        }
+
+        public string SaveSqlWithoutCommit(string pStr)
+        {
+            if (this.adocn.State == ConnectionState.Closed)
+                this.adocn.Open();
+            string str = (string)null;
+            try
+            {
+                MySqlCommand mySqlCommand = new MySqlCommand(pStr, this.adocn);
+                mySqlCommand.Connection = this.adocn;
+                mySqlCommand.ExecuteNonQuery();
+                mySqlCommand.Dispose();
+                this.adocn.Close();
+                str = "";
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                str = ex.Message;
+                ProjectData.ClearProjectError();
+            }
+            return str;
+        }
+
+        public string MakeMonthFirstDate(string pDate)
+        {
+            string str = "";
+            string[] strArray = new string[5]
+            {
+                "01/",
+                Conversions.ToString(DateAndTime.Month(Conversions.ToDate(pDate))),
+                "/",
+                Conversions.ToString(DateAndTime.Year(Conversions.ToDate(pDate))),
+                ""
+            };
+            return string.Concat(strArray);
+        }
+
+        public string MakeMonthLastDate(DateTime pDate)
+        {
+            string s = "";
+            string[] strArray = new string[5]
+            {
+                "01/",
+                Conversions.ToString(DateAndTime.Month(pDate)),
+                "/",
+                Conversions.ToString(DateAndTime.Year(pDate)),
+                ""
+            };
+            s = string.Concat(strArray);
+            DateTime time = new DateTime(pDate.Year, pDate.Month, DateTime.DaysInMonth(pDate.Year, pDate.Month));
+            s = Conversions.ToString(time);
+            return s;
+        }
+
+        private DateTime LastDayOfMonth(DateTime aDate)
+        {
+            return new DateTime(aDate.Year, aDate.Month, DateTime.DaysInMonth(aDate.Year, aDate.Month));
+        }
+
+
+        public object CheckNullSetValue(object pDataTypeCnt, string pDatatype)
+        {
+            checked
+            {
+                ProjectData.ClearProjectError();
+                object Sstr = (object)null;
+                try
+                {
+                    if (Information.VarType(RuntimeHelpers.GetObjectValue(pDataTypeCnt)) == VariantType.Null || Operators.CompareString(Strings.Trim(Conversions.ToString(pDataTypeCnt)), (string)null, false) == 0 || Information.IsDBNull(RuntimeHelpers.GetObjectValue(pDataTypeCnt)))
+                    {
+                        string Left = pDatatype;
+                        if (Operators.CompareString(Left, "S", false) == 0)
+                            Sstr = (object)"-";
+                        else if (Operators.CompareString(Left, "N", false) == 0)
+                            Sstr = (object)0;
+                        else if (Operators.CompareString(Left, "D", false) == 0)
+                            Sstr = (object)"";
+                    }
+                    else
+                        Sstr = (object)Strings.Trim(Conversions.ToString(pDataTypeCnt));
+                }
+                catch (Exception ProjectError)
+                {
+                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.ClearProjectError();
+                }
+                return Sstr;
+            }
+        }
+
+        public object FNumber(object pExpressin, object pDecimalplaces)
+        {
+            object pExpressin1 = null;
+            if (Operators.ConditionalCompareObjectEqual(pDecimalplaces, (object)1, false))
+                pExpressin1 = RuntimeHelpers.GetObjectValue(Interaction.IIf(Operators.ConditionalCompareObjectEqual(pDecimalplaces, (object)1, false), (object)Strings.Format(RuntimeHelpers.GetObjectValue(pExpressin), "0.0"), (object)0));
+            else if (Operators.ConditionalCompareObjectEqual(pDecimalplaces, (object)2, false))
+                pExpressin1 = RuntimeHelpers.GetObjectValue(Interaction.IIf(Operators.ConditionalCompareObjectEqual(pDecimalplaces, (object)2, false), (object)Strings.Format(RuntimeHelpers.GetObjectValue(pExpressin), "0.00"), (object)0));
+            else if (Operators.ConditionalCompareObjectEqual(pDecimalplaces, (object)3, false))
+                pExpressin1 = RuntimeHelpers.GetObjectValue(Interaction.IIf(Operators.ConditionalCompareObjectEqual(pDecimalplaces, (object)3, false), (object)Strings.Format(RuntimeHelpers.GetObjectValue(pExpressin), "0.000"), (object)0));
+            return RuntimeHelpers.GetObjectValue(pExpressin1);
+        }
+
+        public void FillCombo(string StrSql, ComboBox obj, string pTextField, string pValueField)
+        {
+            checked
+            {
+                ProjectData.ClearProjectError();
+                try
+                {
+                    MySqlDataAdapter mySqlDataAdapter = new MySqlDataAdapter(StrSql, this.adocn);
+                    DataTable dataTable = new DataTable();
+                    mySqlDataAdapter.Fill(dataTable);
+                    obj.DataSource = (object)dataTable;
+                    DataRow row = dataTable.NewRow();
+                    row[0] = (object)0;
+                    row[1] = (object)"";
+                    dataTable.Rows.InsertAt(row, 0);
+                    obj.DataSource = (object)dataTable;
+                    obj.DisplayMember = pTextField;
+                    obj.ValueMember = pValueField;
+                    mySqlDataAdapter.Dispose();
+                }
+                catch (Exception ProjectError)
+                {
+                    ProjectData.SetProjectError(ProjectError);
+                    int num = (int)Interaction.MsgBox((object)Information.Err().Description, MsgBoxStyle.OkOnly, (object)null);
+                    ProjectData.ClearProjectError();
+                }
+            }
+        }
+
+        public object ControlValue(string pFieldName)
+        {
+            checked
+            {
+                ProjectData.ClearProjectError();
+                object Sstr = (object)null;
+                try
+                {
+                    if (this.adocn.State == ConnectionState.Closed)
+                        this.adocn.Open();
+                    string StrSql = " Select " + pFieldName + " From Control";
+                    DataTable dataTable = this.GetDataTable(StrSql);
+                    if (dataTable.Rows.Count > 0)
+                        Sstr = RuntimeHelpers.GetObjectValue(this.CheckNullSetValue(RuntimeHelpers.GetObjectValue(dataTable.Rows[0][0]), "S"));
+                    else
+                        Sstr = (object)"";
+                }
+                catch (Exception ProjectError)
+                {
+                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.ClearProjectError();
+                }
+                return Sstr;
+            }
+        }
+
+        public long GetTableRecordCount(string pTableName)
+        {
+            if (this.adocn.State == ConnectionState.Closed)
+                this.adocn.Open();
+            MySqlCommand mySqlCommand = new MySqlCommand("select count(*) from " + pTableName, this.adocn);
+            long num = Conversions.ToLong((object)mySqlCommand.ExecuteScalar());
+            mySqlCommand.Dispose();
+            return num;
+        }
+
+        public long GetTableRecordCountByQuery(string pQuery)
+        {
+            ProjectData.ClearProjectError();
+            long num = 0;
+            try
+            {
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+
+                MySqlCommand mySqlCommand = new MySqlCommand(pQuery, this.adocn);
+                num = Conversions.ToLong((object)mySqlCommand.ExecuteScalar());
+                mySqlCommand.Dispose();
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                int num2 = (int)Interaction.MsgBox((object)Information.Err().Description, MsgBoxStyle.OkOnly, (object)null);
+                ProjectData.ClearProjectError();
+            }
+            return num;
+        }
+
+        public string FindField(
+          string pTableName,
+          string pRetrieveName,
+          string pWhereField,
+          string pWhereValue)
+        {
+            ProjectData.ClearProjectError();
+            string Sstr = (string)null;
+            try
+            {
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+
+                string StrSql = " Select " + pRetrieveName + " as Fname From " + pTableName + "  Where " + pWhereField + "=" + pWhereValue + "";
+                DataTable dataTable = this.GetDataTable(StrSql);
+                if (dataTable.Rows.Count > 0)
+                {
+                    Sstr = Conversions.ToString(this.CheckNullSetValue(dataTable.Rows[0][0], "S"));
+                }
+                else
+                {
+                    Sstr = "";
+                }
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                ProjectData.ClearProjectError();
+            }
+            return Sstr;
+        }
+
+        public object ControlNextValue(string pFieldName)
+        {
+            checked
+            {
+                ProjectData.ClearProjectError();
+                object Sstr = (object)null;
+                try
+                {
+                    if (this.adocn.State == ConnectionState.Closed)
+                        this.adocn.Open();
+                    string StrSql = "Update Control Set " + pFieldName + "=IFNULL(" + pFieldName + ",0)+1";
+                    this.SaveStrSqlFun(StrSql);
+                    if (this.adocn.State == ConnectionState.Closed)
+                        this.adocn.Open();
+                    string str = " Select " + pFieldName + " From Control";
+                    DataTable dataTable = this.GetDataTable(str);
+                    if (dataTable.Rows.Count > 0)
+                        Sstr = RuntimeHelpers.GetObjectValue(this.CheckNullSetValue(RuntimeHelpers.GetObjectValue(dataTable.Rows[0][0]), "S"));
+                    else
+                        Sstr = (object)1;
+                }
+                catch (Exception ProjectError)
+                {
+                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.ClearProjectError();
+                }
+                return Sstr;
+            }
+        }
+
+        public long GetNextId(string pFieldName)
+        {
+            if (this.adocn.State == ConnectionState.Closed)
+            {
+                this.adocn.Open();
+            }
+
+            string StrSql = "Update IdControl Set " + pFieldName + "=ifnull(" + pFieldName + ", 0)+1";
+            this.SaveSqlWithoutCommit(StrSql);
+            if (this.adocn.State == ConnectionState.Closed)
+            {
+                this.adocn.Open();
+            }
+
+            StrSql = " Select " + pFieldName + " From IdControl";
+            MySqlCommand mySqlCommand = new MySqlCommand(StrSql, this.adocn);
+            MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
+            long num;
+            if (mySqlDataReader.HasRows)
+            {
+                mySqlDataReader.Read();
+                num = Conversions.ToLong(mySqlDataReader[0]);
+            }
+            else
+            {
+                num = 1L;
+            }
+            this.adocn.Close();
+            mySqlDataReader.Close();
+            mySqlCommand.Dispose();
+            return num;
+        }
+
+        public string GetDateNumbesOnly(DateTime pDate) =>
+            Strings.Format((object)pDate, "dd") + Strings.Format((object)pDate, "MM") + Strings.Format((object)pDate, "yy");
+
+        public long GetNextIdbyTable(string pFieldName, string pTableName, string pWhereStr = "")
+        {
+            ProjectData.ClearProjectError();
+            long num = 0;
+            try
+            {
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+
+                string str = " Select max(" + pFieldName + ")+1 From " + pTableName + "";
+                if (Strings.Len(Strings.Trim(pWhereStr)) > 2)
+                    str += pWhereStr;
+                MySqlCommand mySqlCommand = new MySqlCommand(str, this.adocn);
+                MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
+                if (mySqlDataReader.HasRows)
+                {
+                    mySqlDataReader.Read();
+                    num = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0]))), (object)1, RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0])));
+                }
+                else
+                    num = 0L;
+                mySqlDataReader.Close();
+                mySqlCommand.Dispose();
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                ProjectData.ClearProjectError();
+            }
+            return num;
+        }
+
+        public string FindFieldbyQuery(string pQuerystr)
+        {
+            if (this.adocn.State == ConnectionState.Closed)
+                this.adocn.Open();
+
+            string pQuerystr1 = pQuerystr;
+            MySqlCommand mySqlCommand = new MySqlCommand(pQuerystr1, this.adocn);
+            MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
+            string fieldValue;
+            if (mySqlDataReader.HasRows)
+            {
+                mySqlDataReader.Read();
+                fieldValue = Strings.Trim(Conversions.ToString(mySqlDataReader[0]));
+            }
+            else
+                fieldValue = "";
+            mySqlDataReader.Close();
+            mySqlCommand.Dispose();
+            return fieldValue;
+        }
+
+        public int GetRandomNumber()
+        {
+            using (RNGCryptoServiceProvider rng = new RNGCryptoServiceProvider())
+            {
+                byte[] buffer = new byte[4];
+                rng.GetBytes(buffer);
+                uint value = BitConverter.ToUInt32(buffer, 0);
+                int num = (int)(value % 999999u) + 1;
+                return num;
+            }
+        }
+
+        public long GetLastNo(string pTableName, string pFieldName, string pWhereString)
+        {
+            checked
+            {
+                ProjectData.ClearProjectError();
+                long num = 0;
+                try
+                {
+                    if (this.adocn.State == ConnectionState.Closed)
+                        this.adocn.Open();
+                    if (this.adocn.State == ConnectionState.Closed)
+                        this.adocn.Open();
+                    string str = " Select max(" + pFieldName + ")  From " + pTableName + "";
+                    if (Strings.Len(Strings.Trim(pWhereString)) > 2)
+                        str += pWhereString;
+                    MySqlCommand mySqlCommand = new MySqlCommand(str, this.adocn);
+                    MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
+                    if (mySqlDataReader.HasRows)
+                    {
+                        mySqlDataReader.Read();
+                        num = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0]))), (object)1, RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0])));
+                    }
+                    else
+                        num = 0L;
+                    mySqlDataReader.Close();
+                    this.adocn.Close();
+                }
+                catch (Exception ProjectError)
+                {
+                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.ClearProjectError();
+                }
+                return num;
+            }
+        }
+
+        public long GetNextNo(string pFieldName)
+        {
+            checked
+            {
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+
+                string StrSql = "Update BankDefaultValues Set  " + pFieldName + " =IFNULL(" + pFieldName + ",0)+1";
+                this.SaveStrSqlFun(StrSql);
+                if (this.adocn.State == ConnectionState.Closed)
+                {
+                    this.adocn.Open();
+                }
+
+                StrSql = " Select " + pFieldName + " From BankDefaultValues";
+                MySqlCommand mySqlCommand = new MySqlCommand(StrSql, this.adocn);
+                MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
+                long num;
+                if (mySqlDataReader.HasRows)
+                {
+                    mySqlDataReader.Read();
+                    num = Conversions.ToLong(this.CheckNullSetValue(RuntimeHelpers.GetObjectValue(mySqlDataReader[0]), "N"));
+                }
+                else
+                {
+                    num = 0L;
+                }
+                this.adocn.Close();
+                mySqlDataReader.Close();
+                return num;
+            }
+        }
+
+        public string FDate(object pDate)
+        {
+            return Strings.Len(RuntimeHelpers.GetObjectValue(pDate)) > 0 ? "'" + Strings.Format(RuntimeHelpers.GetObjectValue(pDate), "yyyy/MM/dd") + "'" : "'Null'";
+        }
+
+        public string KeyPressed(object pActiveControl, int pKeyPressed)
+        {
+            string tmpKey = null;
+            int workType;
+            int workType2;
+            int workType3;
+            int workType4;
+            int workType5;
+            int workType6;
+
+            if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is TextBox && (workType = pKeyPressed) == 13)
+            {
+                if (Operators.ConditionalCompareObjectEqual(RuntimeHelpers.GetObjectValue(NewLateBinding.LateGet(RuntimeHelpers.GetObjectValue(pActiveControl), (System.Type)null, "MultiLine", new object[0], (string[])null, (System.Type[])null, (bool[])null)), (object)false, false))
+                    tmpKey = "{Tab}";
+            }
+            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is DataGridView && (workType2 = pKeyPressed) == 13)
+                tmpKey = "{Tab}";
+            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is Button && (workType3 = pKeyPressed) == 13)
+            {
+                tmpKey = "{Tab}";
+            }
+            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is ComboBox && (workType4 = pKeyPressed) == 13)
+                tmpKey = "{Tab}";
+            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is DateTimePicker && (workType5 = pKeyPressed) == 13)
+                tmpKey = "{Tab}";
+            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is CheckBox && (workType6 = pKeyPressed) == 13)
+            {
+                tmpKey = "{Tab}";
+            }
+            return tmpKey;
+        }
+
+        public string FdateSQLServer(string pDate)
+        {
+            string str = "";
+            if (Operators.CompareString(Strings.Trim(pDate), "", false) != 0)
+                str = DateTime.ParseExact(pDate, "dd-mm-yyyy", (IFormatProvider)null).ToString("yyyy/mm/dd");
+            return str;
+        }
+
+        public string FdateMySQL(string pDate)
+        {
+            string str = "";
+            if (Operators.CompareString(Strings.Trim(pDate), "", false) != 0)
+                str = DateTime.ParseExact(pDate, "dd-mm-yyyy", (IFormatProvider)null).ToString("yyyy/mm/dd");
+            return str;
+        }
+
+        public void AutoCompleteCombo_KeyUp(ComboBox cbo, KeyEventArgs e)
+        {
+            checked
+            {
+                if (e.KeyCode == Keys.Back || e.KeyCode == Keys.Left || (e.KeyCode == Keys.Right || e.KeyCode == Keys.Up || (e.KeyCode == Keys.Delete || e.KeyCode == Keys.Down)))
+                    return;
+                string Strings1 = cbo.Text;
+                int num = cbo.FindString(Strings1);
+                if (num < 0)
+                    return;
+                object obj = RuntimeHelpers.GetObjectValue(cbo.Items[num]);
+                string Strings2 = cbo.GetItemText(RuntimeHelpers.GetObjectValue(obj));
+                string str = Strings2.Substring(Strings1.Length);
+                cbo.Text = Strings1 + str;
+                cbo.SelectionStart = Strings1.Length;
+                cbo.SelectionLength = str.Length;
+            }
+        }
+
+        public void AutoCompleteCombo_Leave(ComboBox cbo)
+        {
+            checked
+            {
+                int index = cbo.FindStringExact(cbo.Text);
+                cbo.SelectedIndex = index;
+            }
+        }
+
+        public string AmtInWord(decimal Num)
+        {
+            checked
+            {
+                string str1;
+                string str2 = Conversions.ToString(Num);
+                if (Strings.InStr(1, str2, ".", CompareMethod.Binary) != 0)
+                {
+                    string paise = Strings.Mid(str2, Strings.InStr(1, str2, ".", CompareMethod.Binary) + 1);
+                    if (Strings.Len(paise) == 1)
+                        paise += "0";
+                    if (Strings.Len(paise) > 2)
+                        paise = Strings.Mid(paise, 1, 2);
+                    str2 = Strings.Mid(str2, 1, Strings.InStr(1, str2, ".", CompareMethod.Binary) - 1);
+                    str1 = Conversions.ToString(Interaction.IIf(Conversions.ToDouble(str2) == 1.0, (object)" Rupee ", (object)" Rupees ")) + NumToWord(new decimal(Conversions.ToDouble(str2))) + Conversions.ToString(Interaction.IIf(Conversions.ToDouble(paise) > 0.0, (object)(" and Paise" + this.cWord3(new decimal(Conversions.ToDouble(paise)))), (object)""));
+                }
+                else
+                    str1 = Conversions.ToString(Interaction.IIf(Conversions.ToDouble(str2) == 1.0, (object)" Rupee ", (object)" Rupees ")) + NumToWord(new decimal(Conversions.ToDouble(str2)));
+                string str3 = str1 + " Only";
+                return str3;
+            }
+        }
+
+        public string NumToWord(decimal Num)
+        {
+            string str1 = Conversions.ToString(Num);
+            checked
+            {
+                string str2;
+                if (Strings.Len(str1) > 3)
+                {
+                    str2 = this.cWordG3(new decimal(Conversions.ToDouble(Strings.Mid(str1, 1, Strings.Len(str1) - 3)))) + " " + this.cWord3(new decimal(Conversions.ToDouble(Strings.Mid(str1, Strings.Len(str1) - 2))));
+                }
+                else
+                    str2 = this.cWord3(new decimal(Conversions.ToDouble(str1)));
+                return str2;
+            }
+        }
+
+        public string cWordG3(decimal Num)
+        {
+            string str = "";
+            string Strings1 = "";
+            string Strings2 = "";
+            checked
+            {
+                string Strings3 = Conversions.ToString(Num);
+                if (Strings.Len(Strings3) % 2 != 0)
+                {
+                    Strings2 = Conversions.ToString(Conversions.ToDouble(Strings.Mid(Strings3, 1, 1)));
+                    if (Operators.CompareString(Strings2, "0", false) != 0)
+                    {
+                        Strings1 = this.retWord(Conversions.ToDecimal(Strings2));
+                        Strings2 = Conversions.ToString(Conversions.ToDouble("1" + this.strReplicate("0", Strings.Len(Strings3) - 1) + "000"));
+                        Strings1 = Strings1 + " " + this.retWord(Conversions.ToDecimal(Strings2));
+                    }
+                    Strings3 = Strings.Mid(Strings3, 2);
+                }
+                while (Strings.Len(Strings3) != 0)
+                {
+                    Strings2 = Conversions.ToString(Conversions.ToDouble(Strings.Mid(Strings3, 1, 2)));
+                    if (Operators.CompareString(Strings2, "0", false) != 0)
+                    {
+                        Strings1 = Strings1 + " " + this.cWord3(Conversions.ToDecimal(Strings2));
+                        Strings2 = Conversions.ToString(Conversions.ToDouble("1" + this.strReplicate("0", Strings.Len(Strings3) - 2) + "000"));
+                        Strings1 = Strings1 + " " + this.retWord(Conversions.ToDecimal(Strings2));
+                    }
+                    Strings3 = Strings.Mid(Strings3, 3);
+                }
+                str = Strings1;
+                return str;
+            }
+        }
+
+        public string strReplicate(string str, int intD)
+        {
+            string str1 = "";
+            checked
+            {
+                int num = intD;
+                int index = 1;
+                while (index <= num)
+                {
+                    str1 += str;
+                    ++index;
+                }
+                return str1;
+            }
+        }
+
+        public string cWord3(decimal Num)
+        {
+            string str1 = "";
+            string str2 = "";
+            string str3 = "";
+            if (Num < 0M)
+                Num = decimal.Multiply(Num, Decimal.MinusOne);
+            string str4 = Conversions.ToString(Num);
+            checked
+            {
+                if (Strings.Len(str4) == 3)
+                {
+                    str3 = Conversions.ToString(Conversions.ToDouble(Strings.Mid(str4, 1, 1)));
+                    str2 = this.retWord(Conversions.ToDecimal(str3)) + " Hundred";
+                    str4 = Strings.Mid(str4, 2, Strings.Len(str4));
+                }
+
+                if (Strings.Len(str4) <= 2)
+                {
+                    if (Conversions.ToDouble(str4) >= 0.0 & Conversions.ToDouble(str4) <= 20.0)
+                        str2 = str2 + " " + this.retWord(new decimal(Conversions.ToDouble(str4)));
+                    else
+                        str2 = str2 + " " + this.retWord(new decimal(Conversions.ToDouble(Strings.Mid(str4, 1, 1) + "0"))) + " " + this.retWord(new decimal(Conversions.ToDouble(Strings.Mid(str4, 2, 1))));
+                }
+                str1 = str2;
+                return str1;
+            }
+        }
+
+
+        public string retWord(decimal Num)
+        {
+            object[,] objArray = new object[32, 2]
+            {
+        {
+          (object) 0,
+          (object) ""
+        },
+        {
+          (object) 1,
+          (object) "One"
+        },
+        {
+          (object) 2,
+          (object) "Two"
+        },
+        {
+          (object) 3,
+          (object) "Three"
+        },
+        {
+          (object) 4,
+          (object) "Four"
+        },
+        {
+          (object) 5,
+          (object) "Five"
+        },
+        {
+          (object) 6,
+          (object) "Six"
+        },
+        {
+          (object) 7,
+          (object) "Seven"
+        },
+        {
+          (object) 8,
+          (object) "Eight"
+        },
+        {
+          (object) 9,
+          (object) "Nine"
+        },
+        {
+          (object) 10,
+          (object) "Ten"
+        },
+        {
+          (object) 11,
+          (object) "Eleven"
+        },
+        {
+          (object) 12,
+          (object) "Twelve"
+        },
+        {
+          (object) 13,
+          (object) "Thirteen"
+        },
+        {
+          (object) 14,
+          (object) "Fourteen"
+        },
+        {
+          (object) 15,
+          (object) "Fifteen"
+        },
+        {
+          (object) 16,
+          (object) "Sixteen"
+        },
+        {
+          (object) 17,
+          (object) "Seventeen"
+        },
+        {
+          (object) 18,
+          (object) "Eighteen"
+        },
+        {
+          (object) 19,
+          (object) "Nineteen"
+        },
+        {
+          (object) 20,
+          (object) "Twenty"
+        },
+        {
+          (object) 30,
+          (object) "Thirty"
+        },
+        {
+          (object) 40,
+          (object) "Forty"
+        },
+        {
+          (object) 50,
+          (object) "Fifty"
+        },
+        {
+          (object) 60,
+          (object) "Sixty"
+        },
+        {
+          (object) 70,
+          (object) "Seventy"
+        },
+        {
+          (object) 80,
+          (object) "Eighty"
+        },
+        {
+          (object) 90,
+          (object) "Ninety"
+        },
+        {
+          (object) 100,
+          (object) "Hundred"
+        },
+        {
+          (object) 1000,
+          (object) "Thousand"
+        },
+        {
+          (object) 100000,
+          (object) "Lakh"
+        },
+        {
+          (object) 10000000,
+          (object) "Crore"
+        }
+            };
+            string Sstr = "";
+            int upper = Information.UBound((Array)objArray, 1);
+            checked
+            {
+                for (int i = 0; i <= upper; ++i)
+                {
+                    if (Operators.ConditionalCompareObjectEqual((object)Num, RuntimeHelpers.GetObjectValue(objArray[i, 0]), false))
+                    {
+                        Sstr = Conversions.ToString(RuntimeHelpers.GetObjectValue(objArray[i, 1]));
+                        break;
+                    }
+                }
+                return Sstr;
+            }
+        }
+
+
+
+        public int FindVoucherTypeID(string pVoucherType, string pVoucherCategory, bool pVCategoryRequired)
+        {
+            if (this.adocn.State == ConnectionState.Closed)
+                this.adocn.Open();
+
+            string cmdText = "Select VtypeID from VoucherTypeMaster Where  VtypeChar=@VtypeChar ";
+            if (pVCategoryRequired)
+                cmdText = cmdText + " And VCategory=@VCategory";
+            MySqlCommand mySqlCommand = new MySqlCommand(cmdText, this.adocn);
+            mySqlCommand.Parameters.AddWithValue("@VtypeChar", Strings.Trim(pVoucherType));
+            if (pVCategoryRequired)
+                mySqlCommand.Parameters.AddWithValue("@VCategory", Strings.Trim(pVoucherCategory));
+            MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
+            int num;
+            if (mySqlDataReader.HasRows)
+            {
+                mySqlDataReader.Read();
+                num = Conversions.ToInteger(Strings.Trim(Conversions.ToString(mySqlDataReader[0])));
+            }
+            else
+                num = 0;
+            mySqlDataReader.Close();
+            mySqlCommand.Dispose();
+            return num;
+        }
+
+        public void SendSMS(string pMobileNo, string pStrMsg) =>
+            this.makehttpurl(pMobileNo, pStrMsg, "smsuser", "SMS_API_KEY_PLACEHOLDER", "");
+
+        public void makehttpurl(
+          string mobile,
+          string msg,
+          string user,
+          string key,
+          string URL)
+        {
+            URL = "http://textart.in/api/";
+            try
+            {
+                string[] strArray = new string[6]
+                {
+          URL,
+          "sendhttp.php?authkey=AUTH_KEY_PLACEHOLDER&mobiles=",
+          mobile,
+          " &message='",
+          msg,
+          "' &sender=TXTSND&route=4&country=0"
+                };
+                URL = string.Concat(strArray);
+                if (Operators.CompareString(mobile, "", false) == 0 & Operators.CompareString(msg, "", false) == 0)
+                    return;
+                this.MakeRequest(URL);
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                Console.WriteLine("StartSending0", (object)ex.Message);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        public void MakeRequest(string url)
+        {
+            HttpWebRequest httpWebRequest = (HttpWebRequest)WebRequest.Create(url);
+            try
+            {
+                if (httpWebRequest.GetResponse().ContentLength <= 0L)
+                    return;
+                StreamReader streamReader = new StreamReader(httpWebRequest.GetResponse().GetResponseStream());
+                string str = "";
+                while (!streamReader.EndOfStream)
+                    str += streamReader.ReadLine();
+                streamReader.Close();
+            }
+            catch (Exception ProjectError)
+            {
+                ProjectData.SetProjectError(ProjectError);
+                Exception ex = ProjectError;
+                Console.WriteLine(ex.Message);
+                ProjectData.ClearProjectError();
+            }
+        }
+    }
+}
