@@ -23,7 +23,7 @@ Module FAModule
         On Error GoTo L0
         Dim SqlStr As String
 
-        Dim pVoucherQuery As String = " Insert into " & CurrentCompanyDb & ".Voucher(Accountid,VoucherNO,VoucherDate,"
+        Dim pVoucherQuery As String = " Insert into " & lDbName & ".Voucher(Accountid,VoucherNO,VoucherDate,"
         pVoucherQuery = pVoucherQuery & " VoucherType,VoucherCategory,DrCr,  "
         pVoucherQuery = pVoucherQuery & " description,Checkedby,Passedby,eDate,"
         pVoucherQuery = pVoucherQuery & " UserId,Branchid,CompanyId,CCId,"

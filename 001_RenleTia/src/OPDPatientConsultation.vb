@@ -23,12 +23,12 @@ Public Class OPDPatientConsultation
     End Sub
 
     Private Sub OPDPatientConsultation_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
-        ' Fits the form into the MDIHMIS client area: right of TreeView1, below Panel1 and Panel4,
-        ' above Panel6. It depends on MDIHMIS and those panels existing.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        ' Fits the form into frmMain's client area: right of its menu Panel1, below PanelHeader,
+        ' above Panel9.
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         Panel1.Width = Me.Width
         TabControl1.Width = Panel1.Width - 20
         ' The 30 pixels leave a margin between the tabs and the bottom button panel.

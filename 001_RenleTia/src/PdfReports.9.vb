@@ -360,7 +360,7 @@ Err_:
         info.WindowStyle = ProcessWindowStyle.Hidden
 
 
-        info.Arguments = MDIHMIS.PrintDialog1.PrinterSettings.PrinterName.ToString()
+        info.Arguments = frmMain.PrintDialog1.PrinterSettings.PrinterName.ToString()
         info.FileName = pFileName
 
         System.Diagnostics.Process.Start(info)

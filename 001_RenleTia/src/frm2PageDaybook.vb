@@ -715,16 +715,16 @@ PostDrEntriesCashBookErr:
     End Sub
 
     ''' <summary>
-    ''' Fits the form to MDIHMIS's area beside TreeView1 and between its top and bottom panels, then
+    ''' Fits the form to frmMain's area beside Panel1 and between its top and bottom panels, then
     ''' splits it into two halves. Setting Height and Width here raises Resize again, but the second
     ''' pass assigns the same values, so it settles. A 1263-wide form gives each group box 616
     ''' (616.5 rounded to even), Panel3 starting at 626, and each grid 586 wide.
     ''' </summary>
     Private Sub frmACLedger_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         Panel1.Width = (Me.Width / 2) - 15
         ' Leaves room for the bottom bar Panel2 plus 55 for the header and margins; each grid is
         ' 35 shorter than its box.

@@ -564,12 +564,12 @@ L0:
     End Sub
 
     Private Sub frmBOM_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        ' The form fills the MDIHMIS area below Panel1 and Panel4, above Panel6 and right of
-        ' TreeView1.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        ' The form fills the frmMain area below PanelHeader, above Panel9 and right of
+        ' Panel1.
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
 
         Me.Panel1.Width = Me.Width - 20
         Me.Panel1.Height = Me.Height - Me.lblHdr.Height - Me.Panel4.Height - 30

@@ -138,10 +138,10 @@ Public Class frmCollectionSummary
     Private Sub setcontrol()
         ' A failing step is skipped and the later sizing steps still run.
         On Error Resume Next
-        Me.Height = MDIHMIS.Height - (MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height + MDIHMIS.Panel6.Height)
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - (frmMain.PanelHeader.Height + frmMain.Panel9.Height)
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         DataGridView1.Height = Me.Height - lblHdr.Height - pnlBtmBtn.Height - 90
         ' Each grid takes half the form, less 20 for spacing.
         DataGridView1.Width = Me.Width / 2 - 20

@@ -322,14 +322,13 @@ Public Class frmDashBoardBilling
 
     End Sub
     Private Sub setcontrol()
-        ' If any MDIHMIS lookup fails, the remaining lines still run.
+        ' If any frmMain lookup fails, the remaining lines still run.
         On Error Resume Next
 
-        ' Fits the form into the MDIHMIS area to the right of TreeView1 and below its Panel1 and
-        ' Panel4.
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        ' Fits the form into the frmMain area to the right of Panel1 and below its PanelHeader.
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         ' Panel3 docks left and Panel4 docks right, so each chart gets half of Panel2. For
         ' example, a width of 1137 gives 568 px each.
         Panel3.Width = Panel2.Width / 2

@@ -437,10 +437,10 @@ Public Class frmDayBooks
 
     End Sub
     Private Sub frmACLedger_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         Panel1.Width = Me.Width - 15
         Panel1.Height = Me.Height - Panel2.Height - 55
         DataGridView1.Width = Me.Width - 50

@@ -11,10 +11,10 @@ Public Class frmDrNotes
 
     Private Sub frmDrNotes_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Fits the form between the MDI parent's top and bottom panels, right of its tree view.
-        Me.Height = MDIHMIS.Height - (MDIHMIS.Panel1.Height) - (MDIHMIS.Panel4.Height) - (MDIHMIS.Panel6.Height)
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = (MDIHMIS.Panel1.Height) + (MDIHMIS.Panel4.Height)
+        Me.Height = frmMain.Height - (frmMain.PanelHeader.Height) - (frmMain.Panel9.Height)
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = (frmMain.PanelHeader.Height)
         Panel1.Width = Me.Width
     End Sub
 

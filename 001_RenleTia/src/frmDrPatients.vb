@@ -170,7 +170,7 @@ Public Class frmDrPatients
     Private Sub Button1_Click(sender As Object, e As EventArgs)
         Dim frm As New frmRegistration
         frm.REGTag = "N"
-        frm.frmMode = EntryMode.EntryAdd
+        frm.frmMode = frmMode.AddRecord
         frm.ShowDialog()
     End Sub
 
@@ -182,7 +182,7 @@ Public Class frmDrPatients
         Dim frm As New frmRegistration
         frm.REGTag = "O"
         frm.lblHdr.Text = "Patient Re-Visit Entry"
-        frm.frmMode = EntryMode.EntryAdd
+        frm.frmMode = frmMode.AddRecord
         frm.ShowDialog()
     End Sub
 End Class

@@ -28,12 +28,12 @@ Public Class frmDrPrescription
 
 
     Private Sub frmJournalVoucher_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        ' The form fills the area right of the tree view and between the top and bottom panels of
-        ' MDIHMIS.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        ' The form fills the area right of the menu panel and between the top and bottom panels of
+        ' frmMain.
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         Panel1.Width = Me.Width
         Panel1.Width = Me.Width
         Panel2.Width = Panel1.Width - 20

@@ -184,7 +184,7 @@ Public Class frmIPDAdvRegList
         Dim iFrm As New frmIPDAdvanceReg
         ' Opens modally in add mode. The list is not reloaded afterwards until Show Data is
         ' pressed.
-        iFrm.frmMode = enumFormMode.ADDREC
+        iFrm.frmMode = frmMode.AddRecord
         iFrm.ShowDialog()
     End Sub
 

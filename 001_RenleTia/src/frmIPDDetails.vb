@@ -455,7 +455,7 @@ L0:
 
     Private Sub cmdPrescription_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrescription.Click
         Dim lfrm As New frmDrPrescription
-        lfrm.MODE = enumObjectMode.AddMode
+        lfrm.MODE = frmMode.AddRecord
         lfrm.lPatientID = lPatientId
         lfrm.lTrnID = lIPDID
         lfrm.lOPDIPDTag = 1
@@ -623,7 +623,7 @@ L0:
         If e.ColumnIndex = 7 Then
             If Val(grdPayments.Rows(e.RowIndex).Cells(1).Value) > 0 Then
                 lfrm = New frmIPDBilling
-                lfrm.Mode = enumObjectMode.EditMode
+                lfrm.Mode = frmMode.ShowRecord
                 lfrm.lPaymentID = Val(grdPayments.Rows(e.RowIndex).Cells(1).Value)
                 lfrm.lIPDID = lIPDID
                 lfrm.ShowDialog()

@@ -80,10 +80,10 @@ Public Class frmItemGroupList
     Private Sub setcontrol()
         ' Any failing line below is skipped, leaving that size unchanged.
         On Error Resume Next
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         DataGridView1.Height = Me.Height - lblHdr.Height - pnlBtmBtn.Height - 90
         DataGridView1.Width = Me.Width - 20
     End Sub

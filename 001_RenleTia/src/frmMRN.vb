@@ -569,10 +569,10 @@ ErrPart:
     Private Sub setcontrol()
         On Error Resume Next
         ' The form fills the area of the MDI window left between its top and bottom panels.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width
-        Me.Left = MDIHMIS.TreeView1.Left
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width
+        Me.Left = frmMain.Panel1.Left
+        Me.Top = frmMain.PanelHeader.Height
         Panel6.Width = Me.Width
         Panel6.Height = Me.Height - PanelBottom.Height - lblHdr.Height
         PanelAddToGrid.Width = Panel6.Width

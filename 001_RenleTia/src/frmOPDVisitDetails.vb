@@ -37,9 +37,9 @@ L0:
     End Sub
 
     Private Sub frmOPDVisitDetails_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        Me.Height = MDIHMIS.Height
-        Me.Left = MDIHMIS.Width - Me.Width
-        Me.Top = MDIHMIS.Top
+        Me.Height = frmMain.Height
+        Me.Left = frmMain.Width - Me.Width
+        Me.Top = frmMain.Top
         ' With a host 800 high and Panel1 at 55, Panel2 becomes 725 and the grid 705.
         Panel2.Height = Me.Height - Panel1.Height - 20
         grdRegVisit.Height = Panel2.Height - 20

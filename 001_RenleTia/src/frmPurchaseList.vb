@@ -138,10 +138,10 @@ Public Class frmPurchaseList
 
         ' The form fills the main window's area below Panel1 and Panel4 and right of TreeView1,
         ' and stays clear of Panel6.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         DataGridView1.Height = Me.Height - lblHdr.Height - pnlBtmBtn.Height - 90
         DataGridView1.Width = Me.Width - 20
 

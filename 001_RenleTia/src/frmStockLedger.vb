@@ -237,10 +237,10 @@ Public Class frmStockLedger
         ' Sizes the form to fill the MDI area beside the tree view and between the top and bottom
         ' panels. Setting its own size raises Resize again, but the second pass assigns the same
         ' values.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
 
         Panel1.Width = Me.Width
         Panel2.Width = Me.Width - 20

@@ -99,12 +99,12 @@ L0:
 
     Private Sub setcontrol()
         On Error Resume Next
-        ' Fits the form into the MDIHMIS area right of TreeView1 and below its top panels. Failing
+        ' Fits the form into the frmMain area right of Panel1 and below its top panels. Failing
         ' lines are skipped.
-        Me.Height = MDIHMIS.Height - MDIHMIS.Panel1.Height - MDIHMIS.Panel4.Height - MDIHMIS.Panel6.Height
-        Me.Width = MDIHMIS.Width - MDIHMIS.TreeView1.Width
-        Me.Left = MDIHMIS.TreeView1.Width
-        Me.Top = MDIHMIS.Panel1.Height + MDIHMIS.Panel4.Height
+        Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
+        Me.Width = frmMain.Width - frmMain.Panel1.Width
+        Me.Left = frmMain.Panel1.Width
+        Me.Top = frmMain.PanelHeader.Height
         Panel1.Width = lblHdr.Width
         Panel2.Height = Me.Height - lblHdr.Height - Panel1.Height - Panel3.Height - 30
         Panel2.Width = Me.Width - 20

@@ -486,6 +486,44 @@ namespace ZenleRio
             return RuntimeHelpers.GetObjectValue(pExpressin1);
         }
 
+        // An amount as display text with two decimals and thousands separators, e.g. 1,234.50.
+        public string FCurrency(object pAmount) =>
+            this.CurConv(pAmount).ToString("#,##0.00", System.Globalization.CultureInfo.InvariantCulture);
+
+        // The number that an amount's text stands for: separators and any words such as "Total Dr"
+        // are dropped; blank counts as 0.
+        public double CurConv(object pAmount)
+        {
+            string digits = new string(Conversions.ToString(pAmount is DBNull ? null : pAmount)
+                .Where(c => char.IsDigit(c) || c == '.' || c == '-').ToArray());
+            double value;
+            return double.TryParse(digits, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, out value) ? value : 0;
+        }
+
+        // The text fitted to pWidth characters, padded with spaces on the right (or, with pRightAlign,
+        // on the left as RightJustify does). Longer text is cut to the width when pCut is set, keeping
+        // its start (or, right-aligned, its end).
+        public string MAKELONG(string pText, int pWidth, bool pCut = true, bool pRightAlign = false)
+        {
+            string text = pText ?? "";
+            if (pCut && text.Length > pWidth)
+                text = pRightAlign ? Strings.Right(text, pWidth) : Strings.Left(text, pWidth);
+            return this.Pad(text, pWidth, pRightAlign ? "L" : "R", " ");
+        }
+
+        // An error message for an invalid mobile number (10 digits), or "" when it is valid.
+        public string CheckValidMobile(string pMobileNo)
+        {
+            string mobile = Strings.Trim(pMobileNo);
+            if (mobile.Length == 0)
+                return "Mobile No. Not Specified.";
+            if (!mobile.All(char.IsDigit))
+                return "Mobile No. must contain digits only.";
+            if (mobile.Length != 10)
+                return "Mobile No. must be 10 digits.";
+            return "";
+        }
+
         public void FillCombo(string StrSql, ComboBox obj, string pTextField, string pValueField)
         {
             checked
