@@ -91,6 +91,8 @@ Module Module1
     Public lMultiUserStr() As String
     Public lOPDPrintHalfPage As Integer
     Public lIPDPrintHalfPage As Integer
+    Public lPrintOPDLabelAuto As Integer
+    Public lPrintOPDReceiptAuto As Integer
     '---MySql Parameter
     Dim cmd As MySqlCommand
     Public lBranchAcId As Long
@@ -408,7 +410,8 @@ ErrHndl:
         mstrsql = mstrsql & "  LABDEPTID,  DISCHARGESTATUSID,  REVISITID,"
         mstrsql = mstrsql & "  RegLablePrint,ImgFolderPath,IPDNoManual,logopath,logopath1,"
         mstrsql = mstrsql & "  WaterMarkPath,NoOfLinesForHdr,NoOfLinesForFooter,dbBackUpPath,"
-        mstrsql = mstrsql & "  PrintonLetterHead,ReportHeaderBlack,ipdRctHalfPage,opdRctHalfPage   "
+        mstrsql = mstrsql & "  PrintonLetterHead,ReportHeaderBlack,ipdRctHalfPage,opdRctHalfPage,"
+        mstrsql = mstrsql & "  PrintOPDLabelAuto,PrintOPDReceiptAuto   "
         mstrsql = mstrsql & "  FROM ipddefaultvalues "
         mstrsql = mstrsql & "  Where Branchid=" & Boid
         adotemp = New DataTable
@@ -417,6 +420,8 @@ ErrHndl:
             If .Rows.Count > 0 Then
                 lOPDPrintHalfPage = objFun.CheckNullSetValue(.Rows(0)("opdRctHalfPage").ToString, "N")
                 lIPDPrintHalfPage = objFun.CheckNullSetValue(.Rows(0)("ipdRctHalfPage").ToString, "N")
+                lPrintOPDLabelAuto = objFun.CheckNullSetValue(.Rows(0)("PrintOPDLabelAuto").ToString, "N")
+                lPrintOPDReceiptAuto = objFun.CheckNullSetValue(.Rows(0)("PrintOPDReceiptAuto").ToString, "N")
                 ' This affects report colours only once SetCssColor runs.
                 lReportDarkBlackHdr = objFun.CheckNullSetValue(.Rows(0)("ReportHeaderBlack").ToString, "N")
 

@@ -7,7 +7,7 @@ Partial Public Class frmRegistration
     ''' Saves the visit. Every statement runs on the shared command inside one transaction, so the
     ''' registration row and its payment rows are written together or not at all.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If validdata() = False Then Exit Sub
 
         If adocn.State = ConnectionState.Closed Then adocn.Open()
@@ -22,7 +22,7 @@ Partial Public Class frmRegistration
 
         Dim strsql As String
         Dim i As Integer
-        If Me.frmMode = ClientEntryModes.AddModeOn Then
+        If Me.frmMode = RenleTia.frmMode.AddRecord Then
             lRegID = objFun.GetNextId("KeyIdValue")
             ' RegNo and ReceiptNo are scoped by branch and financial year, while PaymentID is
             ' taken across the whole table.
@@ -151,7 +151,7 @@ Partial Public Class frmRegistration
         MsgBox("Transaction Saved  Succesfully with Number " & lRegSrNo & "", MsgBoxStyle.Information)
         Transaction.Commit()
         singleTrans = False
-        If Me.frmMode = ClientEntryModes.AddModeOn Then
+        If Me.frmMode = RenleTia.frmMode.AddRecord Then
             ' Add mode sends a registration text, and edit mode sends a re-visit text. Both quote
             ' lPatientId as the UHID.
             strsql = "Welcome to " & lCompShortName & ", Your have been registered with our Hospital for OPD Consultation with Dr." & tcDr.Text & ". Your UHID is : " & lPatientId
@@ -198,7 +198,7 @@ ErrHandller:
     Private Sub AddMode()
         Call ClearTextBoxes()
 
-        Me.frmMode = ClientEntryModes.AddModeOn
+        Me.frmMode = RenleTia.frmMode.AddRecord
         lSearch = True
         lPatientId = 0
         lPatientId = 0

@@ -20,6 +20,19 @@ Partial Public Class frmRegistration
 #Region " FORM EVENTS "
 #Region " load form "
 
+    ''' <summary>
+    ''' The combos are filled first, so that the ids set by ShowRegistration and AddMode find
+    ''' their items. frmMode 2 opens the registration in lRegID; any other mode starts a new one.
+    ''' </summary>
+    Private Sub frmRegistration_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        populatecombo()
+        lNewERAFormat = Val(IPDDEFAULTValue("NewERAOPDLabel"))
+        If frmMode = 2 Then
+            ShowRegistration(lRegID, 0)
+        Else
+            AddMode()
+        End If
+    End Sub
 
 #End Region
 #End Region
@@ -74,30 +87,79 @@ err_Handler:
 
 #Region " FUNCTIONS "
 
+    Private Sub populatecombo()
+        Dim StrSql As String
 
+        cmbSex.Items.Add("Male")
+        cmbSex.Items.Add("FeMale")
+        cmbSex.Items.Add("MCh")
+        cmbSex.Items.Add("FCh")
+        cmbSex.Items.Add("Other")
+
+        cmbGradian.Items.Add("S/o")
+        cmbGradian.Items.Add("D/o")
+        cmbGradian.Items.Add("W/o")
+        cmbGradian.Items.Add("C/o")
+        cmbGradian.Items.Add("B/o")
+
+        StrSql = " Select PrefixId,PrefixName From OPDPrefixmaster Where Branchid=" & Boid & " Order by PrefixName"
+        objFun.FillCombo(StrSql, tcPreFix, "PrefixName", "PrefixId")
+
+        StrSql = " Select ReligionID,ReligionName From ReligionMaster Where Branchid=" & Boid & " Order by ReligionName"
+        objFun.FillCombo(StrSql, tcReligion, "ReligionName", "ReligionID")
+
+        StrSql = " Select PanelID,PanelName From PanelMaster Where Branchid=" & Boid & " And (NotInuse=0 or NotInuse is null) Order by PanelName"
+        objFun.FillCombo(StrSql, tcPanel, "PanelName", "PanelID")
+
+        StrSql = " Select DEPTID,DEPTNAME From DEPARTMENTMASTER Where Branchid=" & Boid & " Order by DEPTNAME"
+        objFun.FillCombo(StrSql, tcDept, "DEPTNAME", "DEPTID")
+
+        ' All consultants of the branch, so that a loaded registration finds its doctor before
+        ' the department box refills the list through PopulateDr.
+        StrSql = " Select ConsultantId,ConsultantName From ConsultantMaster Where Branchid=" & Boid & " And (notinuse=0 OR notinuse IS NULL) Order by ConsultantName"
+        objFun.FillCombo(StrSql, tcDr, "ConsultantName", "ConsultantId")
+        objFun.FillCombo(StrSql, tcReferedBy, "ConsultantName", "ConsultantId")
+
+        StrSql = " Select OPDTYPEID,OPDTYPE From OPDTYPE Where Branchid=" & Boid & " Order by OPDTYPE"
+        objFun.FillCombo(StrSql, tcOpdType, "OPDTYPE", "OPDTYPEID")
+
+        StrSql = " Select PYTMODEID,PYTTYPE From PAYMENTMODE Where Branchid=" & Boid & " Order by PYTTYPE"
+        objFun.FillCombo(StrSql, ComboBox1, "PYTTYPE", "PYTMODEID")
+    End Sub
+
+    ''' <summary>
+    ''' A new registration starts on the branch's default department, doctor (also as the
+    ''' referrer, as ShowPatientInfoOnly does) and panel, which SetDefValues loads.
+    ''' </summary>
+    Private Sub SetDefaultValues()
+        tcDept.SelectedValue = lDefaultDeptId
+        tcDr.SelectedValue = lDefaultDrId
+        tcReferedBy.SelectedValue = lDefaultDrId
+        tcPanel.SelectedValue = lDefaultPanelId
+    End Sub
 
 #End Region
 
 
 #Region " CONTROL EVENTS "
 
-    Private Sub btnMaximize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMaximize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMaximize.Click
 
     End Sub
 
-    Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
 
     End Sub
 
-    Private Sub btnMinimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMinimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMinimize.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
 
     End Sub
-    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
     End Sub
     Private Sub txtConsultationFee_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtConsultationFee.LostFocus
@@ -109,7 +171,7 @@ err_Handler:
     Private Sub dtpkRegTime_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpkRegTime.LostFocus
         tcPreFix.Focus()
     End Sub
-    Private Sub cmdPaid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPaid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPaid.Click
         PanelPyt.Hide()
     End Sub
 
@@ -190,7 +252,7 @@ err_Handler:
         ' so 150.
         txtBal.Text = Format(Val(txtBillAmt.Text) - Val(lTotalAmt), "0.00") - Val(txtDiscount.Text)
     End Sub
-    Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
         ' Only a click in the image column deletes. With full-row selection, clicking that cell
         ' selects its row, which is the one removed.
         If e.ColumnIndex = 4 Then
@@ -211,15 +273,15 @@ err_Handler:
     End Sub
     Private Sub dtpkDob_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpkDob.ValueChanged
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         PanelPyt.Hide()
     End Sub
 
-    Private Sub cmdPaid_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPaid_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPaid.Click
         PanelPyt.Hide()
     End Sub
 
-    Private Sub cmdAddtoGrid_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddtoGrid_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddtoGrid.Click
         ' Zero or non-numeric amounts are ignored. The entry box is cleared only after the total
         ' is refreshed.
         If Val(txtPytPaidAmt.Text) > 0 Then
@@ -229,11 +291,11 @@ err_Handler:
         End If
     End Sub
 
-    Private Sub txtFirstName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtFirstName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFirstName.LostFocus
         objFun.SetCase(txtFirstName)
     End Sub
 
-    Private Sub tcPreFix_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcPreFix_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcPreFix.GotFocus
         ' F4 opens the title list as soon as it gets focus.
         SendKeys.Send("{F4}")
     End Sub
@@ -248,7 +310,7 @@ err_Handler:
         End If
     End Sub
 
-    Private Sub tcPreFix_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcPreFix_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcPreFix.LostFocus
 
         ' Order matters: "Miss" is tested before the married titles, so it gets D/o, not W/o. A
         ' title not listed leaves sex and relation as they were.
@@ -277,13 +339,13 @@ err_Handler:
 
     End Sub
 
-    Private Sub tcPreFix_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcPreFix_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcPreFix.SelectedIndexChanged
     End Sub
 
-    Private Sub txtSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
     End Sub
 
-    Private Sub txtSearch_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSearch_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyUp
         ' Every key release opens the picker. Under Resume Next a failing step is skipped and the
         ' following lines still run.
         On Error Resume Next
@@ -303,11 +365,11 @@ err_Handler:
         txtPaid.Focus()
     End Sub
 
-    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
 
     End Sub
 
-    Private Sub txtState_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtState_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtState.KeyUp
         On Error Resume Next
 
         ' The picker opens only while the box is empty, so keys typed after a state is chosen do
@@ -329,7 +391,7 @@ err_Handler:
 
     End Sub
 
-    Private Sub txtDiscrict_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtDiscrict_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDiscrict.KeyUp
         On Error Resume Next
 
         If Len(txtDiscrict.Text) > 0 Then
@@ -351,7 +413,7 @@ err_Handler:
         txtCity.Focus()
     End Sub
 
-    Private Sub txtDiscrict_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscrict_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiscrict.TextChanged
 
     End Sub
 #End Region

@@ -16,6 +16,11 @@ Partial Public Class frmRegistration
     Dim lRevisitId As Integer
     Dim lStateId As Long
     Dim lDistrictID As Long
+    Dim Transaction As MySqlTransaction
+    Dim cmd As MySqlCommand
+    Public frmMode As Integer
+    Private lPaymentSrNo As String
+    Dim lNewERAFormat As Integer
 
     Friend WithEvents txtMobile As System.Windows.Forms.TextBox
     Friend WithEvents txtAgeY As System.Windows.Forms.TextBox
@@ -59,7 +64,7 @@ Partial Public Class frmRegistration
         System.Windows.Forms.SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub frmRegistration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmRegistration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F7 Then
             PanelPyt.Visible = True
             ' F7 opens the payment panel with the bill prefilled from the consultation fee.
