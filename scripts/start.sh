@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Starts the program: installs and starts MariaDB where needed, loads the schema into the database
+# `renletia` when it is empty, builds, then runs RenleTia.exe under Mono from 001_RenleTia (which
+# holds the Imgs folder the settings name), on the current display or under xvfb-run without one.
+set -e
+here=$(cd "$(dirname "$0")/.." && pwd)
+command -v mono >/dev/null || (apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel xvfb)
+bash "$here/scripts/db.sh"
+if [ -z "$(mysql -uroot -N -e "select 1 from information_schema.tables where table_schema='renletia' limit 1")" ]; then
+  bash "$here/scripts/db.sh" renletia
+fi
+dotnet build "$here/001_RenleTia/src/RenleTia.vbproj" -v q -nologo
+cd "$here/001_RenleTia"
+run=""; [ -z "$DISPLAY" ] && run="xvfb-run -a"
+MONO_IOMAP=all $run mono src/bin/Debug/net48/RenleTia.exe

@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Builds both parts and runs all the tests under Mono (under xvfb-run without a display), on a
+# fresh MariaDB database named after this checkout's folder.
+set -e
+here=$(cd "$(dirname "$0")/.." && pwd)
+bash "$here/scripts/db.sh"
+export RENLETIA_TEST_DB=${RENLETIA_TEST_DB:-renletia_test_$(basename "$here" | tr -c 'a-zA-Z0-9\n' _)}
+export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages} DOTNET_CLI_HOME=${DOTNET_CLI_HOME:-$HOME}
+# Mono keeps GetSetting/SaveSetting under $HOME/.mono: the tests' settings stay their own.
+export HOME=$(mktemp -d) MONO_IOMAP=all
+run=""; [ -z "$DISPLAY" ] && run="xvfb-run -a"
+$run dotnet test "$here/RenleTia.slnx" "$@"
