@@ -1,0 +1,28 @@
+// Stand-in for iTextSharp 5's XMLWorker (package itextsharp.xmlworker), which is not served here.
+// It offers only what PdfReports calls - XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, reader) -
+// and hands the HTML to iTextSharp.LGPLv2.Core's HtmlWorker (iTextSharp 4.1.6's simple HTML parser).
+using System;
+using System.IO;
+using System.util;
+using iTextSharp.text;
+using iTextSharp.text.html.simpleparser;
+using iTextSharp.text.pdf;
+
+namespace iTextSharp.tool.xml
+{
+    public class XMLWorkerHelper
+    {
+        private static readonly XMLWorkerHelper instance = new XMLWorkerHelper();
+
+        public static XMLWorkerHelper GetInstance() => instance;
+
+        public void ParseXHtml(PdfWriter writer, Document doc, TextReader reader)
+        {
+            // Relative <img src> (e.g. 'Imgs/x.png') is read from the working directory, as XMLWorker does.
+            var props = new NullValueDictionary<string, object>();
+            props["img_baseurl"] = Environment.CurrentDirectory + Path.DirectorySeparatorChar;
+            foreach (IElement element in HtmlWorker.ParseToList(reader, new StyleSheet(), props))
+                doc.Add(element);
+        }
+    }
+}
