@@ -3,6 +3,7 @@
 // and hands the HTML to iTextSharp.LGPLv2.Core's HtmlWorker (iTextSharp 4.1.6's simple HTML parser).
 using System;
 using System.IO;
+using System.Text.RegularExpressions;
 using System.util;
 using iTextSharp.text;
 using iTextSharp.text.html.simpleparser;
@@ -21,7 +22,10 @@ namespace iTextSharp.tool.xml
             // Relative <img src> (e.g. 'Imgs/x.png') is read from the working directory, as XMLWorker does.
             var props = new NullValueDictionary<string, object>();
             props["img_baseurl"] = Environment.CurrentDirectory + Path.DirectorySeparatorChar;
-            foreach (IElement element in HtmlWorker.ParseToList(reader, new StyleSheet(), props))
+            // HtmlWorker looks a cell's colspan up the chain of open tags, so a cell without one in a table
+            // nested in a spanning cell takes that cell's colspan and the rows come apart: give each its own.
+            var html = Regex.Replace(reader.ReadToEnd(), @"<(td|th)\b(?![^>]*colspan)", "<$1 colspan='1'", RegexOptions.IgnoreCase);
+            foreach (IElement element in HtmlWorker.ParseToList(new StringReader(html), new StyleSheet(), props))
                 doc.Add(element);
         }
     }
