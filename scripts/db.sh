@@ -1,7 +1,9 @@
 #!/usr/bin/env bash
 # Installs and starts MariaDB on 127.0.0.1:3306, with table names case-insensitive (the code
 # writes PatientMaster and patientmaster alike), and creates the program's database user.
-# Usage: scripts/db.sh [DBNAME]  - with DBNAME, (re)creates that database from db/schema.sql.
+# Usage: scripts/db.sh [DBNAME]  - with DBNAME, (re)creates that database from db/schema.sql and
+# points its image and report folder settings at this checkout's 001_RenleTia/Imgs (iTextSharp
+# loads images from absolute paths only).
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
 if ! command -v mysqld >/dev/null; then
@@ -19,4 +21,7 @@ done
 if [ -n "$1" ]; then
   mysql -uroot -e "DROP DATABASE IF EXISTS \`$1\`; CREATE DATABASE \`$1\`;"
   mysql -uroot "$1" < "$here/001_RenleTia/db/schema.sql"
+  imgs="$here/001_RenleTia/Imgs/"
+  mysql -uroot "$1" -e "UPDATE ipddefaultvalues SET ImgFolderPath=REPLACE(ImgFolderPath,'Imgs/','$imgs'),
+    logopath=REPLACE(logopath,'Imgs/','$imgs'), logopath1=REPLACE(logopath1,'Imgs/','$imgs'), WaterMarkPath=REPLACE(WaterMarkPath,'Imgs/','$imgs')"
 fi

@@ -8,5 +8,12 @@ export RENLETIA_TEST_DB=${RENLETIA_TEST_DB:-renletia_test_$(basename "$here" | t
 export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages} DOTNET_CLI_HOME=${DOTNET_CLI_HOME:-$HOME}
 # Mono keeps GetSetting/SaveSetting under $HOME/.mono: the tests' settings stay their own.
 export HOME=$(mktemp -d) MONO_IOMAP=all
+# The SMS gateway's stand-in answers for the gateway's host name on this machine.
+grep -q " textart.in" /etc/hosts || echo "127.0.0.1 textart.in" >> /etc/hosts
+export SMS_LOG=/tmp/renletia_sms.log
+if ! (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null; then
+  python3 "$here/stubs/SmsGateway/sms_gateway.py" --port 80 --log "$SMS_LOG" & sms=$!
+  trap 'kill $sms' EXIT
+fi
 run=""; [ -z "$DISPLAY" ] && run="xvfb-run -a"
 $run dotnet test "$here/RenleTia.slnx" "$@"

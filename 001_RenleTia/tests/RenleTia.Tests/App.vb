@@ -1,11 +1,10 @@
-Imports MySql.Data.MySqlClient
 Imports RenleTia.My
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' Starts the program once per test run as StartUp.Main does, on a database made fresh from
-''' db/schema.sql: the connection settings, StartSession with the first user, the default menu and
+''' db/schema.sql by scripts/db.sh: the connection settings, StartSession with the first user, the default menu and
 ''' report rows, and frmMain's default instance on screen. The working folder is 001_RenleTia, which
 ''' holds the Imgs folder the seeded settings name.
 ''' </summary>
@@ -20,11 +19,7 @@ Public Module App
             root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
         Loop
         IO.Directory.SetCurrentDirectory(root)
-        Using cn As New MySqlConnection("server=127.0.0.1;port=3306;user id=hmis;password=hmis")
-            cn.Open()
-            Call New MySqlCommand("DROP DATABASE IF EXISTS `" & DbName & "`; CREATE DATABASE `" & DbName & "`; USE `" & DbName & "`;", cn).ExecuteNonQuery()
-            Call New MySqlScript(cn, IO.File.ReadAllText(IO.Path.Combine(root, "db", "schema.sql"))).Execute()
-        End Using
+        Process.Start("bash", "../scripts/db.sh " & DbName).WaitForExit()
         SaveSettings("hmis")
         Ui.OnDialog(Of frmLogin)(Sub(f)
                                      f.cmbUser.Text = "admin"
