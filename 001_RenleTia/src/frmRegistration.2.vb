@@ -10,6 +10,8 @@ Partial Public Class frmRegistration
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If validdata() = False Then Exit Sub
 
+        ' GetNextId closes objFun's connection, which would end a transaction begun on it.
+        If adocn Is objFun.adocn Then adocn = New MySqlConnection(objFun.conString)
         If adocn.State = ConnectionState.Closed Then adocn.Open()
         Transaction = adocn.BeginTransaction
         ' Stays True until the commit. The handler rolls back only while it is True, so an error
@@ -29,8 +31,6 @@ Partial Public Class frmRegistration
             lRegNo = objFun.GetNextIdbyTable("RegNo", "Registration", " Where Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
             lPaymentID = objFun.GetNextIdbyTable("PaymentID", "PAYMENTDETAIL", "")
             lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PaymentDetail", " Where Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
-            ' With Pad filling to 6 places on the left with "0", receipt 42 becomes R000042.
-            lPaymentSrNo = "R" & objFun.Pad(lPaymentNo, "6", "L", "0")
 
 
             ' A patient row is created only when no patient is loaded. ShowPatientInfoOnly sets
@@ -69,6 +69,9 @@ Partial Public Class frmRegistration
             cmd.CommandText = strsql
             cmd.ExecuteNonQuery()
         End If
+        ' With Pad filling to 6 places on the left with "0", receipt 42 becomes R000042. An edit
+        ' re-inserts its payment row under the same receipt number.
+        lPaymentSrNo = "R" & objFun.Pad(lPaymentNo, "6", "L", "0")
 
 
         strsql = " Insert into Registration ( REGID,RegDate,REGTIME,  REGNO,RegSrNo, PATIENTID, AGEYRS,"

@@ -104,6 +104,8 @@ err_Handler:
 
         StrSql = " Select PrefixId,PrefixName From OPDPrefixmaster Where Branchid=" & Boid & " Order by PrefixName"
         objFun.FillCombo(StrSql, tcPreFix, "PrefixName", "PrefixId")
+        ' Blank, so that the title is chosen (its LostFocus sets gender and guardian prefix).
+        tcPreFix.Text = ""
 
         StrSql = " Select ReligionID,ReligionName From ReligionMaster Where Branchid=" & Boid & " Order by ReligionName"
         objFun.FillCombo(StrSql, tcReligion, "ReligionName", "ReligionID")
