@@ -126,7 +126,10 @@ Module Module1
         End If
 
         objFun.openCon()
-        adocn = objFun.adocn
+        ' objFun's routines close its own connection (GetNextId, SaveSqlWithoutCommit), which would
+        ' end the forms' transactions on it, so the forms get a connection of their own.
+        adocn = New MySqlConnection(objFun.conString)
+        adocn.Open()
         ' Now includes the time of day, not just the date.
         lWorkingDate = Now
         ' CompanyID is fixed at 1 whatever branch is loaded later.

@@ -10,8 +10,6 @@ Partial Public Class frmRegistration
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If validdata() = False Then Exit Sub
 
-        ' GetNextId closes objFun's connection, which would end a transaction begun on it.
-        If adocn Is objFun.adocn Then adocn = New MySqlConnection(objFun.conString)
         If adocn.State = ConnectionState.Closed Then adocn.Open()
         Transaction = adocn.BeginTransaction
         ' Stays True until the commit. The handler rolls back only while it is True, so an error
@@ -305,10 +303,10 @@ ERRHANDLER:
 
             ' Department, doctor and referrer reset to defaults on every load. The referrer also
             ' uses the default doctor ID.
-            tcDept.SelectedValue = lDefaultDeptId
-            tcDr.SelectedValue = lDefaultDrId
-            tcReferedBy.SelectedValue = lDefaultDrId
-            tcReligion.SelectedValue = 1
+            tcDept.SelectedValue = CStr(lDefaultDeptId)
+            tcDr.SelectedValue = CStr(lDefaultDrId)
+            tcReferedBy.SelectedValue = CStr(lDefaultDrId)
+            tcReligion.SelectedValue = "1"
         End If
 
 

@@ -134,10 +134,10 @@ err_Handler:
     ''' referrer, as ShowPatientInfoOnly does) and panel, which SetDefValues loads.
     ''' </summary>
     Private Sub SetDefaultValues()
-        tcDept.SelectedValue = lDefaultDeptId
-        tcDr.SelectedValue = lDefaultDrId
-        tcReferedBy.SelectedValue = lDefaultDrId
-        tcPanel.SelectedValue = lDefaultPanelId
+        tcDept.SelectedValue = CStr(lDefaultDeptId)
+        tcDr.SelectedValue = CStr(lDefaultDrId)
+        tcReferedBy.SelectedValue = CStr(lDefaultDrId)
+        tcPanel.SelectedValue = CStr(lDefaultPanelId)
     End Sub
 
 #End Region

@@ -331,7 +331,7 @@ Partial Public Class frmRegistration
                 tcDr.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("drInchargeID"), "N")
                 tcReferedBy.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("RefDrID"), "N")
                 ' The visit type comes from lRevisitId, not from the row's VISITTYPEID.
-                tcVisitType.SelectedValue = lRevisitId
+                tcVisitType.SelectedValue = CStr(lRevisitId)
                 tcOpdType.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("OPDTypeID"), "N")
                 tcPanel.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("PanelID"), "N")
                 txtConsultationFee.Text = objFun.CheckNullSetValue(.Rows(0)("RegAmount"), "S")

@@ -533,6 +533,9 @@ namespace ZenleRio
                 {
                     MySqlDataAdapter mySqlDataAdapter = new MySqlDataAdapter(StrSql, this.adocn);
                     DataTable dataTable = new DataTable();
+                    // Under Mono a ComboBox selects by SelectedValue only an exactly equal value, and
+                    // the forms set it as text (CheckNullSetValue), so the values are kept as text.
+                    dataTable.Columns.Add(pValueField, typeof(string));
                     mySqlDataAdapter.Fill(dataTable);
                     obj.DataSource = (object)dataTable;
                     DataRow row = dataTable.NewRow();
