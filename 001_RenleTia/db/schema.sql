@@ -428,7 +428,9 @@ CREATE TABLE consultantmaster (
   CONSULTANTVISITTYPE varchar(20),
   CONSULTANTDOB date,
   CONSULTANTDOJ date,
-  BRANCHID decimal(18,0)
+  BRANCHID decimal(18,0),
+  UserID decimal(18,0),
+  EDATE datetime
 );
 CREATE TABLE specialitymaster (
   SPLID decimal(18,0),
@@ -587,7 +589,7 @@ CREATE TABLE ipdheader (
   billdate date,
   billtime varchar(10),
   DISCHARGETIME varchar(10),
-  dischargeNote varchar(250),
+  dischargeNote varchar(500),
   IPDAmt decimal(18,2) DEFAULT 0,
   PAIDAMT decimal(18,2) DEFAULT 0,
   IPDBALAMT decimal(18,2) DEFAULT 0,
@@ -696,7 +698,7 @@ CREATE TABLE roommaster (
   roomrate decimal(18,2) DEFAULT 0,
   ROOMCODE varchar(20)
 );
--- As PosReports.CreateTableStatement creates it.
+-- As PosReports.CreateTableStatement creates it, with the LABID that AlterStatement adds.
 CREATE TABLE opdlabheader (
   LABOPID decimal(18,0),
   LABNO decimal(18,0),
