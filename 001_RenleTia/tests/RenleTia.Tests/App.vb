@@ -13,7 +13,13 @@ Public Module App
     ''' <summary>What the message boxes said while the program started.</summary>
     Public StartMessages As List(Of String)
 
-    Sub New()
+    ''' <summary>Starts the program on the first call; each test class calls it first.</summary>
+    Public Sub Start()
+        If StartMessages Is Nothing Then StartProgram()
+        Ui.Reset()
+    End Sub
+
+    Private Sub StartProgram()
         Dim root = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.File.Exists(IO.Path.Combine(root, "db", "schema.sql"))
             root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
@@ -32,12 +38,6 @@ Public Module App
                    MainForm.Show()
                End Sub)
         StartMessages = New List(Of String)(Ui.Messages)
-        Ui.Reset()
-    End Sub
-
-    ''' <summary>Makes sure the program has started; each test class calls it first.</summary>
-    Public Sub Start()
-        Ui.Reset()
     End Sub
 
     ''' <summary>The four settings OpenConn reads, for the test database.</summary>

@@ -14,10 +14,12 @@ Public Module Ui
     Private handlerFailure As Exception
 
     Sub New()
+        ' The thread touches no field of this module until its initialisation has ended.
         Dim ready As New ManualResetEvent(False)
+        Dim made As Form = Nothing
         Dim t As New Thread(Sub()
-                                host = New Form
-                                Dim h = host.Handle
+                                made = New Form
+                                Dim h = made.Handle
                                 Dim watch As New System.Windows.Forms.Timer With {.Interval = 100}
                                 AddHandler watch.Tick, AddressOf Watch_Tick
                                 watch.Start()
@@ -28,6 +30,7 @@ Public Module Ui
         t.IsBackground = True
         t.Start()
         ready.WaitOne()
+        host = made
     End Sub
 
     ''' <summary>Runs the action on the UI thread and passes its exception on.</summary>
