@@ -31,13 +31,13 @@ Public Module App
                                      f.cmbUser.Text = "admin"
                                      f.cmdSave.PerformClick()
                                  End Sub)
+        Assert.True(Ui.Run(Function() StartSession()))
+        StartMessages = New List(Of String)(Ui.Messages)
         Ui.Run(Sub()
-                   Assert.True(StartSession())
                    PosReports.DefaultUserMenu()
                    PosReports.DefaultReportMaster()
                    MainForm.Show()
                End Sub)
-        StartMessages = New List(Of String)(Ui.Messages)
     End Sub
 
     ''' <summary>The four settings OpenConn reads, for the test database.</summary>
