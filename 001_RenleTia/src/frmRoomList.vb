@@ -103,7 +103,8 @@ L0:
 
  
     Private Sub cmdUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUser.Click
-        Dim f As New frmDrAdd
+        Dim f As New frmRoomMasterAd
+        f.frmId = 1
         f.ShowDialog()
     End Sub
 

@@ -188,7 +188,7 @@ L0:
 
             ElseIf Val(CmbAcCat.SelectedValue) = 4 Or Val(CmbAcCat.SelectedValue) = 5 Then 'BANK RECEIPT/PAYMENT
 
-                Dim CV As New frmCashVoucher
+                Dim CV As New frmBankVoucher
                 CV.Mode = 2
                 CV.lVoucherNo = Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
                 CV.ShowDialog()
