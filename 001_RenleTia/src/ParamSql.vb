@@ -26,6 +26,17 @@ Module ParamSql
         End Try
     End Function
 
+    ''' <summary>
+    ''' Selects the item of a DataTable-bound combo whose value is pValue, or none for a null. The
+    ''' value is first converted to the type of the combo's value column: Mono's ComboBox matches
+    ''' SelectedValue by Equals, so a Decimal 5 read from one table misses an Int32 5 from another.
+    ''' </summary>
+    Sub SelectComboValue(ByVal pCombo As ComboBox, ByVal pValue As Object)
+        Dim dt As DataTable = pCombo.DataSource
+        pCombo.SelectedIndex = -1
+        If Not IsDBNull(pValue) Then pCombo.SelectedValue = Convert.ChangeType(pValue, dt.Columns(pCombo.ValueMember).DataType)
+    End Sub
+
     Private Function NewCommandP(ByVal pSql As String, ByVal pValues() As Object) As MySqlCommand
         If adocn.State = ConnectionState.Closed Then adocn.Open()
         Dim cmd As New MySqlCommand(pSql, adocn)

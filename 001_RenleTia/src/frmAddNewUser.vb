@@ -15,6 +15,8 @@ Public Class frmAddNewUser
     Private Sub frmAddNewUser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The role list is filled before ShowRecord, so the stored role finds its item.
         objFun.FillCombo("Select Id,Description From UserRole Order by Description", cmbUserRole, "Description", "Id")
+        ' Under Mono FillCombo leaves the first role selected, not its blank first row.
+        cmbUserRole.SelectedIndex = 0
         ' frmId 2 means edit the user held in ID; any other value is forced to 1, meaning add.
         If frmId = 2 Then
             ShowRecord()
@@ -33,7 +35,7 @@ Public Class frmAddNewUser
                 txtEmpName.Text = .Item("EmpName").ToString
                 txtMobile.Text = .Item("UserMobile").ToString
                 txtEmail.Text = .Item("UserEmail").ToString
-                cmbUserRole.SelectedValue = objFun.CheckNullSetValue(.Item("UserRoleID"), "N")
+                SelectComboValue(cmbUserRole, .Item("UserRoleID"))
                 ' frmUserList shows Suspended only for 1.
                 chkSuspended.Checked = Val(.Item("Suspended").ToString) = 1
             End With

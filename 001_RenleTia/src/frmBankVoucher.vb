@@ -83,7 +83,9 @@ Public Class frmBankVoucher
         lTable = objFun.GetDataTable(lStr)
         If lTable.Rows.Count > 0 Then
 
-            dtpkStartDate.Value = lTable.Rows(0).Item("Date")
+            ' The query gives the date as dd-mm-yyyy text, which is read by that pattern rather than
+            ' by the machine's date format.
+            dtpkStartDate.Value = Date.ParseExact(lTable.Rows(0).Item("Date"), "dd-MM-yyyy", Nothing)
 
             For iCtr = 0 To lTable.Rows.Count - 1
                 ' Stored rows hold a single amount. The DRCR flag decides whether it goes into the

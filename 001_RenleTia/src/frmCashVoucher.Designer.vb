@@ -305,18 +305,18 @@ Partial Class frmCashVoucher
         '
         'frmCashVoucher
         '
-        Me.frmCashVoucher.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.frmCashVoucher.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.frmCashVoucher.ClientSize = New System.Drawing.Size(960, 500)
-        Me.frmCashVoucher.Controls.Add(Me.Panel2)
-        Me.frmCashVoucher.Controls.Add(Me.Panel1)
-        Me.frmCashVoucher.Controls.Add(Me.Panel3)
-        Me.frmCashVoucher.Controls.Add(Me.lblHdr)
-        Me.frmCashVoucher.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.frmCashVoucher.KeyPreview = True
-        Me.frmCashVoucher.Name = "frmCashVoucher"
-        Me.frmCashVoucher.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.frmCashVoucher.Text = "Cash Voucher"
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(960, 500)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.lblHdr)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
+        Me.Name = "frmCashVoucher"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Cash Voucher"
         Me.Panel1.ResumeLayout(False)
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()

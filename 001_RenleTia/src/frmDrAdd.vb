@@ -21,6 +21,8 @@ Public Class frmDrAdd
         ' The login is stored in EmpUserId; frmAddNewUser keeps EmpID equal to UserId, so the
         ' joins on U.UserID (frmDrList) and on U.EmpID (consultation lists) find the same user.
         objFun.FillCombo("Select UserId,UserName From UserMaster Order by UserName", cmbLogin, "UserName", "UserId")
+        ' Under Mono FillCombo leaves the first name selected, not its blank first row.
+        cmbLogin.SelectedIndex = 0
         ' frmId 2 means edit the consultant held in ID; any other value is forced to 1, meaning add.
         If frmId = 2 Then
             ShowRecord()
@@ -49,14 +51,14 @@ L0:
             With dt.Rows(0)
                 txtPrefix.Text = .Item("Prefix").ToString
                 txtName.Text = .Item("ConsultantName").ToString
-                cmbDept.SelectedValue = .Item("DeptID")
-                cmbSpeciality.SelectedValue = .Item("ConsultantSpeciality")
+                SelectComboValue(cmbDept, .Item("DeptID"))
+                SelectComboValue(cmbSpeciality, .Item("ConsultantSpeciality"))
                 txtOPRate.Text = objFun.CheckNullSetValue(.Item("ConsultantOPDRate"), "N")
                 txtIPDRate.Text = objFun.CheckNullSetValue(.Item("ConsultantIPDRate"), "N")
                 txtDrSpl1.Text = .Item("DrSpl1").ToString
                 txtDrSpl2.Text = .Item("DrSpl2").ToString
                 txtDisporder.Text = objFun.CheckNullSetValue(.Item("DispOrder"), "N")
-                cmbLogin.SelectedValue = objFun.CheckNullSetValue(.Item("EmpUserId"), "N")
+                SelectComboValue(cmbLogin, .Item("EmpUserId"))
                 chkNotInUse.Checked = Val(.Item("NotInUse").ToString) > 0
             End With
         End If
