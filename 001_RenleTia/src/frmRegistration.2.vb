@@ -7,7 +7,7 @@ Partial Public Class frmRegistration
     ''' Saves the visit. Every statement runs on the shared command inside one transaction, so the
     ''' registration row and its payment rows are written together or not at all.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If validdata() = False Then Exit Sub
 
         If adocn.State = ConnectionState.Closed Then adocn.Open()
@@ -22,15 +22,13 @@ Partial Public Class frmRegistration
 
         Dim strsql As String
         Dim i As Integer
-        If Me.frmMode = ClientEntryModes.AddModeOn Then
+        If Me.frmMode = RenleTia.frmMode.AddRecord Then
             lRegID = objFun.GetNextId("KeyIdValue")
             ' RegNo and ReceiptNo are scoped by branch and financial year, while PaymentID is
             ' taken across the whole table.
             lRegNo = objFun.GetNextIdbyTable("RegNo", "Registration", " Where Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
             lPaymentID = objFun.GetNextIdbyTable("PaymentID", "PAYMENTDETAIL", "")
             lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PaymentDetail", " Where Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
-            ' With Pad filling to 6 places on the left with "0", receipt 42 becomes R000042.
-            lPaymentSrNo = "R" & objFun.Pad(lPaymentNo, "6", "L", "0")
 
 
             ' A patient row is created only when no patient is loaded. ShowPatientInfoOnly sets
@@ -69,6 +67,9 @@ Partial Public Class frmRegistration
             cmd.CommandText = strsql
             cmd.ExecuteNonQuery()
         End If
+        ' With Pad filling to 6 places on the left with "0", receipt 42 becomes R000042. An edit
+        ' re-inserts its payment row under the same receipt number.
+        lPaymentSrNo = "R" & objFun.Pad(lPaymentNo, "6", "L", "0")
 
 
         strsql = " Insert into Registration ( REGID,RegDate,REGTIME,  REGNO,RegSrNo, PATIENTID, AGEYRS,"
@@ -151,7 +152,7 @@ Partial Public Class frmRegistration
         MsgBox("Transaction Saved  Succesfully with Number " & lRegSrNo & "", MsgBoxStyle.Information)
         Transaction.Commit()
         singleTrans = False
-        If Me.frmMode = ClientEntryModes.AddModeOn Then
+        If Me.frmMode = RenleTia.frmMode.AddRecord Then
             ' Add mode sends a registration text, and edit mode sends a re-visit text. Both quote
             ' lPatientId as the UHID.
             strsql = "Welcome to " & lCompShortName & ", Your have been registered with our Hospital for OPD Consultation with Dr." & tcDr.Text & ". Your UHID is : " & lPatientId
@@ -198,7 +199,7 @@ ErrHandller:
     Private Sub AddMode()
         Call ClearTextBoxes()
 
-        Me.frmMode = ClientEntryModes.AddModeOn
+        Me.frmMode = RenleTia.frmMode.AddRecord
         lSearch = True
         lPatientId = 0
         lPatientId = 0
@@ -302,10 +303,10 @@ ERRHANDLER:
 
             ' Department, doctor and referrer reset to defaults on every load. The referrer also
             ' uses the default doctor ID.
-            tcDept.SelectedValue = lDefaultDeptId
-            tcDr.SelectedValue = lDefaultDrId
-            tcReferedBy.SelectedValue = lDefaultDrId
-            tcReligion.SelectedValue = 1
+            tcDept.SelectedValue = CStr(lDefaultDeptId)
+            tcDr.SelectedValue = CStr(lDefaultDrId)
+            tcReferedBy.SelectedValue = CStr(lDefaultDrId)
+            tcReligion.SelectedValue = "1"
         End If
 
 
