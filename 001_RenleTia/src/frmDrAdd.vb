@@ -73,18 +73,18 @@ L0:
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("ConsultantID", "ConsultantMaster", "")
             StrSql = "Insert into ConsultantMaster (Prefix,ConsultantName,DeptID,ConsultantSpeciality,ConsultantOPDRate,"
-            StrSql += " ConsultantIPDRate,DrSpl1,DrSpl2,DispOrder,EmpUserId,NotInUse,EDate,UserID,ConsultantID,BranchID)"
-            StrSql += " Values (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14)"
+            StrSql += " ConsultantIPDRate,DrSpl1,DrSpl2,DispOrder,EmpUserId,NotInUse,ConsultantID,BranchID)"
+            StrSql += " Values (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12)"
         Else
             ' An edit updates the row in place, so columns this form does not show keep their values.
             StrSql = "Update ConsultantMaster Set Prefix=@p0,ConsultantName=@p1,DeptID=@p2,ConsultantSpeciality=@p3,"
             StrSql += " ConsultantOPDRate=@p4,ConsultantIPDRate=@p5,DrSpl1=@p6,DrSpl2=@p7,DispOrder=@p8,EmpUserId=@p9,"
-            StrSql += " NotInUse=@p10,EDate=@p11,UserID=@p12 Where ConsultantID=@p13 And BranchID=@p14"
+            StrSql += " NotInUse=@p10 Where ConsultantID=@p11 And BranchID=@p12"
         End If
         ' NotInUse is written as 0 or 1, never null: the admission forms list only NotInUse=0.
         StrSql = SaveSqlP(StrSql, Trim(txtPrefix.Text), Trim(txtName.Text), Val(cmbDept.SelectedValue), Val(cmbSpeciality.SelectedValue), _
                           Val(txtOPRate.Text), Val(txtIPDRate.Text), Trim(txtDrSpl1.Text), Trim(txtDrSpl2.Text), Val(txtDisporder.Text), _
-                          Val(cmbLogin.SelectedValue), IIf(chkNotInUse.Checked, 1, 0), Now, lUserId, ID, Boid)
+                          Val(cmbLogin.SelectedValue), IIf(chkNotInUse.Checked, 1, 0), ID, Boid)
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record" & vbCrLf & StrSql, MsgBoxStyle.Information)
         Else
