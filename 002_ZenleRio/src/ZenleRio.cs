@@ -494,7 +494,7 @@ namespace ZenleRio
         // are dropped; blank counts as 0.
         public double CurConv(object pAmount)
         {
-            string digits = new string(Conversions.ToString(pAmount is DBNull ? null : pAmount)
+            string digits = new string((Conversions.ToString(pAmount is DBNull ? null : pAmount) ?? "")
                 .Where(c => char.IsDigit(c) || c == '.' || c == '-').ToArray());
             double value;
             return double.TryParse(digits, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, out value) ? value : 0;
