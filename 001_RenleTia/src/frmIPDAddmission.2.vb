@@ -262,7 +262,7 @@ L0:
     ''' <summary>
     ''' Keeps focus in the consultant box until a consultant with a non-zero value is selected.
     ''' </summary>
-    Private Sub tcDr_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcDr_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcDr.Leave
         ' Runs before the check so the check reads the selection the auto-complete leaves behind.
         objFun.AutoCompleteCombo_Leave(tcDr)
         ' Val gives 0 when nothing is selected, so cleared or unmatched text fails here.
@@ -275,12 +275,12 @@ L0:
 
     End Sub
 
-    Private Sub cboName_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub cboName_KeyUp(sender As Object, e As KeyEventArgs) Handles tcDr.KeyUp
         ' Always acts on tcDr, whatever control raised the event.
         objFun.AutoCompleteCombo_KeyUp(tcDr, e)
     End Sub
 
-    Private Sub tcReferedBy_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub tcReferedBy_GotFocus(sender As Object, e As System.EventArgs) Handles tcReferedBy.GotFocus
         ' F4 opens the drop-down list of the focused combo box, so the list appears as soon as the
         ' field is entered.
         SendKeys.Send("{F4}")
@@ -292,48 +292,48 @@ L0:
 
     Private Sub tcVisitType_SelectedIndexChanged(sender As Object, e As System.EventArgs)
     End Sub
-    Private Sub txtLastName_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtLastName_LostFocus(sender As Object, e As System.EventArgs) Handles txtLastName.LostFocus
         ' Case is applied when the box loses focus, not on each keystroke, so the caret is not
         ' disturbed while typing.
         objFun.SetCase(txtLastName)
     End Sub
 
-    Private Sub txtLastName_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtLastName_TextChanged(sender As Object, e As System.EventArgs) Handles txtLastName.TextChanged
 
     End Sub
-    Private Sub txtOcuupation_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtOcuupation_LostFocus(sender As Object, e As System.EventArgs) Handles txtOcuupation.LostFocus
         objFun.SetCase(txtOcuupation)
 
     End Sub
 
-    Private Sub txtOcuupation_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtOcuupation_TextChanged(sender As Object, e As System.EventArgs) Handles txtOcuupation.TextChanged
 
     End Sub
-    Private Sub txtCity_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtCity_LostFocus(sender As Object, e As System.EventArgs) Handles txtCity.LostFocus
         objFun.SetCase(txtCity)
 
     End Sub
 
-    Private Sub txtCity_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtCity_TextChanged(sender As Object, e As System.EventArgs) Handles txtCity.TextChanged
 
     End Sub
-    Private Sub txtGName_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtGName_LostFocus(sender As Object, e As System.EventArgs) Handles txtGName.LostFocus
         objFun.SetCase(txtGName)
 
     End Sub
 
-    Private Sub txtGName_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtGName_TextChanged(sender As Object, e As System.EventArgs) Handles txtGName.TextChanged
 
     End Sub
-    Private Sub txtAdd_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtAdd_LostFocus(sender As Object, e As System.EventArgs) Handles txtAdd.LostFocus
         objFun.SetCase(txtAdd)
 
     End Sub
 
-    Private Sub txtAdd_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub txtAdd_TextChanged(sender As Object, e As System.EventArgs) Handles txtAdd.TextChanged
 
     End Sub
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' Nothing is saved unless validation passes.
         If (validdata() = False) Then
             Exit Sub

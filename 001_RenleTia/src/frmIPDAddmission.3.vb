@@ -155,7 +155,7 @@ Partial Public Class frmIPDAddmission
         MsgBox("IPD Number IPD" & Trim(objFun.Pad(lIPDNo, 5, "L", "0")) & "  Generated")
 
     End Sub
-    Private Sub txtMobile_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMobile_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMobile.LostFocus
         Dim StrSql As String
         ' This lookup is skipped when the form was opened for an existing registration. Only
         ' 10-character numbers in new mode are checked.
@@ -200,7 +200,7 @@ Partial Public Class frmIPDAddmission
             End If
         End If
     End Sub
-    Private Sub frmIPDAddmission_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmIPDAddmission_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         populatecombo()
         bDefaultPayMode = True
@@ -214,7 +214,7 @@ Partial Public Class frmIPDAddmission
         End If
 
     End Sub
-    Private Sub frmIPDAddmission_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmIPDAddmission_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If lRegID > 0 Then
             ' When opened from a registration, the form fills the main window below the header and
             ' beside Panel1.
@@ -269,7 +269,7 @@ Partial Public Class frmIPDAddmission
     Private Sub txtRoomType_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRoomType.TextChanged
 
     End Sub
-    Private Sub txtMobile_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMobile_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMobile.TextChanged
 
     End Sub
 

@@ -49,18 +49,18 @@ Partial Public Class frmIPDAddmission
     ''' <summary>
     ''' Enter is replaced by whatever key objFun.KeyPressed returns for the active control.
     ''' </summary>
-    Private Sub frmIPDAddmission_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmIPDAddmission_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then Call SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))
     End Sub
-    Private Sub txtFirstName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtFirstName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFirstName.LostFocus
         Call objFun.SetCase(txtFirstName)
     End Sub
 
-    Private Sub txtCurrentBalance_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtCurrentBalance_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtFirstName.TextChanged
 
     End Sub
 
-    Private Sub tcReligion_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcReligion_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcReligion.GotFocus
         ' F4 opens the drop-down list as soon as the combo gets focus. The other GotFocus handlers
         ' do the same.
         Call SendKeys.Send("{F4}")
@@ -70,16 +70,16 @@ Partial Public Class frmIPDAddmission
 
     End Sub
 
-    Private Sub Label10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label10.Click
 
     End Sub
 
 
-    Private Sub cmbState_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbState_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbState.KeyUp
         objFun.AutoCompleteCombo_KeyUp(cmbState, e)
     End Sub
 
-    Private Sub cmbState_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbState_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbState.Leave
         objFun.AutoCompleteCombo_Leave(cmbState)
     End Sub
 
@@ -88,7 +88,7 @@ Partial Public Class frmIPDAddmission
     ''' Districts are reloaded each time focus leaves the state box, so the district list always
     ''' follows the state now selected.
     ''' </summary>
-    Private Sub cmbState_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbState_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbState.LostFocus
         Call PoplateDistrict(Val(cmbState.SelectedValue))
     End Sub
     Private Sub PoplateDistrict(ByVal pStateID As Long)
@@ -196,19 +196,19 @@ Partial Public Class frmIPDAddmission
 
     End Sub
 
-    Private Sub cmdCancle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancle.Click
         Me.Close()
     End Sub
 
-    Private Sub tcPreFix_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcPreFix_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcPreFix.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub tcPreFix_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcPreFix_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcPreFix.LostFocus
 
     End Sub
 
-    Private Sub tcPreFix_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcPreFix_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcPreFix.SelectedIndexChanged
         On Error Resume Next
         ' Titles are compared as exact text, so a title spelt differently leaves gender and
         ' guardian unchanged. The gender and guardian strings must match the items added in
@@ -226,47 +226,47 @@ Partial Public Class frmIPDAddmission
         End If
     End Sub
 
-    Private Sub cmbSex_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSex_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSex.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub cmbSex_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSex_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSex.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmbGradian_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbGradian_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbGradian.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub cmbGradian_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbGradian_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbGradian.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmbState_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbState_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbState.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub cmbState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbState.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmbDistrict_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbDistrict_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDistrict.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub cmbDistrict_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDistrict_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDistrict.SelectedIndexChanged
 
     End Sub
 
-    Private Sub tcPanel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcPanel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcPanel.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
-    Private Sub tcPanel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tcPanel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcPanel.SelectedIndexChanged
 
     End Sub
 
-    Private Sub tcOpdType_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcOpdType_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcIPDType.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
@@ -286,7 +286,7 @@ Partial Public Class frmIPDAddmission
 
     End Sub
 
-    Private Sub tcDr_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcDr_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcDr.GotFocus
         Call SendKeys.Send("{F4}")
     End Sub
 
