@@ -30,6 +30,13 @@ Partial Public Class frmIPDAddmission
     ''' </summary>
     Private Sub SaveIPD()
         Dim lRate As Double
+        Dim lNewPatientNo As Long
+        ' GetNextId commits its own update and closes the connection, so the ids are drawn
+        ' before the transaction begins.
+        If frmMode = 1 Then
+            lIPDID = objFun.GetNextId("KeyIdValue")
+            If lPatientId = 0 Then lNewPatientNo = objFun.GetNextId("EmpID")
+        End If
         If adocn.State = ConnectionState.Closed Then adocn.Open()
         Transaction = adocn.BeginTransaction
         cmd = New MySqlCommand
@@ -40,8 +47,7 @@ Partial Public Class frmIPDAddmission
             If lPatientId = 0 Then
                 ' The padded id is appended to CompanyCode as text and converted back to Long. A
                 ' code of 12 with a padded value of 0037 gives 120037.
-                lPatientId = objFun.GetNextId("EmpID")
-                lPatientId = CompanyCode & Trim(objFun.Pad(lPatientId, 4, "L", "0"))
+                lPatientId = CompanyCode & Trim(objFun.Pad(lNewPatientNo, 4, "L", "0"))
 
                 ' This runs only when no existing patient was chosen, which leaves lPatientId at
                 ' 0.
@@ -50,8 +56,6 @@ Partial Public Class frmIPDAddmission
                     Trim(txtAdd.Text), "", Trim(txtCity.Text), 0, "", "-", txtMobile.Text, Trim(txtOcuupation.Text), cmbGradian.Text, _
                     Trim(txtGName.Text), "-", "_", "-", dtpkDob.Value, Val(cmbState.SelectedValue), Val(cmbDistrict.SelectedValue), 0)
             End If
-
-            lIPDID = objFun.GetNextId("KeyIdValue")
 
             ' A typed number is used as is. Otherwise numbering runs separately for each branch
             ' and financial year.
@@ -109,7 +113,7 @@ Partial Public Class frmIPDAddmission
         ' EDATE is the entry date (today), while IPDDATE and ADMISSIONDATE come from the date
         ' picker.
         Me.StrSql = StrSql & " '" & Format(Now.Date, DateFormatMySqlSave) & "'," & Val(tcSurgion.SelectedValue) & "," & Val(tcIPDType.SelectedValue) & ", "
-        Me.StrSql = StrSql & " " & Val(tcDept.SelectedValue) & "," & Val(1) & "," & Val(tcInsurance.SelectedValue) & ","
+        Me.StrSql = StrSql & " " & Val(tcDept.SelectedValue) & "," & Val(lRoomId) & "," & Val(tcInsurance.SelectedValue) & ","
         ' OLDIPDNO is "IPD" plus the number padded to 5 characters, for example 42 gives IPD00042.
         ' The closing message shows the same text.
         Me.StrSql = StrSql & " " & Val(tcReferedType.SelectedValue) & ",'IPD" & Trim(objFun.Pad(lIPDNo, 5, "L", "0")) & "'," & (lAdvRegId) & ","
