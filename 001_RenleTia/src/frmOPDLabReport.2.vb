@@ -93,7 +93,7 @@ Partial Public Class frmOPDLabReport
         sSql = sSql & " userId, EDATE, OPDTYPEID, "
         sSql = sSql & " DEPTID,INSURANCEID,  LABSRNO,"
         sSql = sSql & " TOTALSERVICEAMT,LABBALANCE,"
-        sSql = sSql & " PAIDAMT,CARDNO,OPDID,TESTREMARKS  "
+        sSql = sSql & " PAIDAMT,CARDNO,OPDID,TESTREMARKS,CFyID  "
         sSql = sSql & "  ) values "
         sSql = sSql & " (" & "'" & Val(lLABOPDID) & "'," & lLABOPDNO & ", "
         sSql = sSql & objFun.FDate(dtpkOPDate.Value) & ","
@@ -106,9 +106,10 @@ Partial Public Class frmOPDLabReport
         sSql = sSql & "  " & Val(lDeptId) & ", " & Val(lInsuranceID) & ","
         sSql = sSql & " '" & lLABOPDSRNO & "'," & Val(lblNetAmt.Text) & ","
         sSql = sSql & " " & Val(lblBillBalance.Text) & "," & Val(txtPaid.Text) & ","
-        sSql = sSql & "  '" & Trim(lRegId) & "'," & lRegId & ",@TestRemarks)"
+        sSql = sSql & "  '" & Trim(lRegId) & "'," & lRegId & ",@TestRemarks,@CFyID)"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@TestRemarks", Trim(txtRemarks.Text))
+        cmd.Parameters.AddWithValue("@CFyID", lFyId)
         cmd.CommandText = sSql
         cmd.ExecuteNonQuery()
 
