@@ -215,6 +215,23 @@ ErrHnd:
         lUserSelectionID = str
 
     End Function
+    ''' <summary>
+    ''' Dumps the database with mysqldump (ipddefaultvalues.dbBackUpPath, else the mysqldump on
+    ''' the PATH) into lImgFolderPath as autobkp<n>.sql, n being the next idcontrol bkpID, and
+    ''' returns that file once the dump has ended. frmMain's closing and frmTakeBackup call it.
+    ''' </summary>
+    Public Function TakeBackup() As String
+        Dim lmysql As String
+        Dim lBkpFile As String
+        lBkpFile = System.IO.Path.Combine(lImgFolderPath, "autobkp" & objFun.GetNextId("bkpID") & ".sql")
+        If Len(lMySqlDbPath) > 2 Then
+            lmysql = lMySqlDbPath
+        Else
+            lmysql = "mysqldump"
+        End If
+        Process.Start(lmysql, "-u root -p" & ldbPasssword & " " & lDbName & " -r " & lBkpFile & "").WaitForExit()
+        Return lBkpFile
+    End Function
 
     Public Function AddNewPatientID(ByVal pPatientID As Long, ByVal pPreFix As String, ByVal pFirstName As String, ByVal pLastName As String, ByVal pPatientName As String,
                                     ByVal pAgeYr As Long, ByVal pAgeMN As Long, ByVal pAgeDys As Long, ByVal PSex As String, ByVal pAdd1 As String,

@@ -70,7 +70,7 @@ Module PosReports
             tstr = tstr & " ( '21','Ledger Balance','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmLedgersTrial',8,0,'7'),"
             tstr = tstr & " ( '22','Trial Balance','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmAcTrialBalance',9,0,'8'),"
             tstr = tstr & " ( '23','Setup','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'-',10,1,'9'),"
-            tstr = tstr & " ( '24','Account Groups','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmAcGroupsNew',1,2,'1'),"
+            tstr = tstr & " ( '24','Account Groups','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmAcGroups',1,2,'1'),"
             tstr = tstr & " ( '25','Account Ledgers','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmAccountHeadList',2,2,'2'),"
             tstr = tstr & " ( '26','Opening Balance','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'-',3,2,'0'),"
             tstr = tstr & " ( '27','IPD Type','IPD',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'',1,2,'0'),"
@@ -82,7 +82,14 @@ Module PosReports
             tstr = tstr & " ( '34','FA Settings','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'FaAdmin',4,2,'0'),"
             tstr = tstr & " ( '35','Day Books','ACCOUNTS',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmAcReports',7,0,'0'),"
             tstr = tstr & " ( '36','Opening Stock','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'',0,0,'0'),"
-            tstr = tstr & " ( '37','MRN','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'',0,0,'0'),"
+            tstr = tstr & " ( '37','MRN','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmMRN',0,0,'0'),"
+            tstr = tstr & " ( '57','Items','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmItemList',1,0,'0'),"
+            tstr = tstr & " ( '58','Item Groups','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmItemGroupList',2,0,'0'),"
+            tstr = tstr & " ( '59','Item Categories','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmItemCategoryList',3,0,'0'),"
+            tstr = tstr & " ( '60','Purchase List','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmPurchaseList',4,0,'0'),"
+            tstr = tstr & " ( '61','Stock Ledger','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmStockLedger',5,0,'0'),"
+            tstr = tstr & " ( '62','Stock Summary','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmStockSummary',6,0,'0'),"
+            tstr = tstr & " ( '63','Sale Bill Series','STORES',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmbill_books',7,0,'0'),"
             tstr = tstr & " ( '38','Populate Menus','ADMIN',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmPopulateMenus',5,0,'0'),"
             tstr = tstr & " ( '39','Patient List','OPD',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmPatientList',4,2,'4'),"
             tstr = tstr & " ( '40','IPD Units','IPD',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmIPDUnitList',3,2,'5'),"
@@ -642,7 +649,7 @@ Module PosReports
                 ' PaymentID are left untouched.
                 tStr = "Update PaymentDetail Set PaymentID=" & lngPayID & " Where PaymentId=" & rsData.Rows(intcnt).Item("PaymentID")
                 tStr = tStr & " And TransID=" & rsData.Rows(intcnt).Item("RegID") & " And TransName='REG' And Branchid=" & Boid
-                ' adocn must already be open, because this routine never opens it.
+                If adocn.State = ConnectionState.Closed Then adocn.Open()
                 adocmd2 = New MySqlCommand(tStr, adocn)
                 adocmd2.ExecuteNonQuery()
 

@@ -220,23 +220,12 @@ L0:
 
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo L0
-        Dim lmysql As String
-        Dim lBkpId As Long
-        Dim lBkpFile As String
 
         If MsgBox("Are you Sure,You want to Close the Software", vbYesNo + vbDefaultButton2) = vbNo Then
             e.Cancel() = True
         Else
-            lBkpId = objFun.GetNextId("bkpID")
-            lBkpFile = lImgFolderPath & "\autobkp" & lBkpId & ".sql"
-            If Len(lMySqlDbPath) > 2 Then
-                lmysql = """" & lMySqlDbPath & """"
-                Process.Start(lmysql, "-u root -p" & ldbPasssword & " " & lDbName & " -r " & lBkpFile & "")
-                End
-            Else
-                Process.Start("C:\Program Files (x86)\MySQL\MySQL Server 5.5\bin\mysqldump.exe", "-u root -p" & ldbPasssword & " " & lDbName & " -r " & lBkpFile & "")
-                End
-            End If
+            TakeBackup()
+            End
         End If
         Exit Sub
 L0:
