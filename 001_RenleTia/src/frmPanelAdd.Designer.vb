@@ -26,6 +26,7 @@ Partial Class frmPanelAdd
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtPanelName = New System.Windows.Forms.TextBox()
+        Me.chkNotInuse = New System.Windows.Forms.CheckBox()
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.cmdSave = New System.Windows.Forms.Button()
         Me.cmdClose = New System.Windows.Forms.Button()
@@ -51,9 +52,10 @@ Partial Class frmPanelAdd
         Me.GroupBox1.BackColor = System.Drawing.Color.White
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.txtPanelName)
+        Me.GroupBox1.Controls.Add(Me.chkNotInuse)
         Me.GroupBox1.Location = New System.Drawing.Point(10, 58)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(420, 72)
+        Me.GroupBox1.Size = New System.Drawing.Size(420, 114)
         Me.GroupBox1.TabIndex = 1
         Me.GroupBox1.TabStop = False
         '
@@ -75,13 +77,24 @@ Partial Class frmPanelAdd
         Me.txtPanelName.Size = New System.Drawing.Size(260, 25)
         Me.txtPanelName.TabIndex = 1
         '
+        'chkNotInuse
+        '
+        Me.chkNotInuse.AutoSize = True
+        Me.chkNotInuse.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkNotInuse.Location = New System.Drawing.Point(150, 66)
+        Me.chkNotInuse.Name = "chkNotInuse"
+        Me.chkNotInuse.Size = New System.Drawing.Size(100, 21)
+        Me.chkNotInuse.TabIndex = 2
+        Me.chkNotInuse.Text = "Not In Use"
+        Me.chkNotInuse.UseVisualStyleBackColor = True
+        '
         'Panel3
         '
         Me.Panel3.BackColor = System.Drawing.Color.FromArgb(CType(CType(2, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(113, Byte), Integer))
         Me.Panel3.Controls.Add(Me.cmdSave)
         Me.Panel3.Controls.Add(Me.cmdClose)
         Me.Panel3.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel3.Location = New System.Drawing.Point(0, 142)
+        Me.Panel3.Location = New System.Drawing.Point(0, 184)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(440, 50)
         Me.Panel3.TabIndex = 2
@@ -116,7 +129,7 @@ Partial Class frmPanelAdd
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(440, 192)
+        Me.ClientSize = New System.Drawing.Size(440, 234)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.lblHdr)
@@ -134,6 +147,7 @@ Partial Class frmPanelAdd
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtPanelName As System.Windows.Forms.TextBox
+    Friend WithEvents chkNotInuse As System.Windows.Forms.CheckBox
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents cmdSave As System.Windows.Forms.Button
     Friend WithEvents cmdClose As System.Windows.Forms.Button

@@ -1,7 +1,8 @@
 Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' Adds (frmId 1) or edits (frmId 2, ID = PanelId) one panel of the branch in PanelMaster.
+''' Adds (frmId 1) or edits (frmId 2, ID = PanelId) one panel of the branch in PanelMaster; a
+''' panel marked Not In Use drops out of the admission and registration panel lists.
 ''' </summary>
 Public Class frmPanelAdd
     Dim StrSql As String
@@ -12,10 +13,11 @@ Public Class frmPanelAdd
         On Error GoTo L0
         Dim dt As DataTable
         If frmId = 2 Then
-            StrSql = "Select PanelName from PanelMaster Where PanelId=@PanelId And BranchId=@BranchId"
+            StrSql = "Select PanelName,NotInUse from PanelMaster Where PanelId=@PanelId And BranchId=@BranchId"
             dt = MySqlHelper.ExecuteDataset(objFun.conString, StrSql, New MySqlParameter("@PanelId", ID), New MySqlParameter("@BranchId", Boid)).Tables(0)
             If dt.Rows.Count > 0 Then
                 txtPanelName.Text = objFun.CheckNullSetValue(dt.Rows(0)("PanelName"), "S")
+                chkNotInuse.Checked = objFun.CheckNullSetValue(dt.Rows(0)("NotInUse"), "N") > 0
             End If
         Else
             frmId = 1
@@ -33,11 +35,12 @@ L0:
         End If
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("PanelId", "PanelMaster", "")
-            StrSql = "Insert into PanelMaster (PanelId,PanelName,BranchId) Values (@PanelId,@PanelName,@BranchId)"
+            StrSql = "Insert into PanelMaster (PanelId,PanelName,NotInUse,BranchId) Values (@PanelId,@PanelName,@NotInUse,@BranchId)"
         Else
-            StrSql = "Update PanelMaster Set PanelName=@PanelName Where PanelId=@PanelId And BranchId=@BranchId"
+            StrSql = "Update PanelMaster Set PanelName=@PanelName,NotInUse=@NotInUse Where PanelId=@PanelId And BranchId=@BranchId"
         End If
-        MySqlHelper.ExecuteNonQuery(objFun.conString, StrSql, New MySqlParameter("@PanelId", ID), New MySqlParameter("@PanelName", Trim(txtPanelName.Text)), New MySqlParameter("@BranchId", Boid))
+        MySqlHelper.ExecuteNonQuery(objFun.conString, StrSql, New MySqlParameter("@PanelId", ID), New MySqlParameter("@PanelName", Trim(txtPanelName.Text)),
+                                    New MySqlParameter("@NotInUse", If(chkNotInuse.Checked, 1, 0)), New MySqlParameter("@BranchId", Boid))
         MsgBox("Record Saved ", MsgBoxStyle.Information)
         Me.Close()
         Exit Sub
