@@ -176,7 +176,7 @@ Public Class frmOPDBillingNew
         StrSql = StrSql & " OPDBALAMT,PAIDAMT,CARDNO,cfyid,IsLabBilling  "
         StrSql = StrSql & "  ) Values "
         StrSql = StrSql & "  ('" & Val(lOPDID) & "'," & lOPDNo & ","
-        StrSql = StrSql & "  " & objFun.FDate(dtpkOPDate.Value) & ",'" & Format(dtpkOPTime.Value, "HH:MM") & "',"
+        StrSql = StrSql & "  " & objFun.FDate(dtpkOPDate.Value) & ",'" & Format(dtpkOPTime.Value, "HH:mm") & "',"
         StrSql = StrSql & " " & Val(lPatientID) & "," & Val(lPatientAgeYrs) & "," & Val(lPatientAgeMnth) & ", "
         StrSql = StrSql & "  " & Val(lPatientAgeDays) & "," & Val(lDrId) & "," & Val(lPanelID) & ","
         ' lDrId fills both REFDRID and DRINCHARGEID. The OPD serial is also stored as CARDNO.
@@ -219,6 +219,8 @@ Public Class frmOPDBillingNew
             End If
         Next
         Dim str As String
+        ' The bill is printed under the receipt id its lines carry, the first receipt's.
+        Dim lBillPaymentID As Long = lPaymentID
         ' TRANSNAME on the receipts tells lab bills from OPD bills.
         If IsLabBilling > 0 Then
             str = "LAB"
@@ -252,7 +254,7 @@ Public Class frmOPDBillingNew
                     strsql1 = strsql1 & " '" & Format(Now.Date(), DateFormatMySqlSave) & "','0', '" & Format(dtpkOPDate.Value, DateFormatMySqlSave) & "','" & str & "',"
                     strsql1 = strsql1 & " " & lPaymentNo & "," & Val(DataGridView3.Rows(i).Cells(1).Value) & "," & lPaymentID & ","
                     strsql1 = strsql1 & " 'R','" & Format(dtpkOPDate.Value, DateFormatMySqlSave) & "',"
-                    strsql1 = strsql1 & " 'RO" & objFun.Pad(lPaymentNo, "6", "L", "0") & "', '" & Format(dtpkOPTime.Value, "HH:MM") & "'," & lFyId & ")"
+                    strsql1 = strsql1 & " 'RO" & objFun.Pad(lPaymentNo, "6", "L", "0") & "', '" & Format(dtpkOPTime.Value, "HH:mm") & "'," & lFyId & ")"
                     cmd.CommandText = strsql1
                     cmd.ExecuteNonQuery()
                 End If
@@ -273,7 +275,7 @@ Public Class frmOPDBillingNew
             strsql1 = strsql1 & " '" & Format(Now.Date(), DateFormatMySqlSave) & "','0', '" & Format(dtpkOPDate.Value, DateFormatMySqlSave) & "','" & str & "',"
             strsql1 = strsql1 & " " & lPaymentNo & "," & Val(lDefaultPaymentModeID) & "," & lPaymentID & ","
             strsql1 = strsql1 & " 'R','" & Format(dtpkOPDate.Value, DateFormatMySqlSave) & "',"
-            strsql1 = strsql1 & " 'RO" & objFun.Pad(lPaymentNo, "6", "L", "0") & "', '" & Format(dtpkOPTime.Value, "HH:MM") & "'," & lFyId & ")"
+            strsql1 = strsql1 & " 'RO" & objFun.Pad(lPaymentNo, "6", "L", "0") & "', '" & Format(dtpkOPTime.Value, "HH:mm") & "'," & lFyId & ")"
             cmd.CommandText = strsql1
             cmd.ExecuteNonQuery()
 
@@ -286,8 +288,7 @@ Public Class frmOPDBillingNew
             cmd.ExecuteNonQuery()
 
         End If
-        ' Prints by lPaymentID, which after the loop holds the id of the last receipt inserted.
-        PdfReports.PrintHtmlOPDBill(lPaymentID, 0)
+        PdfReports.PrintHtmlOPDBill(lBillPaymentID, 0)
 
     End Sub
     ''' <summary>

@@ -41,7 +41,8 @@ Public Class frmPatientMaster
             txtAgeM.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("PATIENTAGEMONTHS").ToString, "N")
             txtAgeD.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("PATIENTAGEDAYS").ToString, "N")
             txtMobile.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("MOBILENO").ToString, "N")
-            txtAadharNo.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("UID").ToString, "N")
+            ' A patient without an Aadhaar number has UID 0: the box stays blank, as validation requires.
+            If Val(mData.Rows(0).Item("UID").ToString) > 0 Then txtAadharNo.Text = mData.Rows(0).Item("UID").ToString
             tcReligion.SelectedValue = objFun.CheckNullSetValue(mData.Rows(0).Item("RELIGIONID").ToString, "N")
             cmbState.SelectedValue = objFun.CheckNullSetValue(mData.Rows(0).Item("StateID").ToString, "N")
             PoplateDistrict(Val(cmbState.SelectedValue))

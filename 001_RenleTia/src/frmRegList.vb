@@ -135,9 +135,7 @@ Public Class frmRegList
         DtFaxMaster = objFun.GetDataTable(StrSql)
         If DtFaxMaster.Rows.Count > 0 Then
             For lCnt = 0 To DtFaxMaster.Rows.Count - 1
-                ' Nine values fill columns 0 to 8; column 9 (OPD Billing) gets no value from this
-                ' call.
-                DataGridView1.Rows.Add(DtFaxMaster.Rows(lCnt)("RegId"), DtFaxMaster.Rows(lCnt)("RegSrNo"), DtFaxMaster.Rows(lCnt)("OPDate"), DtFaxMaster.Rows(lCnt)("UHID"), DtFaxMaster.Rows(lCnt)("PName"), DtFaxMaster.Rows(lCnt)("Mobile"), DtFaxMaster.Rows(lCnt)("DeptName"), DtFaxMaster.Rows(lCnt)("Consultant"), DtFaxMaster.Rows(lCnt)("Amount"))
+                DataGridView1.Rows.Add(DtFaxMaster.Rows(lCnt)("RegId"), DtFaxMaster.Rows(lCnt)("RegSrNo"), DtFaxMaster.Rows(lCnt)("OPDate"), DtFaxMaster.Rows(lCnt)("UHID"), DtFaxMaster.Rows(lCnt)("PName"), DtFaxMaster.Rows(lCnt)("Mobile"), DtFaxMaster.Rows(lCnt)("DeptName"), DtFaxMaster.Rows(lCnt)("Consultant"), DtFaxMaster.Rows(lCnt)("Amount"), DtFaxMaster.Rows(lCnt)("OPD Billing"))
             Next
 
         End If

@@ -112,12 +112,10 @@ Partial Public Class frmRegistration
                     strsql = strsql & " " & Val(lDefaultPaymentTypteID) & ","
                     strsql = strsql & " " & Val(DataGridView3.Rows(i).Cells(3).Value) & ","
                     strsql = strsql & " " & Val(Boid) & ", " & Val(CompanyID) & "," & Val(lUserId) & ","
-                    strsql = strsql & " '" & Format(Now.Date, DateFormatMySqlSave) & "','0', '" & Format(dtpkRegDate.Value, DateFormatMySqlSave) & "','OPD',"
+                    strsql = strsql & " '" & Format(Now.Date, DateFormatMySqlSave) & "','0', '" & Format(dtpkRegDate.Value, DateFormatMySqlSave) & "','REG',"
                     strsql = strsql & " " & lPaymentNo & "," & Val(DataGridView3.Rows(i).Cells(1).Value) & "," & lPaymentID & ","
                     strsql = strsql & " 'R','" & Format(dtpkRegDate.Value, DateFormatMySqlSave) & "',"
-                    ' In this path oldReceiptNo takes an "RO" prefix and TRANSNAME is 'OPD'. The
-                    ' single-row path below uses lPaymentSrNo and 'REG'.
-                    strsql = strsql & " 'RO" & objFun.Pad(lPaymentNo, "6", "L", "0") & "', '" & Format(dtpkRegTime.Value, "HH:mm") & "'," & lFyId & ")"
+                    strsql = strsql & " '" & lPaymentSrNo & "', '" & Format(dtpkRegTime.Value, "HH:mm") & "'," & lFyId & ")"
 
                     cmd.CommandText = strsql
                     cmd.ExecuteNonQuery()
