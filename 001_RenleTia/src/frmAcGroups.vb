@@ -91,7 +91,7 @@ xxx:
 
     Private Function GetData(ByVal query As String, Optional ByVal id As Object = Nothing) As DataTable
         Dim dt As New DataTable()
-        Dim constr As String = ConString
+        Dim constr As String = objFun.conString
         Using con As New MySqlConnection(constr)
             Using sdr As New MySqlCommand(query)
                 Using sda As New MySqlDataAdapter()
