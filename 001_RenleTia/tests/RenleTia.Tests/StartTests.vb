@@ -15,6 +15,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub DepartmentButtonsListTheirMenuAndFunctionKeysOpenTheirForms()
+        For Each dept In {"btnOPD", "btnIPD", "btnAccounts", "btnStore", "btnAdmin", "btnLab"}
+            Assert.NotEmpty(Ui.Run(Function()
+                                       CType(MainForm.Controls.Find(dept, True)(0), Button).PerformClick()
+                                       Return MainForm.pnlSubSales.Controls.OfType(Of Button).ToList()
+                                   End Function))
+        Next
+        Dim fKeys = {Keys.F2, Keys.F3, Keys.F4, Keys.F5, Keys.F6}
+        Dim shown = fKeys.Select(Function(k) Ui.Run(Function()
+                                                       Dim press = GetType(frmMain).GetMethod("frmMain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                       press.Invoke(MainForm, {MainForm, New KeyEventArgs(k)})
+                                                       Return MainForm.PanelContenar.Tag.GetType().Name
+                                                   End Function)).ToArray()
+        Assert.Equal({"frmRegList", "frmOPDBillList", "frmIPDPatientList", "frmIPDDetails", "frmIPDDischargedPatients"}, shown)
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    <Fact>
     Public Sub LoginRefusesSuspendedAndUnknownUsers()
         Ui.Run(Sub() objFun.SaveStrSqlFun("Insert into UserMaster (UserID,UserName,Suspended) Values (99,'gone',1)"))
         Ui.OnDialog(Of frmLogin)(Sub(f)
