@@ -208,9 +208,7 @@ Public Class frmDashBoardBilling
 
         mRs = Nothing
         pSql = "SELECT COUNT(*) as cnt,SUM(regPaidAmt) AS pamt FROM registration"
-        ' Only the month number is compared, for example 3 for any March date, so rows from that
-        ' month in every year are counted.
-        pSql = pSql & " WHERE Month(regdate) =" & Month(Now.Date)
+        pSql = pSql & " WHERE Month(regdate) =" & Month(Now.Date) & " AND Year(regdate) =" & Year(Now.Date)
 
         mRs = objFun.GetDataTable(pSql)
         If mRs.Rows.Count > 0 Then
@@ -230,7 +228,7 @@ Public Class frmDashBoardBilling
 
         mRs = Nothing
         pSql = "SELECT COUNT(*) as cnt,SUM(PaidAmt) AS pamt FROM opdheader"
-        pSql = pSql & " WHERE Month(opddate) =" & Month(Now.Date)
+        pSql = pSql & " WHERE Month(opddate) =" & Month(Now.Date) & " AND Year(opddate) =" & Year(Now.Date)
 
         mRs = objFun.GetDataTable(pSql)
         If mRs.Rows.Count > 0 Then
@@ -366,8 +364,10 @@ Public Class frmDashBoardBilling
         ' lFromDate and lToDate carry the range to the list. They are assigned before ShowDialog,
         ' which returns only after the list form closes.
         obj.lCalledFromDashboard = 1
-        ' Month view covers the first day of the current month through today.
-        lFromDate = objFun.MakeMonthFirstDate(Now.Date)
+        ' Month view covers the first day of the current month through today. MakeMonthFirstDate
+        ' gives that day as 01/M/yyyy text, which is read by that pattern rather than by the
+        ' machine's date format.
+        lFromDate = Date.ParseExact(objFun.MakeMonthFirstDate(Now.Date), "dd/M/yyyy", Globalization.CultureInfo.InvariantCulture)
         lToDate = Now.Date
 
         obj.dtpkFrom.Value = lFromDate
@@ -402,7 +402,7 @@ Public Class frmDashBoardBilling
         Dim obj As New frmOPDBillList
 
         obj.lCalledFromDashboard = 1
-        lFromDate = objFun.MakeMonthFirstDate(Now.Date)
+        lFromDate = Date.ParseExact(objFun.MakeMonthFirstDate(Now.Date), "dd/M/yyyy", Globalization.CultureInfo.InvariantCulture)
         lToDate = Now.Date
 
         obj.dtpkFrom.Value = lFromDate
