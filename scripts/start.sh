@@ -12,4 +12,4 @@ fi
 dotnet build "$here/001_RenleTia/src/RenleTia.vbproj" -v q -nologo
 cd "$here/001_RenleTia"
 run=""; [ -z "$DISPLAY" ] && run="xvfb-run -a"
-MONO_IOMAP=all $run mono src/bin/Debug/net48/RenleTia.exe
+LANG=en_GB.UTF-8 LC_ALL= MONO_IOMAP=all $run mono src/bin/Debug/net48/RenleTia.exe

@@ -8,6 +8,8 @@ export RENLETIA_TEST_DB=${RENLETIA_TEST_DB:-renletia_test_$(basename "$here" | t
 export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages} DOTNET_CLI_HOME=${DOTNET_CLI_HOME:-$HOME}
 # Mono keeps GetSetting/SaveSetting under $HOME/.mono: the tests' settings stay their own.
 export HOME=$(mktemp -d) MONO_IOMAP=all
+# The program reads and writes dates day-first with "/" (dd/MM/yyyy), as under a British locale.
+export LANG=en_GB.UTF-8; unset LC_ALL
 # The SMS gateway's stand-in answers for the gateway's host name on this machine.
 grep -q " textart.in" /etc/hosts || echo "127.0.0.1 textart.in" >> /etc/hosts
 export SMS_LOG=/tmp/renletia_sms.log
