@@ -395,8 +395,7 @@ CREATE TABLE departmentmaster (
   NotInUse int DEFAULT 0,
   branchid decimal(18,0),
   edate datetime,
-  userid decimal(18,0),
-  maindeptid decimal(18,0)
+  userid decimal(18,0)
 );
 CREATE TABLE consultantmaster (
   ConsultantID decimal(18,0),
@@ -466,7 +465,6 @@ CREATE TABLE packagemaster (
   userId decimal(18,0),
   EDATE datetime,
   CONSUMEABLECOSTEXTRA decimal(18,2) DEFAULT 0,
-  deptid decimal(18,0),
   NotInUse int DEFAULT 0
 );
 -- As PosReports.CreateTableStatement creates it.

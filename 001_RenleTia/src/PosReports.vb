@@ -116,8 +116,6 @@ Module PosReports
             adocmd = New MySqlCommand(tstr, adocn)
             adocmd.ExecuteNonQuery()
             adocmd.Dispose()
-            ' The shared connection is closed only on success. After an error it stays open.
-            adocn.Close()
         Catch ex As Exception
             MsgBox(Err.Description)
         End Try

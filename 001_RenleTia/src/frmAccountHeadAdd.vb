@@ -36,7 +36,8 @@ L0:
         On Error GoTo L0
         If Validata() = False Then Exit Sub
         If frmId = 1 Then
-            ID = objFun.GetNextIdbyTable("AccountId", "AccountHeads", "")
+            ' Suppliers are ledgers too (frmSupplierAdd), so the new id follows the highest of either table.
+            ID = objFun.GetNextIdbyTable("AccountId", "(Select AccountID From AccountHeads Union All Select AccountID From Supplier) A", "")
             StrSql = "Insert into AccountHeads (AccountId,AccountHead,GroupId,BranchId) Values (@AccountId,@AccountHead,@GroupId,@BranchId)"
         Else
             StrSql = "Update AccountHeads Set AccountHead=@AccountHead,GroupId=@GroupId Where AccountId=@AccountId And BranchId=@BranchId"

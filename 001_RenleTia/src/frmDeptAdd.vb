@@ -86,7 +86,6 @@ L0:
         StrSql = ""
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("deptid", "departmentmaster", "")
-            lUserName = CompanyCode & objFun.Pad(ID, 3, "L", "0")
         ElseIf frmId = 2 Then
             ' Editing replaces the row: it is deleted here and re-inserted below under the same ID
             ' and branch, so edate and userid always reflect the last save.

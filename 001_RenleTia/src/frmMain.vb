@@ -354,7 +354,8 @@ L0:
     End Sub
 
     Private Sub txtTCode_LostFocus1(sender As Object, e As EventArgs) Handles txtTCode.LostFocus
-        Call ExecuteTCode(Me.txtTCode.Text)
+        ' An empty box would look up TCode 0, which many menu rows carry, and open one of them.
+        If Len(Me.txtTCode.Text) > 0 Then Call ExecuteTCode(Me.txtTCode.Text)
     End Sub
 
     Private Sub txtTCode_TextChanged_1(sender As Object, e As EventArgs) Handles txtTCode.TextChanged

@@ -23,9 +23,6 @@ Public Class frmPackageList
 
         StrSql = " Select PackageID,DeptName as 'Department',PackageDesc,PackageCost From PackageMaster s,departmentmaster d "
         StrSql = StrSql & "  Where s.Packagedeptid=d.deptid and s.branchid=d.branchid and  s.Branchid= " & boid & "   "
-        If Len(cmbUserRole.Text) > 2 Then
-            StrSql = StrSql & " and  D.maindeptid=" & Val(cmbUserRole.SelectedValue) & ""
-        End If
         ' Rows with NotInUse still null count as active; "All" adds no status filter.
         If OptActive.Checked = True Then
             StrSql = StrSql & "  And (S.NotInUse=0 or S.NotInuse is null)"
@@ -33,9 +30,8 @@ Public Class frmPackageList
             StrSql = StrSql & "  And  S.NotInUse=1  "
 
         End If
-        ' Applied alongside the maindeptid filter above, so both must match.
         If Val(cmbUserRole.SelectedValue) > 0 Then
-            StrSql = StrSql & "  And S.deptID=" & Val(cmbUserRole.SelectedValue)
+            StrSql = StrSql & "  And S.Packagedeptid=" & Val(cmbUserRole.SelectedValue)
         End If
         StrSql = StrSql & " Order by  PackageDesc "
         objFun.FillGridView(StrSql, DataGridView1, 0)
