@@ -292,6 +292,7 @@ Public Class OpdRegistrationTests
         Assert.Contains(CStr(pd(0)("OldReceiptNo")), receipt)
         Assert.Matches("Total Paid\s+400\.00", receipt)
     End Sub
+
     <Fact>
     Public Sub OpdBillForServiceAndPackageWritesBillPrintsItAndListsIt()
         Dim mobile = NewMobile()
@@ -399,6 +400,7 @@ Public Class OpdRegistrationTests
         Assert.Contains(cbc, PdfText(pdfs(0)))
         Assert.DoesNotContain(CStr(h(0)("OPDSrNo")), Ui.Run(Function() list.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)).ToList()))
     End Sub
+
     <Fact>
     Public Sub PatientListAddsFindsAndEditsAPatient()
         Dim mobile = NewMobile()
