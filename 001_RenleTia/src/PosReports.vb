@@ -153,7 +153,7 @@ Module PosReports
         str = "insert into reportmaster (MASTERID, DISPLAYNAME, BRANCHID, COMPANYID, USERID, EDATE, IDFIELDNAME, TABLENAME, ALIASNAME, TEXTFILEDNAME, SqlQuery) values('3','Service Wise','1000001',NULL,NULL,NULL,'ServiceId','ServiceMaster','S','ServiceName','SELECT ServiceId,ServiceName FROM servicemaster');"
         cmd.CommandText = str
         cmd.ExecuteNonQuery()
-        str = "insert into reportmaster (MASTERID, DISPLAYNAME, BRANCHID, COMPANYID, USERID, EDATE, IDFIELDNAME, TABLENAME, ALIASNAME, TEXTFILEDNAME, SqlQuery) values('4','Panel Wise','1000001',NULL,NULL,NULL,'PanelId','PanelMaster','P','PanelName','SELECT panelid,panelname AS Panel FROM Panelmaster');"
+        str = "insert into reportmaster (MASTERID, DISPLAYNAME, BRANCHID, COMPANYID, USERID, EDATE, IDFIELDNAME, TABLENAME, ALIASNAME, TEXTFILEDNAME, SqlQuery) values('4','Panel Wise','1000001',NULL,NULL,NULL,'PanelId','PanelMaster','N','PanelName','SELECT panelid,panelname AS Panel FROM Panelmaster');"
         cmd.CommandText = str
         cmd.ExecuteNonQuery()
         str = "insert into reportmaster (MASTERID, DISPLAYNAME, BRANCHID, COMPANYID, USERID, EDATE, IDFIELDNAME, TABLENAME, ALIASNAME, TEXTFILEDNAME, SqlQuery) values('5','Insurance Commpany Wise','1000001',NULL,NULL,NULL,'InsuranceID','InsuranceMaster','I','insurancecompname','SELECT Insuranceid,insurancecompname AS Company FROM insurancemaster');"

@@ -18,20 +18,21 @@ Public Class frmCancelReceipt
         End If
 
         If pTagType = "R" Then
-            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,address1||address2 address From REGISTRATION IH,PatientMaster Pm,PaymentDetail Pd " & _
+            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,CONCAT_WS(' ',address1,address2) address From REGISTRATION IH,PatientMaster Pm,PaymentDetail Pd " & _
                     "Where IH.PatientID=Pm.Patientid and ih.branchid=pm.branchid  And IH.REGID=pd.transid and OldReceiptNo='" & SqlText(Trim(txtReceiptno.Text)) & "'" & _
                     "And IH.Branchid=" & Boid & ""
         ElseIf pTagType = "I" Then
-            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,address1||address2 address From IPDHeader IH,PatientMaster Pm,PaymentDetail Pd " & _
+            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,CONCAT_WS(' ',address1,address2) address From IPDHeader IH,PatientMaster Pm,PaymentDetail Pd " & _
                      "Where IH.PatientID=Pm.Patientid and ih.branchid=pm.branchid  And IH.IPDId=pd.transid and OldReceiptNo='" & SqlText(Trim(txtReceiptno.Text)) & "'" & _
                      "And IH.Branchid=" & Boid & ""
 
-        ElseIf pTagType = "O" Then
-            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,address1+address2 address From OPDHeader IH,PatientMaster Pm,PaymentDetail Pd " & _
+        ElseIf pTagType = "O" Or pTagType = "L" Then
+            ' A lab bill (LAB option) is an OPDHeader row too, with IsLabBilling=1.
+            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,CONCAT_WS(' ',address1,address2) address From OPDHeader IH,PatientMaster Pm,PaymentDetail Pd " & _
                     "Where IH.PatientID=Pm.Patientid and ih.branchid=pm.branchid  And IH.OPDId=pd.transid and OldReceiptNo='" & SqlText(Trim(txtReceiptno.Text)) & "'" & _
                     "And IH.Branchid=" & Boid & ""
         ElseIf pTagType = "A" Then
-            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,address1||address2 address From IPDADVREG IH,PatientMaster Pm,PaymentDetail Pd " & _
+            SqlStr = " Select PD.TRANSID,PD.Paymentid,PatientName,GARDIANNAME,paidamount,CONCAT_WS(' ',address1,address2) address From IPDADVREG IH,PatientMaster Pm,PaymentDetail Pd " & _
                      "Where IH.PatientID=Pm.Patientid and ih.branchid=pm.branchid  And IH.ADVREGID=pd.transid and OldReceiptNo='" & SqlText(Trim(txtReceiptno.Text)) & "'" & _
                      "And IH.Branchid=" & Boid & ""
 
@@ -79,7 +80,7 @@ Public Class frmCancelReceipt
                    "Where RegID=" & Val(lTransID) & " And Branchid=" & Boid
             pReturnValue = objFun.SaveStrSqlFun(sSql)
 
-        ElseIf pTagType = "O" Then
+        ElseIf pTagType = "O" Or pTagType = "L" Then
             sSql = " Update OPDHEADER Set OPDCANCELSTATUS=1   " & _
                    "Where OPDID=" & Val(lTransID) & " And Branchid=" & Boid
             pReturnValue = objFun.SaveStrSqlFun(sSql)

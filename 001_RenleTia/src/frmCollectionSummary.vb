@@ -14,7 +14,8 @@ Public Class frmCollectionSummary
     Private Sub ShowInvoiceList(ByVal pFromDate As Date, ByVal pToDate As Date)
         Dim rsList As New DataTable
         DataGridView1.Columns.Clear()
-        Dim lSql As String = " SELECT PM.pytType as Payment_Mode,  SUM(PAIDAMOUNT) AS Amount  "
+        ' Refunds are paid out, so they count negative, as in the daily collection.
+        Dim lSql As String = " SELECT PM.pytType as Payment_Mode,  SUM(CASE WHEN P.PaymentTypeId=" & lRefundID & " THEN -PAIDAMOUNT ELSE PAIDAMOUNT END) AS Amount  "
         lSql += " FROM PAYMENTDETAIL P, paymentmode PM  "
         lSql += " WHERE  "
         ' Modes are matched within the same branch; without the branch test, a mode id used in two

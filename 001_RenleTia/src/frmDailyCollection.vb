@@ -69,6 +69,7 @@ Public Class frmDailyCollection
         StrSql = StrSql & " AND DATE_FORMAT(ReceiptDate,'%Y-%m-%d')<='" & Format(dtpkTo.Value, "yyyy-MM-dd") & "'"
 
         dt = objFun.GetDataTable(StrSql)
+        DataGridView1.AllowUserToAddRows = False
         DataGridView1.DataSource = dt
 
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells

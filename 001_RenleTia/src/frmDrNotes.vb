@@ -35,7 +35,7 @@ Public Class frmDrNotes
             strCmd = strCmd & " VALUES "
             strCmd = strCmd & " ("
             strCmd = strCmd & " " & lNoteID & " , "
-            strCmd = strCmd & " " & lDrId & " ,"
+            strCmd = strCmd & " " & lRefId & " ,"
             strCmd = strCmd & " " & lOPIDTag & " ,"
             strCmd = strCmd & " " & lPatientId & " ,'" & Format(dtpkRegDate.Value, "yyyy/MM/dd") & "' ,"
             ' Backslashes are doubled because MySQL treats them as escapes in string literals by

@@ -68,8 +68,8 @@ err1:
         If frmId = 1 Then
             lPaymentID = objFun.GetNextIdbyTable("PaymentID", "PAYMENTDETAIL", "")
             ' PaymentID comes from the whole table, but the receipt number is counted only among
-            ' refund rows of this branch and financial year.
-            lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PAYMENTDETAIL", " Where TRANSNAME='REF' AND Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
+            ' refund rows (RPREFIX 'REF') of this branch and financial year.
+            lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PAYMENTDETAIL", " Where RPREFIX='REF' AND Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
             lRefundSrno = "REF" & Trim(objFun.Pad(lPaymentNo, 5, "L", "0"))
         ElseIf frmId = 2 Then
             ' In edit mode the existing row is deleted first so that the insert below writes it

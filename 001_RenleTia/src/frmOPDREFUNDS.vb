@@ -112,11 +112,12 @@ Public Class frmOPDREFUNDS
         StrSql = StrSql & "   And d.PAYMENTTYPEID=" & Val(lSrRefundTypeID) & ""
 
 
+        ' The filters below follow the last SELECT, so they narrow only the registration refunds.
         If Val(CmbAcCat.SelectedValue) > 0 Then
-            StrSql = StrSql & " AND r.deptid=" & Val(CmbAcCat.SelectedValue) & ""
+            StrSql = StrSql & " AND I.deptid=" & Val(CmbAcCat.SelectedValue) & ""
         End If
         If Val(cmbAcType.SelectedValue) > 0 Then
-            StrSql = StrSql & " AND r.drinchargeid=" & Val(cmbAcType.SelectedValue) & ""
+            StrSql = StrSql & " AND I.drinchargeid=" & Val(cmbAcType.SelectedValue) & ""
         End If
         ' The mobile filter applies only with more than 3 characters and the UHID filter with more
         ' than 1. Both match any part of the value.
@@ -127,9 +128,9 @@ Public Class frmOPDREFUNDS
             StrSql = StrSql & " And P.PATIENTID like '%" & SqlText(Trim(txtUHID.Text)) & "%'"
         End If
         If Mid(cmbStatus.SelectedText, 1, 1) = "P" Then
-            StrSql = StrSql & " AND r.Consultationdone=0 "
+            StrSql = StrSql & " AND I.Consultationdone=0 "
         ElseIf Mid(cmbStatus.SelectedText, 1, 1) = "C" Then
-            StrSql = StrSql & " AND r.Consultationdone=1 "
+            StrSql = StrSql & " AND I.Consultationdone=1 "
         End If
         objRs = objFun.GetDataTable(StrSql)
         ' This is turned off before binding, so Rows.Count counts only data rows and not the blank

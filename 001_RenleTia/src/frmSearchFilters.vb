@@ -34,13 +34,11 @@ L0:
     End Sub
     Private Sub SetColWidth()
         ' Only DisplayName and Search show. At 353 wide they get about 212 and 124.
-        tgIssue.Columns(0).Width = tgIssue.Width * 0 / 100
+        ' A column narrower than its MinimumWidth throws, so the unseen columns are hidden instead.
+        tgIssue.Columns(0).Visible = False
         tgIssue.Columns(1).Width = tgIssue.Width * 60 / 100
         tgIssue.Columns(2).Width = tgIssue.Width * 35 / 100
 
-        tgIssue.Columns(3).Width = tgIssue.Width * 0 / 100
-        tgIssue.Columns(4).Width = tgIssue.Width * 0 / 100
-        tgIssue.Columns(5).Width = tgIssue.Width * 0 / 100
         tgIssue.Columns(3).Visible = False
         tgIssue.Columns(4).Visible = False
         tgIssue.Columns(5).Visible = False
