@@ -83,6 +83,8 @@ Public Module Ui
     End Sub
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        ' A form shown again (a default instance, say) is taken again.
+        seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then host.BeginInvoke(New Action(Sub() Take(f)))
         Next
