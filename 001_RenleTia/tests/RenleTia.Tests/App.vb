@@ -2,6 +2,19 @@ Imports RenleTia.My
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>All test classes form one collection, at whose end the UI thread stops.</summary>
+<CollectionDefinition("App")>
+Public Class AppCollection
+    Implements ICollectionFixture(Of UiShutdown)
+End Class
+
+Public Class UiShutdown
+    Implements IDisposable
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Shutdown()
+    End Sub
+End Class
+
 ''' <summary>
 ''' Starts the program once per test run as StartUp.Main does, on a database made fresh from
 ''' db/schema.sql by scripts/db.sh: the connection settings, StartSession with the first user, the default menu and

@@ -1,4 +1,5 @@
 ''' <summary>frmMain's Dashboard and its tiles; the forms that sized themselves from MDIHMIS open inside frmMain.</summary>
+<Collection("App")>
 Public Class DashboardTests
     Public Sub New()
         App.Start()

@@ -5,6 +5,7 @@ Imports System.Reflection
 ''' The doctor's queue and consultation, refunds, receipt cancelling, the day's collections, the HMIS
 ''' grid reports with their filters, and the SMS gateway.
 ''' </summary>
+<Collection("App")>
 Public Class OpdClinicTests
     Public Sub New()
         App.Start()

@@ -4,6 +4,7 @@ Imports System.Reflection
 ''' OPD registration (new, re-visit, view/edit, list, label and receipt), OPD and lab bills (one and
 ''' two payment rows, bill list and print) and the patient list with add and edit.
 ''' </summary>
+<Collection("App")>
 Public Class OpdRegistrationTests
     Public Sub New()
         App.Start()

@@ -2,6 +2,7 @@
 ''' OPD set-up masters, ADMIN users, menus, database setup and backup, frmMain's T-codes and closing,
 ''' and the ledgers and panels that the voucher picker and registration read.
 ''' </summary>
+<Collection("App")>
 Public Class SetupTests
     Public Sub New()
         App.Start()

@@ -1,4 +1,5 @@
 ''' <summary>The start: settings dialog, branch and account settings, login, frmMain.</summary>
+<Collection("App")>
 Public Class StartTests
     Public Sub New()
         App.Start()

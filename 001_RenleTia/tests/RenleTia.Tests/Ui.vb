@@ -7,6 +7,7 @@ Imports System.Threading
 ''' </summary>
 Public Module Ui
     Private host As Form
+    Private uiThread As Thread
     Private ReadOnly handlers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly seen As New HashSet(Of Form)
     ''' <summary>What the message boxes said, oldest first.</summary>
@@ -31,18 +32,29 @@ Public Module Ui
         t.Start()
         ready.WaitOne()
         host = made
+        uiThread = t
+    End Sub
+
+    ''' <summary>Ends the UI thread's message loop: Mono's shutdown aborts a thread inside it and at times hangs there.</summary>
+    Public Sub Shutdown()
+        host.BeginInvoke(New Action(AddressOf Application.ExitThread))
+        uiThread.Join(10000)
     End Sub
 
     ''' <summary>Runs the action on the UI thread and passes its exception on.</summary>
     Public Sub Run(ByVal action As Action)
         Dim failure As Exception = Nothing
-        host.Invoke(New Action(Sub()
-                                   Try
-                                       action()
-                                   Catch ex As Exception
-                                       failure = ex
-                                   End Try
-                               End Sub))
+        Dim done = host.BeginInvoke(New Action(Sub()
+                                                   Try
+                                                       action()
+                                                   Catch ex As Exception
+                                                       failure = ex
+                                                   End Try
+                                               End Sub))
+        ' A dialog nobody closes fails the test instead of hanging the run.
+        If Not done.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)) Then
+            Throw New TimeoutException("The UI action did not end; open forms: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & If(f.Modal, "(modal)", ""))))
+        End If
         If failure Is Nothing Then failure = handlerFailure
         handlerFailure = Nothing
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)

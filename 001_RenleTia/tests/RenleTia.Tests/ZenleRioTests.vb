@@ -1,4 +1,5 @@
 ''' <summary>The amount, column and mobile helpers that the forms call on objFun.</summary>
+<Collection("App")>
 Public Class ZenleRioTests
     Private ReadOnly fun As New ZenleRio.ZenleRio
 
