@@ -19,7 +19,7 @@ Partial Module PdfReports
         Dim lReportBody As String = ""
         ' The comma joins act as inner joins. A detail row with no match in any of these tables
         ' (consultant, panel, payment, unit, group, head, IPD header, patient) is left out of the
-        ' report. There is one row per matching PAYMENTDETAIL row for the IPD.
+        ' report. The payment is the lab order's own (its LABID), not the IPD's other receipts.
         lQuery = " Select labsrno,labdate,L.ipdtime,concat_ws(' ', P.PREFIX,PatientName,P.ADDRESS1) as PName , P.AGEYRS,sex,LabHeadName,"
         lQuery = lQuery & " LabGroupDesc, d.actualvalues, LabUnitName,g.LabGroupID, "
         lQuery = lQuery & "  d.NORMALLOWERVALUE,D.NORMALUPPERVALUE, Concat(C.Prefix,' ',ConsultantName) as CName,  "
@@ -29,7 +29,7 @@ Partial Module PdfReports
         lQuery = lQuery & "  ConsultantMaster C,PANELMASTER PN,PAYMENTDETAIL N "
         lQuery = lQuery & "  Where L.labIpDid = d.labIpDid And L.branchid = d.branchid "
         lQuery = lQuery & " And L.Refdrid=C.ConsultantID and L.Branchid=C.Branchid "
-        lQuery = lQuery & "  AND L.PANELID=PN.PANELID AND L.BRANCHID=PN.BRANCHID AND L.IPDID=N.TRANSID "
+        lQuery = lQuery & "  AND L.PANELID=PN.PANELID AND L.BRANCHID=PN.BRANCHID AND L.LABIPDID=N.LABID "
         lQuery = lQuery & " AND L.BRANCHID=N.BRANCHID AND L.IPDID=OH.IPDID AND L.BRANCHID=OH.BRANCHID "
         lQuery = lQuery & "  and l.PatientID=P.PatientID and L.Branchid=P.branchid "
         lQuery = lQuery & " And D.UnitID=U.LabUnitId and L.Branchid=U.Branchid "

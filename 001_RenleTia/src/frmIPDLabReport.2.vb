@@ -81,7 +81,7 @@ Partial Public Class frmIPDLabReport
         sql = sql & " userId, EDATE, IPDTYPEID, "
         sql = sql & " DEPTID,INSURANCEID,  LABSRNO,"
         sql = sql & " TOTALSERVICEAMT,LABBALANCE,"
-        sql = sql & " PAIDAMT,CARDNO,IPDID,TESTREMARKS  "
+        sql = sql & " PAIDAMT,CARDNO,IPDID,TESTREMARKS,CFyID  "
         sql = sql & "  ) values "
         sql = sql & " ('" & Val(lLABOPDID) & "'," & lLABOPDNO & ", " & objFun.FDate(dtpkOPDate.Value) & ","
         sql = sql & " '" & Format(dtpkOPTime.Value, "HH:mm") & "'," & Val(lPatientID) & ","
@@ -93,9 +93,10 @@ Partial Public Class frmIPDLabReport
         sql = sql & " '" & lLABOPDSRNO & "'," & Val(lblNetAmt.Text) & ","
         sql = sql & " " & Val(lblBillBalance.Text) & "," & Val(txtPaid.Text) & ","
         ' The registration id is written both as CARDNO text and as IPDID.
-        sql = sql & "  '" & Trim(lRegId) & "'," & lRegId & ",@TestRemarks)"
+        sql = sql & "  '" & Trim(lRegId) & "'," & lRegId & ",@TestRemarks,@CFyID)"
         cmd.CommandText = sql
         cmd.Parameters.AddWithValue("@TestRemarks", Trim(txtRemarks.Text))
+        cmd.Parameters.AddWithValue("@CFyID", lFyId)
         cmd.ExecuteNonQuery()
 
         For i = 0 To DataGridView1.RowCount - 1

@@ -15,7 +15,6 @@ Partial Public Class frmIPDLabReport
 
 
         '.. Add the columns to the table with custom headers.
-        DataGridView1.Columns.Clear()
         DataGridView1.ColumnCount = 10
 
         DataGridView1.Columns(0).Name = "Sr."
@@ -109,6 +108,7 @@ Partial Public Class frmIPDLabReport
         DataGridView1.Columns(5).Width = ((DataGridView1.Width * 10) / 100)
         DataGridView1.Columns(7).Width = ((DataGridView1.Width * 10) / 100)
         DataGridView1.Columns(9).Width = ((DataGridView1.Width * 15) / 100)
+        DataGridView1.AllowUserToAddRows = False
 
     End Sub
 

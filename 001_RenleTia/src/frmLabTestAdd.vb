@@ -540,7 +540,6 @@ L0:
     ''' </summary>
     Private Sub txtServiceHead_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtServiceHead.KeyUp
         On Error Resume Next
-        lServiceGroupId = lLabGroupId
         Dim frm As frmSearchSingleItem
         frm = New frmSearchSingleItem
         frm.lTag = "LS"
