@@ -6,6 +6,7 @@ Imports MySql.Data.MySqlClient
 ''' The LAB menu: lab groups, units and tests (Setup), OPD and IPD lab results entered from their
 ''' lists, and the lab report PDFs, whose results outside the patient's range are printed bold.
 ''' </summary>
+<Collection("App")>
 Public Class LabTests
     Private Shared seq As Integer
 
