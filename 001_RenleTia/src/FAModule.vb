@@ -94,17 +94,17 @@ L0:
     ''' <summary>
     ''' All three UNION branches must keep the same column count and order. UNION also drops rows
     ''' that repeat exactly. Only AccountHeads is limited to the current branch, and patient and
-    ''' supplier ids share the AccountId column with ledger ids.
+    ''' supplier ids share the AccountId column with ledger ids. Patients have group 0.
     ''' </summary>
     Function GetQueryAllLedgers() As String
-        Dim SqlStr As String = " SELECT  AccountId, AccountHead,branchid "
+        Dim SqlStr As String = " SELECT  AccountId, AccountHead,branchid,GroupId "
         SqlStr = SqlStr & " FROM AccountHeads WHERE   BRANCHID=" & Boid & " "
         SqlStr = SqlStr & " UNION "
         SqlStr = SqlStr & " SELECT PatientId, CONCAT_WS('-',PatientId,Prefix,PatientName,MobileNo) AS AccountHead, "
-        SqlStr = SqlStr & " PatientMaster.branchid FROM PatientMaster"
+        SqlStr = SqlStr & " PatientMaster.branchid,0 FROM PatientMaster"
         SqlStr = SqlStr & " WHERE PatientId > 0 "
         SqlStr = SqlStr & " UNION "
-        SqlStr = SqlStr & " SELECT accountid, CONCAT_WS('-',AccountId,NAME,Address1,MobileNo) AS AccountHead,branchid"
+        SqlStr = SqlStr & " SELECT accountid, CONCAT_WS('-',AccountId,NAME,Address1,MobileNo) AS AccountHead,branchid,groupid"
         SqlStr = SqlStr & " FROM supplier WHERE accountid>0"
         SqlStr = SqlStr & "  "
 
@@ -179,7 +179,7 @@ L0:
                 ' maximum plus one.
                 If lVoucherno = 0 Or Len(Trim(lVoucherno)) < 4 Then
                     lVoucherno = lVoucherno + 1
-                    DateNumberString = GetDateNumbesOnly(CDate(pVoucherDate))
+                    DateNumberString = GetDateNumbesOnly(Date.ParseExact(pVoucherDate, "dd-MM-yyyy", Nothing))
                     lVoucherno = DateNumberString & objFun.Pad(Val(pVtypeID), 2, "L", "0") & objFun.Pad(lVoucherno, 4, "L", "0")
                 Else
                     lVoucherno = lVoucherno + 1
@@ -189,12 +189,12 @@ L0:
 
         ElseIf VVoucherno = "M" Then
             ' Only the month number is matched, not the year.
-            VMonthNo = Format(Month(CDate(Format(pVoucherDate, "dd-MMM-yyyy"))), "00")
+            VMonthNo = Format(Month(Date.ParseExact(pVoucherDate, "dd-MM-yyyy", Nothing)), "00")
             If Len(pBVCV) = 0 Then
-                SqlStr = " select IIF(ISNULL(MAX(VOUCHERNO)),0,MAX(VOUCHERNO)) AS  vno from voucher  where  " & pVouchertypeFilter & " And  Month(voucherdate) = " & VMonthNo & " And " & BoFilter
+                SqlStr = " select IF(ISNULL(MAX(VOUCHERNO)),0,MAX(VOUCHERNO)) AS  vno from voucher  where  " & pVouchertypeFilter & " And  Month(voucherdate) = " & VMonthNo & " And " & BoFilter
             Else
                 If Len(pBVCV) > 0 Then
-                    SqlStr = " select IIF(ISNULL(MAX(VOUCHERNO)),0,MAX(VOUCHERNO)) AS vno from voucher  where VOUCHERTYPE='" & MySqlHelper.EscapeString(pBVCV) & " ' And  month(voucherdate) = " & VMonthNo & " And " & BoFilter
+                    SqlStr = " select IF(ISNULL(MAX(VOUCHERNO)),0,MAX(VOUCHERNO)) AS vno from voucher  where VOUCHERTYPE='" & MySqlHelper.EscapeString(pBVCV) & " ' And  month(voucherdate) = " & VMonthNo & " And " & BoFilter
                 End If
             End If
 
