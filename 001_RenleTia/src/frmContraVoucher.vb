@@ -57,8 +57,9 @@ Public Class frmContraVoucher
          " AND VOUCHERNO=" & lVoucherNo & " ORDER BY DRCR DESC "
         dtRecord = objFun.GetDataTable(lQry)
         If dtRecord.Rows.Count > 0 Then
-            ' The voucher date is taken from the first returned line.
-            dtpkStartDate.Value = dtRecord.Rows(0).Item("Date")
+            ' The voucher date is taken from the first returned line, read as the dd-mm-yyyy text
+            ' the query gives.
+            dtpkStartDate.Value = Date.ParseExact(dtRecord.Rows(0).Item("Date"), "dd-MM-yyyy", Nothing)
             For i = 0 To dtRecord.Rows.Count - 1
                 ' The amount goes into the debit or the credit column by DrCr, and the other
                 ' column gets 0. Totals and saving depend on that.
@@ -338,7 +339,7 @@ Public Class frmContraVoucher
             ' amount. For example, Dr 500 + Cr 0 saves 500 with DrCr "D".
             Call SaveVoucherEntry(Val(DataGridView1.Rows(i).Cells(Col_HeadID).Value), lVoucherNo, dtpkStartDate.Value, "J", Trim(DataGridView1.Rows(i).Cells(Col_DrCr).Value), _
                 objFun.CurConv(DataGridView1.Rows(i).Cells(Col_DrAmt).Value) + objFun.CurConv(DataGridView1.Rows(i).Cells(Col_CrAmt).Value), _
-                lVoucherDesc, "T", 0, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, "N", 0, "N", 0, 0, 0, 0, 0, 0)
+                Trim(DataGridView1.Rows(i).Cells(Col_Narration).Value), "T", 0, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, "N", 0, "N", 0, 0, 0, 0, 0, 0)
         Next
         MsgBox("Voucher Number " & lVoucherNo & " Created  Sucessfully")
 
