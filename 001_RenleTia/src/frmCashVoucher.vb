@@ -161,11 +161,13 @@ L0:
                 ' A debited head is a payment out of cash (P), a credited head a receipt (R).
                 lCategory = IIf(lDrCr = "D", "P", "R")
                 ' As in frmBankVoucher, a new voucher takes a number for each line, so every
-                ' line is a voucher of its own, balanced by its cash line.
+                ' line is a voucher of its own, balanced by its cash line. The number comes from
+                ' the journal series that the other voucher forms share, because the voucher list
+                ' and the edits find and delete vouchers by number alone.
                 If Mode = 1 Then
                     VoucherFilter = IIf(lDrCr = "D", " VoucherType='C' And VoucherCategory='P' ", " VoucherType='C' And VoucherCategory='R' ")
                     lVtypeId = FAModule.FindVoucherTypeID("C", lCategory, True)
-                    lVoucherNo = FAModule.GenerateVoucherno(VoucherFilter, lVtypeId, dtpkStartDate.Value.ToString("dd-MM-yyyy"), "C", "X")
+                    lVoucherNo = FAModule.GenerateVoucherno(VoucherFilter, lVtypeId, dtpkStartDate.Value.ToString("dd-MM-yyyy"), "J", "X")
                 End If
                 FAModule.SaveVoucherEntry(lHeadId, lVoucherNo, dtpkStartDate.Value, "C", lDrCr, lAmount, .Cells(Col_Narration).Value, lCategory, pOppositeAccountid:=lCashAccountId)
                 FAModule.SaveVoucherEntry(lCashAccountId, lVoucherNo, dtpkStartDate.Value, "C", IIf(lDrCr = "D", "C", "D"), lAmount, .Cells(Col_Narration).Value, lCategory, pOppositeAccountid:=lHeadId)
