@@ -70,7 +70,9 @@ Public Class frmACLedger
                 ' This emits the opening row only once. n blocks a repeat of the per-row OpBal,
                 ' and lPreviousOpening is zeroed once it has been used.
                 If (objFun.CheckNullSetValue(dt.Rows(i).Item("OpBal"), "N") <> 0 And n = 0) Or lPreviousOpening <> 0 Then
-                    OpBal = objFun.CheckNullSetValue(dt.Rows(i).Item("OpBal"), "N") + lPreviousOpening
+                    ' A balance brought forward from GetBalBetween2Dates already holds the year's
+                    ' opening balance, which is then not added a second time.
+                    OpBal = IIf(dtpkFrom.Value > lFyStartDate, 0, objFun.CheckNullSetValue(dt.Rows(i).Item("OpBal"), "N")) + lPreviousOpening
                     lPreviousOpening = 0
                     ' Zero counts as Dr. A negative opening goes into CrAmt as a negative number
                     ' and is shown through Math.Abs.

@@ -84,18 +84,16 @@ Public Class frmAcTrialBalance
                 lAmt = objFun.CheckNullSetValue(dt.Rows(i).Item("OpBal"), "N")
                 lDrAmt = objFun.CheckNullSetValue(dt.Rows(i).Item("DrAmt"), "N")
                 lCrAmt = objFun.CheckNullSetValue(dt.Rows(i).Item("CrAmt"), "N")
-                ' A positive opening balance counts as debit. Zero or negative is added to the
-                ' credit amount as a signed value, and only the displayed figures take Math.Abs.
-                ' For example, OpBal 300 with DrAmt 1000 shows debit 1300.
+                ' A positive opening balance counts as debit, a negative one as credit. For
+                ' example, OpBal 300 with DrAmt 1000 shows debit 1300, and OpBal -300 with CrAmt
+                ' 1000 shows credit 1300.
                 If lAmt > 0 Then
                     lDrAmt = lDrAmt + lAmt
                 Else
-                    lCrAmt = lCrAmt + lAmt
+                    lCrAmt = lCrAmt - lAmt
                 End If
 
                 lDrTotal = lDrTotal + lDrAmt
-                ' The credit total adds absolute values, but the debit total adds signed values,
-                ' so both grand totals come out as positive figures.
                 lCrTotal = lCrTotal + Math.Abs(lCrAmt)
                 FillGridItems(dt.Rows(i).Item("GroupID").ToString(), dt.Rows(i).Item("GroupName").ToString, Math.Abs(lDrAmt), Math.Abs(lCrAmt))
             Next

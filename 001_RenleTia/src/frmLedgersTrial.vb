@@ -130,13 +130,13 @@ Public Class frmLedgersTrial
     End Sub
 
     ''' <summary>
-    ''' Every key release opens the search dialog. The chosen id and name are then read back from
-    ''' the shared search results.
+    ''' Every key release opens the account group search. The chosen group id and name are then
+    ''' read back from the shared search results.
     ''' </summary>
     Private Sub txtName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyUp
         On Error Resume Next
         Dim frmSearchSingle = New frmSearchSingleItem
-        frmSearchSingle.lTag = "ACH"
+        frmSearchSingle.lTag = "ACG"
         frmSearchSingle.lStartChar = Trim(txtName.Text)
         frmSearchSingle.txtName.Focus()
         frmSearchSingle.ShowDialog()
