@@ -11,16 +11,15 @@ Public Class frmAcReports
             If chk2Page.Checked Then
                 Dim fDayBook As New frm2PageDaybook
                 fDayBook.lCB = "C"
-                ' Dates go over as dd-MM-yyyy text, so the preview forms must read them day first.
-                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
-                fDayBook.lToDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                fDayBook.lFromDate = Me.dtpkFrom.Value
+                fDayBook.lToDate = Me.dtpkFrom.Value
                 fDayBook.lDayBookId = 0
                 fDayBook.Show()
             Else
                 Dim fDayBook As New frmDayBooks
                 fDayBook.lCB = "C"
-                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
-                fDayBook.lToDate = Format(Me.dtpkTo.Value, "dd-MM-yyyy")
+                fDayBook.lFromDate = Me.dtpkFrom.Value
+                fDayBook.lToDate = Me.dtpkTo.Value
                 fDayBook.lDayBookId = 0
                 fDayBook.Show()
             End If
@@ -34,16 +33,16 @@ Public Class frmAcReports
                 If chk2Page.Checked Then
                     Dim fDayBook As New frm2PageDaybook
                     fDayBook.lCB = "B"
-                    fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
-                    fDayBook.lToDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                    fDayBook.lFromDate = Me.dtpkFrom.Value
+                    fDayBook.lToDate = Me.dtpkFrom.Value
                     fDayBook.lAccountId = Val(cmbBank.SelectedValue)
                     fDayBook.lDayBookId = 1
                     fDayBook.Show()
                 Else
                     Dim fDayBook As New frmDayBooks
                     fDayBook.lCB = "B"
-                    fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
-                    fDayBook.lToDate = Format(Me.dtpkTo.Value, "dd-MM-yyyy")
+                    fDayBook.lFromDate = Me.dtpkFrom.Value
+                    fDayBook.lToDate = Me.dtpkTo.Value
                     fDayBook.lAccountId = Val(cmbBank.SelectedValue)
                     fDayBook.lDayBookId = 1
                     fDayBook.Show()
@@ -54,16 +53,16 @@ Public Class frmAcReports
             If chk2Page.Checked Then
                 Dim fDayBook As New frm2PageDaybook
                 fDayBook.lCB = "J"
-                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
-                fDayBook.lToDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                fDayBook.lFromDate = Me.dtpkFrom.Value
+                fDayBook.lToDate = Me.dtpkFrom.Value
                 fDayBook.lAccountId = Val(cmbBank.SelectedValue)
                 fDayBook.lDayBookId = 2
                 fDayBook.Show()
             Else
                 Dim fDayBook As New frmDayBooks
                 fDayBook.lCB = "J"
-                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
-                fDayBook.lToDate = Format(Me.dtpkTo.Value, "dd-MM-yyyy")
+                fDayBook.lFromDate = Me.dtpkFrom.Value
+                fDayBook.lToDate = Me.dtpkTo.Value
                 fDayBook.lDayBookId = 2
                 fDayBook.Show()
             End If
