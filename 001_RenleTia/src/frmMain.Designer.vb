@@ -578,8 +578,8 @@ Partial Class frmMain
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1137, 588)
-        Me.Controls.Add(Me.Panel9)
         Me.Controls.Add(Me.PanelContenar)
+        Me.Controls.Add(Me.Panel9)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.PanelHeader)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
