@@ -179,7 +179,7 @@ L0:
                 ' maximum plus one.
                 If lVoucherno = 0 Or Len(Trim(lVoucherno)) < 4 Then
                     lVoucherno = lVoucherno + 1
-                    DateNumberString = GetDateNumbesOnly(Date.ParseExact(pVoucherDate, "dd-MM-yyyy", Nothing))
+                    DateNumberString = GetDateNumbesOnly(CDate(pVoucherDate))
                     lVoucherno = DateNumberString & objFun.Pad(Val(pVtypeID), 2, "L", "0") & objFun.Pad(lVoucherno, 4, "L", "0")
                 Else
                     lVoucherno = lVoucherno + 1
@@ -189,7 +189,7 @@ L0:
 
         ElseIf VVoucherno = "M" Then
             ' Only the month number is matched, not the year.
-            VMonthNo = Format(Month(Date.ParseExact(pVoucherDate, "dd-MM-yyyy", Nothing)), "00")
+            VMonthNo = Format(Month(CDate(pVoucherDate)), "00")
             If Len(pBVCV) = 0 Then
                 SqlStr = " select IF(ISNULL(MAX(VOUCHERNO)),0,MAX(VOUCHERNO)) AS  vno from voucher  where  " & pVouchertypeFilter & " And  Month(voucherdate) = " & VMonthNo & " And " & BoFilter
             Else

@@ -310,14 +310,15 @@ Public Class frm2PageDaybook
             lCrTotal = 0
             ' lc is still 0 here, so this seeds lStartdate from the first row. The first iteration
             ' therefore always takes the same-date branch, where the opening row is written. The
-            ' dd-mm-yyyy text is read by that pattern and compared back as dd-MM-yyyy text.
-            lStartdate = Date.ParseExact(Dt.Rows(lc).Item("vdate"), "dd-MM-yyyy", Nothing)
+            ' dd-mm-yyyy text becomes a Date through the current culture and is compared back as
+            ' dd-MM-yyyy text, so both must read the same way.
+            lStartdate = Dt.Rows(lc).Item("vdate").ToString
             For lc = 0 To Dt.Rows.Count - 1
                 ' Rows arrive ordered by VoucherDate, so consecutive equal dates form one day. On
                 ' a change of date the Else branch first writes the previous day's total and
                 ' closing balance, then the new day's opening balance, then the voucher itself.
                 If lStartdate.ToString("dd-MM-yyyy") = Dt.Rows(lc).Item("vdate").ToString Then
-                    lStartdate = Date.ParseExact(Dt.Rows(lc).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lStartdate = Dt.Rows(lc).Item("vdate")
                     lCashBalance = 0
                     lDrAmt = 0
                     lCrAmt = 0
@@ -366,20 +367,20 @@ Public Class frm2PageDaybook
                         FillGridItems1(lc + 1, Dt.Rows(lc).Item("Vtype").ToString, Dt.Rows(lc).Item("VoucherNo").ToString, Dt.Rows(lc).Item("VDate").ToString, Dt.Rows(lc).Item("VDesc").ToString, lDrAmt, lCrAmt, "", "")
                     End If
                 Else
-                    lStartdate = Date.ParseExact(Dt.Rows(lc).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lStartdate = Dt.Rows(lc).Item("vdate")
                     ' tempnew only separates the first date change from later ones. The two arms
                     ' differ in the label text "Day Total :" versus "Day Total ".
                     If tempnew = 0 Then
                         tempnew = tempnew + 1
                         ' The date printed in these labels is one day before the new row's date,
                         ' whatever date the previous vouchers carried.
-                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, lStartdate), objFun.FCurrency(lDrTotal), objFun.FCurrency(lCrTotal), "", "")
+                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, Dt.Rows(lc).Item("vdate")), objFun.FCurrency(lDrTotal), objFun.FCurrency(lCrTotal), "", "")
                         lDrTotal = 0
                         lCrTotal = 0
                         If lStdAmt > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lStartdate), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, Dt.Rows(lc).Item("vdate")), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lStartdate), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, Dt.Rows(lc).Item("vdate")), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
                         End If
 
                         If lStdAmt > 0 Then
@@ -389,11 +390,11 @@ Public Class frm2PageDaybook
                         End If
 
                     Else
-                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, lStartdate), objFun.FCurrency(lDrTotal), objFun.FCurrency(lCrTotal), "", "")
+                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, Dt.Rows(lc).Item("vdate")), objFun.FCurrency(lDrTotal), objFun.FCurrency(lCrTotal), "", "")
                         If lStdAmt > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lStartdate), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, Dt.Rows(lc).Item("vdate")), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lStartdate), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, Dt.Rows(lc).Item("vdate")), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
                         End If
 
                         If lStdAmt > 0 Then

@@ -11,15 +11,16 @@ Public Class frmAcReports
             If chk2Page.Checked Then
                 Dim fDayBook As New frm2PageDaybook
                 fDayBook.lCB = "C"
-                fDayBook.lFromDate = Me.dtpkFrom.Value
-                fDayBook.lToDate = Me.dtpkFrom.Value
+                ' Dates go over as dd-MM-yyyy text, so the preview forms must read them day first.
+                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                fDayBook.lToDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
                 fDayBook.lDayBookId = 0
                 fDayBook.Show()
             Else
                 Dim fDayBook As New frmDayBooks
                 fDayBook.lCB = "C"
-                fDayBook.lFromDate = Me.dtpkFrom.Value
-                fDayBook.lToDate = Me.dtpkTo.Value
+                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                fDayBook.lToDate = Format(Me.dtpkTo.Value, "dd-MM-yyyy")
                 fDayBook.lDayBookId = 0
                 fDayBook.Show()
             End If
@@ -33,16 +34,16 @@ Public Class frmAcReports
                 If chk2Page.Checked Then
                     Dim fDayBook As New frm2PageDaybook
                     fDayBook.lCB = "B"
-                    fDayBook.lFromDate = Me.dtpkFrom.Value
-                    fDayBook.lToDate = Me.dtpkFrom.Value
+                    fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                    fDayBook.lToDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
                     fDayBook.lAccountId = Val(cmbBank.SelectedValue)
                     fDayBook.lDayBookId = 1
                     fDayBook.Show()
                 Else
                     Dim fDayBook As New frmDayBooks
                     fDayBook.lCB = "B"
-                    fDayBook.lFromDate = Me.dtpkFrom.Value
-                    fDayBook.lToDate = Me.dtpkTo.Value
+                    fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                    fDayBook.lToDate = Format(Me.dtpkTo.Value, "dd-MM-yyyy")
                     fDayBook.lAccountId = Val(cmbBank.SelectedValue)
                     fDayBook.lDayBookId = 1
                     fDayBook.Show()
@@ -53,16 +54,16 @@ Public Class frmAcReports
             If chk2Page.Checked Then
                 Dim fDayBook As New frm2PageDaybook
                 fDayBook.lCB = "J"
-                fDayBook.lFromDate = Me.dtpkFrom.Value
-                fDayBook.lToDate = Me.dtpkFrom.Value
+                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                fDayBook.lToDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
                 fDayBook.lAccountId = Val(cmbBank.SelectedValue)
                 fDayBook.lDayBookId = 2
                 fDayBook.Show()
             Else
                 Dim fDayBook As New frmDayBooks
                 fDayBook.lCB = "J"
-                fDayBook.lFromDate = Me.dtpkFrom.Value
-                fDayBook.lToDate = Me.dtpkTo.Value
+                fDayBook.lFromDate = Format(Me.dtpkFrom.Value, "dd-MM-yyyy")
+                fDayBook.lToDate = Format(Me.dtpkTo.Value, "dd-MM-yyyy")
                 fDayBook.lDayBookId = 2
                 fDayBook.Show()
             End If

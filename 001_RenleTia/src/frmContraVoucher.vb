@@ -57,9 +57,8 @@ Public Class frmContraVoucher
          " AND VOUCHERNO=" & lVoucherNo & " ORDER BY DRCR DESC "
         dtRecord = objFun.GetDataTable(lQry)
         If dtRecord.Rows.Count > 0 Then
-            ' The voucher date is taken from the first returned line, read as the dd-mm-yyyy text
-            ' the query gives.
-            dtpkStartDate.Value = Date.ParseExact(dtRecord.Rows(0).Item("Date"), "dd-MM-yyyy", Nothing)
+            ' The voucher date is taken from the first returned line.
+            dtpkStartDate.Value = dtRecord.Rows(0).Item("Date")
             For i = 0 To dtRecord.Rows.Count - 1
                 ' The amount goes into the debit or the credit column by DrCr, and the other
                 ' column gets 0. Totals and saving depend on that.

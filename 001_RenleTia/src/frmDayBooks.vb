@@ -50,11 +50,11 @@ Public Class frmDayBooks
 
 
             lTotalDrAmount = 0 : lTotalCrAmount = 0
-            lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+            lNewDate1 = CDate(tbl.Rows(i).Item("vdate").ToString)
             For i = 0 To tbl.Rows.Count - 1
 
                 If lNewDate1.ToString("dd-MM-yyyy") = tbl.Rows(i).Item("vdate").ToString Then
-                    lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     lBalWithDrCr = 0 : lDrAmount = 0 : lCrAmount = 0
                     If (objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N") <> 0 And lFlagOpbal = 0) Or lOpeningbalBwDate <> 0 Then
                         lBalWithDrCr = objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N")
@@ -76,15 +76,15 @@ Public Class frmDayBooks
 
                     FillGridItems((i + 1), tbl.Rows(i).Item("Vtype").ToString, tbl.Rows(i).Item("VoucherNo").ToString, tbl.Rows(i).Item("VDate").ToString, tbl.Rows(i).Item("VDesc").ToString, objFun.FCurrency(lDrAmount), objFun.FCurrency(lCrAmount), "", "")
                 Else
-                    lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     If lFlag = 0 Then
                         lFlag = lFlag + 1
-                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, lNewDate1), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
+                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
                         lTotalDrAmount = 0 : lTotalCrAmount = 0
                         If lBalanceAmount > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
 
                         If lBalanceAmount > 0 Then
@@ -93,12 +93,12 @@ Public Class frmDayBooks
                             FillGridItems("", "", "", "", "Opening Balance : " & tbl.Rows(i).Item("vdate"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
                     Else
-                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
+                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
 
                         If lBalanceAmount > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
 
                         If lBalanceAmount > 0 Then
@@ -172,11 +172,11 @@ Public Class frmDayBooks
 
 
             lTotalDrAmount = 0 : lTotalCrAmount = 0
-            lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+            lNewDate1 = CDate(tbl.Rows(i).Item("vdate").ToString)
             For i = 0 To tbl.Rows.Count - 1
 
                 If lNewDate1.ToString("dd-MM-yyyy") = tbl.Rows(i).Item("vdate").ToString Then
-                    lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     lBalWithDrCr = 0 : lDrAmount = 0 : lCrAmount = 0
                     If (objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N") <> 0 And lFlagOpbal = 0) Or lOpeningbalBwDate <> 0 Then
                         lBalWithDrCr = objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N")
@@ -198,15 +198,15 @@ Public Class frmDayBooks
 
                     FillGridItems((i + 1), tbl.Rows(i).Item("Vtype").ToString, tbl.Rows(i).Item("VoucherNo").ToString, tbl.Rows(i).Item("VDate").ToString, tbl.Rows(i).Item("VDesc").ToString, objFun.FCurrency(lDrAmount), objFun.FCurrency(lCrAmount), "", "")
                 Else
-                    lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     If lFlag = 0 Then
                         lFlag = lFlag + 1
-                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, lNewDate1), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
+                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
                         lTotalDrAmount = 0 : lTotalCrAmount = 0
                         If lBalanceAmount > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
 
                         If lBalanceAmount > 0 Then
@@ -215,12 +215,12 @@ Public Class frmDayBooks
                             FillGridItems("", "", "", "", "Opening Balance : " & tbl.Rows(i).Item("vdate"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
                     Else
-                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
+                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
 
                         If lBalanceAmount > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
 
                         If lBalanceAmount > 0 Then
@@ -297,11 +297,11 @@ Public Class frmDayBooks
 
 
             lTotalDrAmount = 0 : lTotalCrAmount = 0
-            lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+            lNewDate1 = CDate(tbl.Rows(i).Item("vdate").ToString)
 
             For i = 0 To tbl.Rows.Count - 1
                 If lNewDate1.ToString("dd-MM-yyyy") = tbl.Rows(i).Item("vdate").ToString Then
-                    lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     lBalWithDrCr = 0 : lDrAmount = 0 : lCrAmount = 0
                     If (objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N") <> 0 And lFlagOpbal = 0) Or lOpeningbalBwDate <> 0 Then
                         lBalWithDrCr = objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N")
@@ -323,15 +323,15 @@ Public Class frmDayBooks
 
                     FillGridItems((i + 1), tbl.Rows(i).Item("Vtype").ToString, tbl.Rows(i).Item("VoucherNo").ToString, tbl.Rows(i).Item("VDate").ToString, tbl.Rows(i).Item("VDesc").ToString, objFun.FCurrency(lDrAmount), objFun.FCurrency(lCrAmount), "", "")
                 Else
-                    lNewDate1 = Date.ParseExact(tbl.Rows(i).Item("vdate"), "dd-MM-yyyy", Nothing)
+                    lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     If lFlag = 0 Then
                         lFlag = lFlag + 1
-                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, lNewDate1), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
+                        FillGridItems("", "", "", "", "Day Total :" & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
                         lTotalDrAmount = 0 : lTotalCrAmount = 0
                         If lBalanceAmount > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
 
                         If lBalanceAmount > 0 Then
@@ -340,12 +340,12 @@ Public Class frmDayBooks
                             FillGridItems("", "", "", "", "Opening Balance : " & tbl.Rows(i).Item("vdate"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
                     Else
-                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
+                        FillGridItems("", "", "", "", "Day Total " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
 
                         If lBalanceAmount > 0 Then
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
                         Else
-                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, lNewDate1), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                            FillGridItems("", "", "", "", "Closing Balance : " & DateAdd("d", -1, tbl.Rows(i).Item("vdate")), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
                         End If
 
                         If lBalanceAmount > 0 Then

@@ -62,8 +62,8 @@ Public Class frmJournalVoucher
         If dsList.Rows.Count > 0 Then
 
             ' The first line's date is used for the whole voucher. The dd-mm-yyyy string is
-            ' read by that pattern rather than by the machine's date format.
-            dtpkStartDate.Value = Date.ParseExact(dsList.Rows(0)("Date"), "dd-MM-yyyy", Nothing)
+            ' converted to a date under the current culture.
+            dtpkStartDate.Value = dsList.Rows(0)("Date")
             For i = 0 To dsList.Rows.Count - 1
                 ' The amount goes into the debit or the credit column by DrCr, and the other
                 ' column gets 0.
