@@ -338,7 +338,7 @@ Public Class frmContraVoucher
             ' amount. For example, Dr 500 + Cr 0 saves 500 with DrCr "D".
             Call SaveVoucherEntry(Val(DataGridView1.Rows(i).Cells(Col_HeadID).Value), lVoucherNo, dtpkStartDate.Value, "J", Trim(DataGridView1.Rows(i).Cells(Col_DrCr).Value), _
                 objFun.CurConv(DataGridView1.Rows(i).Cells(Col_DrAmt).Value) + objFun.CurConv(DataGridView1.Rows(i).Cells(Col_CrAmt).Value), _
-                lVoucherDesc, "T", 0, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, "N", 0, "N", 0, 0, 0, 0, 0, 0)
+                Trim(DataGridView1.Rows(i).Cells(Col_Narration).Value), "T", 0, 0, 0, 0, 1, 0, 0, 0, 0, 0, 0, 0, "N", 0, "N", 0, 0, 0, 0, 0, 0)
         Next
         MsgBox("Voucher Number " & lVoucherNo & " Created  Sucessfully")
 
