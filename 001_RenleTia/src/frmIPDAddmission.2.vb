@@ -252,6 +252,15 @@ L0:
             tcReferedBy.SelectedValue = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("RefDrID"), "N")
             tcIPDType.SelectedValue = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("IPDTYPE"), "N")
             tcPanel.SelectedValue = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("PanelID"), "N")
+            tcSurgion.SelectedValue = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("SurgionID"), "N")
+            tcInsurance.SelectedValue = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("InsuranceID"), "N")
+            tcReferedType.SelectedValue = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("ReferedTypeID"), "N")
+            ' SaveIPD writes the admission back whole, so its room, date, time and booking are kept.
+            lRoomId = objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("RoomID"), "N")
+            txtRoomNo.Text = objFun.FindField("RoomMaster", "RoomName", "RoomID", lRoomId)
+            dtpkRegDate.Value = objFun.FindField("IPDHeader", "IPDDate", "IPDID", pIPDID)
+            dtpkRegTime.Value = Today.ToShortDateString() & " " & objFun.CheckNullSetValue(rsetPatientData.Rows(0).Item("IPDTIME"), "S")
+            lAdvRegId = Val(objFun.FindField("IPDHeader", "AdvRegID", "IPDID", pIPDID))
 
         End If
         Exit Sub

@@ -483,7 +483,7 @@ L0:
             ' A zero id means no existing patient was picked through the mobile lookup, so a new
             ' PatientMaster record is created first.
             If lPatientId = 0 Then
-                lPatientId = objFun.GetNextIdbyTable("PATIENTID", "PatientMaster", "")
+                lPatientId = CompanyCode & Trim(objFun.Pad(objFun.GetNextId("EmpID"), 4, "L", "0"))
 
                 ' Sex is stored as its first letter. Male and MCh both give "M", FeMale and FCh
                 ' both give "F", and Other gives "O". The full name is first and last joined by

@@ -215,6 +215,9 @@ L0:
     End Sub
     Private Sub ShowIPDPayments(ByVal pIPDID As Long)
         On Error GoTo L0
+        ' Rows come from code only. Under Mono a row added while the grid shows its new-row line
+        ' takes that line's place and misses the image columns inserted below, and painting it fails.
+        grdPayments.AllowUserToAddRows = False
         grdPayments.Columns.Clear()
         grdPayments.ColumnCount = 8
         grdPayments.Columns(0).Name = "TrnID"

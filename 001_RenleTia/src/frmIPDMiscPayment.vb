@@ -100,8 +100,9 @@ Public Class frmIPDMiscPayment
         Dim Padding As System.Windows.Forms.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
         DataGridView3.RowTemplate.DefaultCellStyle.Padding = Padding
         ' Cell order is relied on elsewhere: cell 1 is saved as PaymentModeID, and cell 3 is
-        ' summed into the total and saved as PAIDAMOUNT.
-        Dim row As String() = New String() {lSr, pPayModeID, pPayMode, pPaidAmt, pChqNo, pChDt, pCardNo, pCardHolderName, pCardExpiry}
+        ' summed into the total and saved as PAIDAMOUNT. One value per column: under Mono extra
+        ' values become extra cells, which the image column added below then cannot paint.
+        Dim row As String() = New String() {lSr, pPayModeID, pPayMode, pPaidAmt}
         DataGridView3.Rows.Add(row)
         clmImage = New DataGridViewImageColumn()
         ' The path is joined by plain concatenation, so lImgFolderPath must end with a separator.
