@@ -82,8 +82,10 @@ Public Class IpdTests
                                Return {row.Cells(4).Value, row.Cells(6).Value, row.Cells(7).Value, row.Cells(8).Value}
                            End Function)
         Assert.Equal({Today.AddDays(3).ToString("dd-MM-yyyy"), "9171000001", "General", "Dr. Duty Doctor"}, shown)
-        Dim booking = App.Rows("Select A.ADVREGSRNO,A.IPDID,P.PatientName From ipdadvreg A,patientmaster P Where A.PatientID=P.PatientID And P.MobileNo='9171000001'")
+        Dim booking = App.Rows("Select A.ADVREGSRNO,A.IPDID,P.PatientName,P.PatientID From ipdadvreg A,patientmaster P Where A.PatientID=P.PatientID And P.MobileNo='9171000001'")
         Assert.Equal({"Ipd Booked", "0"}, {booking.Rows(0)("PatientName"), booking.Rows(0)("IPDID").ToString()})
+        ' The new patient's id comes from the counter registrations and admissions draw theirs from, so no two patients share one.
+        Assert.Equal(CompanyCode & Value("Select EmpID From idcontrol").PadLeft(4, "0"c), booking.Rows(0)("PatientID").ToString())
         Assert.Contains(Ui.Messages, Function(m) m.Contains("Advance Registration Number ADv" & Mid(booking.Rows(0)("ADVREGSRNO"), 4)))
     End Sub
 
@@ -308,11 +310,12 @@ Public Class IpdTests
         Dim bill = PdfText(Sub() d.cmdPrint.PerformClick())
         Dim list = CType(FKey(Keys.F6), frmIPDDischargedPatients)
         Dim listed = PdfText(Sub() ClickRow(list.DataGridView1, 13, "IPD9177001"))
-        IO.File.WriteAllText("/tmp/ipd_pdf.txt", receipt & vbLf & "=====" & vbLf & bill & vbLf & "====" & listed)
-        For Each part In {"IPD9177001", "Mr. Ipd Printed"}
+        For Each part In {"IPD9177001", "Mr. Ipd Printed", "Ipd Plaster", "750.00", "600.00"}
             Assert.Contains(part, receipt)
             Assert.Contains(part, bill)
         Next
+        Assert.Contains("R9177001", receipt)
+        Assert.Matches("Balance\(if any\)\s+150.00", bill)
         Assert.Equal(bill, listed)
     End Sub
 
