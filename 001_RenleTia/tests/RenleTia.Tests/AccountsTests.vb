@@ -6,6 +6,7 @@ Imports System.Text.RegularExpressions
 ''' balance and trial balance, the day books and FA Settings. Each test posts on dates of its own,
 ''' so the reports see only its vouchers.
 ''' </summary>
+<Collection("App")>
 Public Class AccountsTests
     Public Sub New()
         App.Start()

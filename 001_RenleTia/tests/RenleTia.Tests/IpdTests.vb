@@ -2,6 +2,7 @@
 ''' IPD: advance bookings, admissions, the IPD lists, IPD details (update, discharge, bill), charges,
 ''' lab orders and payments with their receipt and bill PDFs, and the unit/ward/room masters.
 ''' </summary>
+<Collection("App")>
 Public Class IpdTests
     Public Sub New()
         App.Start()

@@ -43,6 +43,7 @@ Public Module Ui
 
     ''' <summary>Runs the action on the UI thread and passes its exception on.</summary>
     Public Sub Run(ByVal action As Action)
+        If Not host.InvokeRequired Then action() : Return
         Dim failure As Exception = Nothing
         Dim done = host.BeginInvoke(New Action(Sub()
                                                    Try
