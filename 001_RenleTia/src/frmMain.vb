@@ -178,7 +178,7 @@ L0:
         With objform
             .TopLevel = False
             .FormBorderStyle = FormBorderStyle.None
-            .Dock = DockStyle.Fill
+            .Dock = DockStyle.Top
         End With
         Me.PanelContenar.Controls.Add(objform)
         Me.PanelContenar.Tag = objform
@@ -196,7 +196,7 @@ L0:
         objform = TryCast(Form, Form)
         objform.TopLevel = False
         objform.FormBorderStyle = FormBorderStyle.None
-        objform.Dock = DockStyle.Fill
+        objform.Dock = DockStyle.Top
         Me.PanelContenar.Controls.Add(objform)
         Me.PanelContenar.Tag = objform
         If pModalForm > 0 Then

@@ -866,7 +866,7 @@ namespace ZenleRio
 
         public string KeyPressed(object pActiveControl, int pKeyPressed)
         {
-            string tmpKey = null;
+            string tmpKey = "";
             int workType;
             int workType2;
             int workType3;
@@ -1256,7 +1256,7 @@ namespace ZenleRio
           "sendhttp.php?authkey=AUTH_KEY_PLACEHOLDER&mobiles=",
           mobile,
           " &message='",
-          msg,
+          Uri.EscapeDataString(msg),
           "' &sender=TXTSND&route=4&country=0"
                 };
                 URL = string.Concat(strArray);

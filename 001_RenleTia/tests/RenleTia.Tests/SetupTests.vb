@@ -208,7 +208,7 @@ Public Class SetupTests
                            End Function)
         Assert.Equal({"setupclerk", "Setup Clerk", "9170000001", "clerk@example.com", "Suspended", "Billing"}, shown)
         Dim sms = IO.File.ReadAllLines(Environment.GetEnvironmentVariable("SMS_LOG"))
-        Assert.Contains(sms, Function(l) l.Contains("9170000001") AndAlso l.Contains("Your Login id is setupclerk"))
+        Assert.Contains(sms, Function(l) l.Contains("9170000001") AndAlso l.Contains("Your Login id is setupclerk Thanks & Regards"))
         Ui.OnDialog(Of frmLogin)(Sub(f)
                                      f.cmbUser.Text = "setupclerk"
                                      f.cmdSave.PerformClick()

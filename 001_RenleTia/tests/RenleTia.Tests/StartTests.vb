@@ -62,4 +62,50 @@ Public Class StartTests
         Assert.Equal("hmis", GetSetting("MSP", "hmisdb", "UserPwd", ""))
         Assert.Equal(ConnectionState.Open, objFun.adocn.State)
     End Sub
+
+    <Fact>
+    Public Sub SetupDialogLeavesSettingsAndSessionAsTheyWereAfterAFailedTry()
+        Dim session = Ui.Run(Function() objFun)
+        Ui.OnDialog(Of frmDbSetup)(Sub(f)
+                                       f.txtServer.Text = ""
+                                       f.cmdSave.PerformClick()
+                                       f.txtServer.Text = "127.0.0.1"
+                                       f.txtPassword.Text = "wrong"
+                                       f.cmdSave.PerformClick()
+                                   End Sub)
+        Ui.Run(Sub() Call New frmDbSetup().ShowDialog())
+        Assert.Equal("Server, Database, User and Password Can't be blank", Ui.Messages(0))
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("Access denied"))
+        Assert.Equal("hmis", GetSetting("MSP", "hmisdb", "UserPwd", ""))
+        Assert.Same(session, Ui.Run(Function() objFun))
+        Assert.Equal(ConnectionState.Open, Ui.Run(Function() adocn.State))
+    End Sub
+
+    <Fact>
+    Public Sub TCodeTypedKeyByKeyOpensItsForm()
+        Ui.Run(Sub()
+                   Dim keyDown = GetType(frmMain).GetMethod("txtTCode_KeyDown1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   For Each c In "9999"
+                       keyDown.Invoke(MainForm, {MainForm.txtTCode, New KeyEventArgs(Keys.D9)})
+                       MainForm.txtTCode.AppendText(c)
+                   Next
+                   ' Enter moves on, and leaving the box runs its T-code.
+                   GetType(frmMain).GetMethod("txtTCode_LostFocus1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {MainForm.txtTCode, EventArgs.Empty})
+               End Sub)
+        Assert.Equal("frmAdmin", Ui.Run(Function() MainForm.PanelContenar.Tag.GetType().Name))
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub HostedFormSettlesAtOneSize()
+        Dim resizes = 0
+        Ui.Run(Sub()
+                   GetType(frmMain).GetMethod("frmMain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {MainForm, New KeyEventArgs(Keys.F2)})
+                   AddHandler CType(MainForm.PanelContenar.Tag, Form).Resize, Sub() resizes += 1
+               End Sub)
+        Threading.Thread.Sleep(1000)
+        Dim settled = Ui.Run(Function() resizes)
+        Threading.Thread.Sleep(1000)
+        Assert.Equal(settled, Ui.Run(Function() resizes))
+    End Sub
 End Class
