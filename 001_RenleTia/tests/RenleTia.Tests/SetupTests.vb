@@ -184,6 +184,7 @@ Public Class SetupTests
     ''' <summary>Issue 8: frmAddNewUser adds and edits a user from frmUserList.</summary>
     <Fact>
     Public Sub UserAddedFromTheListGetsItsLoginBySmsAndOnceSuspendedIsRefusedAtLogin()
+        Dim smsSeen = IO.File.ReadAllLines(Environment.GetEnvironmentVariable("SMS_LOG")).Length
         Dim list = CType(App.OpenMenu("btnAdmin", "User Login"), frmUserList)
         Ui.OnDialog(Of frmAddNewUser)(Sub(f)
                                           f.txtUserName.Text = "setupclerk"
@@ -207,7 +208,7 @@ Public Class SetupTests
                                Return Texts(RowOf(list.DataGridView1, "setupclerk"), 2, 7)
                            End Function)
         Assert.Equal({"setupclerk", "Setup Clerk", "9170000001", "clerk@example.com", "Suspended", "Billing"}, shown)
-        Dim sms = IO.File.ReadAllLines(Environment.GetEnvironmentVariable("SMS_LOG"))
+        Dim sms = IO.File.ReadAllLines(Environment.GetEnvironmentVariable("SMS_LOG")).Skip(smsSeen)
         Assert.Contains(sms, Function(l) l.Contains("9170000001") AndAlso l.Contains("Your Login id is setupclerk Thanks & Regards"))
         Ui.OnDialog(Of frmLogin)(Sub(f)
                                      f.cmbUser.Text = "setupclerk"
