@@ -37,9 +37,9 @@ Partial Module PdfReports
 
         lStrQuery = " Select I.OPDID,OPDSRNO,DATE_FORMAT(I.OPDdate,'%d-%m-%Y') as OPDate,GPREGIX,CONCAT( GPREGIX,' ',GARDIANNAME) as GName,PATIENTCODE,"
         lStrQuery += " CONCAT( p.prefix,' ',PatientName) AS NAME,P.address1 ,I.AGEYRS,SEX,"
-        ' A cancelled receipt reports 0 paid, and the item query below zeroes rate and amounts for
-        ' cancelled lines in the same way.
-        lStrQuery += " MobileNo,if(CANCELSTATUS='C',0,PaidAmount) as PAmount,OLDReceiptNo, "
+        ' PAmount is what the bill's receipts paid, a cancelled receipt counting 0; the item query
+        ' below zeroes rate and amounts for cancelled lines in the same way.
+        lStrQuery += " MobileNo,(Select Sum(if(X.CANCELSTATUS='C',0,X.PaidAmount)) From PaymentDetail X Where X.TransID=D.TransID And X.PaymentTypeID=D.PaymentTypeID And X.Branchid=D.Branchid) as PAmount,OLDReceiptNo, "
         lStrQuery += " PYTMODE,PYTTYPE, concat(c.prefix,' ',c.consultantName) as CName,"
         lStrQuery += "   ( SELECT INSURANCECOMPNAME FROM insurancemaster Q WHERE Q.INSURANCEID=I.InsuranceID "
         lStrQuery += "   AND Q.branchid=I.Branchid) AS IName, "
@@ -247,9 +247,9 @@ Partial Module PdfReports
 
             lStrQuery &= " And s.deptid=d.deptid and s.branchid=d.branchid AND "
             lStrQuery &= " ID.PAYMENTID=N.PAYMENTID AND ID.BRANCHID=N.BRANCHID "
-            ' The items are limited to the current branch and this payment, which matches the
+            ' The items are limited to the current branch and this receipt's bill, which matches the
             ' branch restriction on the header query.
-            lStrQuery &= " AND ID.BRANCHID=" & Boid & "  AND ID.Paymentid=" & Val(pReceiptid) & "   and IPDDETAIL='Y' "
+            lStrQuery &= " AND ID.BRANCHID=" & Boid & "  AND ID.OPDID=" & Val(dtBillView.Rows(0).Item("OPDID")) & "   and IPDDETAIL='Y' "
             lStrQuery &= " And ID.ConsultantID=C.ConsultantID and ID.Branchid=C.Branchid "
             lStrQuery &= " Union All "
             lStrQuery &= " Select distinct ID.OPDID,d.deptname as SERVICENAME ,0 ,0,sum(Amount) ,0,sum(DISCAMT) , "
@@ -260,7 +260,7 @@ Partial Module PdfReports
             lStrQuery &= " and s.deptid=d.deptid and s.branchid=d.branchid "
 
             lStrQuery &= " AND ID.PAYMENTID=N.PAYMENTID AND ID.BRANCHID=N.BRANCHID "
-            lStrQuery &= " AND ID.BRANCHID=" & Boid & "  AND ID.Paymentid=" & Val(pReceiptid) & " and IPDDETAIL='N' "
+            lStrQuery &= " AND ID.BRANCHID=" & Boid & "  AND ID.OPDID=" & Val(dtBillView.Rows(0).Item("OPDID")) & " and IPDDETAIL='N' "
             lStrQuery &= " And ID.ConsultantID=C.ConsultantID and ID.Branchid=C.Branchid "
 
             ' The grouping keeps departments apart per visit, repeat-order type and consultant, so

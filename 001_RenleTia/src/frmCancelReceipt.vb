@@ -68,6 +68,10 @@ Public Class frmCancelReceipt
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim sSql As String
         Dim pReturnValue As String
+        If lPaymentID = 0 Then
+            MsgBox("Receipt not found", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If Len(Trim(txtRemarks.Text)) = 0 Then
             MsgBox("Reason for Cancellation not specified", MsgBoxStyle.Information)
             Exit Sub
@@ -117,6 +121,8 @@ Public Class frmCancelReceipt
     End Sub
 
     Private Sub txtReceiptno_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtReceiptno.TextChanged
+        ' A changed number forgets the receipt looked up before; ShowDetail sets it again when the number matches.
+        lPaymentID = 0
 
     End Sub
 

@@ -46,8 +46,8 @@ Public Class frmDrNotes
             strCmd = strCmd & " " & lUserId & " ,'" & Format(Now.Date, "yyyy/MM/dd") & "'  "
             strCmd = strCmd & " )  "
             objFun.SaveStrSqlFun(strCmd)
+            MsgBox("Notes saved to Patient record")
         End If
-        MsgBox("Notes saved to Patient record")
         Me.Close()
     End Sub
 

@@ -134,7 +134,7 @@ Public Class frmHMISReports
             frmMain.FormPanel(frmR, 0)
         ElseIf RadioButton1.Checked = True Then
             ' The IPD Register opens modally and gets no dates, filter or OPD/IPD flag.
-            frmPDFViewer.ShowDialog()
+            frmIPDRegister.ShowDialog()
         ElseIf OptDailyCollection.Checked = True Then
             Call PrintDailyCollection(dtpkFrom.Value, dtpkTo.Value, lFilter, 0, lOPIPFlag)
         End If

@@ -127,7 +127,7 @@ L0:
         DataGridView1.Columns(5).Width = DataGridView1.Width * 15 / 100
         DataGridView1.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Call CalListTotalSummary()
+        Call CalListTotalServicesDetails(2, 3, 4, 5)
         Exit Sub
 L0:
         MsgBox(Err.Description)
@@ -298,30 +298,33 @@ L0:
         DataGridView1.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(7, 8, 9, 10)
         Exit Sub
 L0:
         MsgBox(Err.Description)
     End Sub
-    Private Sub CalListTotalServicesDetails()
+    ''' <summary>
+    ''' The totals line: the count adds up column pCntCol (or counts the rows when pCntCol is -1),
+    ''' followed by the total of each amount column in pAmtCols.
+    ''' </summary>
+    Private Sub CalListTotalServicesDetails(ByVal pCntCol As Integer, ByVal ParamArray pAmtCols() As Integer)
         On Error Resume Next
-        lBasic = 0
-        lDisc = 0
-        lNet = 0
+        Dim lAmts As String = ""
         lcnt = 0
 
 
         Dim i As Integer
-        For i = 0 To DataGridView1.Rows.Count
-
-            lcnt = lcnt + Val(DataGridView1.Rows(i).Cells(7).Value)
-            lBasic = lBasic + Val(DataGridView1.Rows(i).Cells(8).Value)
-            lDisc = lDisc + Val(DataGridView1.Rows(i).Cells(9).Value)
-            lNet = lNet + Val(DataGridView1.Rows(i).Cells(10).Value)
-
+        For i = 0 To DataGridView1.Rows.Count - 1
+            If Not DataGridView1.Rows(i).IsNewRow Then lcnt = lcnt + If(pCntCol < 0, 1, Val(DataGridView1.Rows(i).Cells(pCntCol).Value))
         Next i
-        lblCount.Text = "Total Count : " & lcnt & " Total Amount: " & objFun.MAKELONG(objFun.FCurrency(lBasic), 15, True, True) & Space(5) _
-          & objFun.MAKELONG(objFun.FCurrency(lDisc), 15, True, True) & Space(5) & objFun.MAKELONG(objFun.FCurrency(lNet), 15, True, True) & Space(5)
+        For Each c In pAmtCols
+            lBasic = 0
+            For i = 0 To DataGridView1.Rows.Count - 1
+                lBasic = lBasic + Val(DataGridView1.Rows(i).Cells(c).Value)
+            Next i
+            lAmts = lAmts & objFun.MAKELONG(objFun.FCurrency(lBasic), 15, True, True) & Space(5)
+        Next
+        lblCount.Text = "Total Count : " & lcnt & If(lAmts = "", "", " Total Amount: " & lAmts)
     End Sub
     Sub PrintIPDBalanceReport()
         Sql = "  " & vbTab & "SELECT IH.IPDID,oldipdno,patientname,admissiondate,consultantname,roomname,panelname ,ih.IPDAMT,ih.PAIDAMT, ih.IPDBALAMT"
@@ -347,7 +350,7 @@ L0:
         DataGridView1.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(-1, 7, 8, 9)
     End Sub
 
     Public Sub PrintDrWiseRegSumm()
@@ -361,7 +364,7 @@ L0:
         Sql = Sql & " sum(PAIDAMOUNT) as TotalAmt "
         Sql = Sql & " from PAYMENTDETAIL P,paymenttypemaster t,Registration IH,PatientMaster PM ,"
         Sql = Sql & " PanelMaster N,ConsultantMaster C,UserMaster U,paymentmode E,DepartmentMaster D "
-        Sql = Sql & " Where P.PaymentTypeID = t.pyttypeid   and p.branchid=t.branchid   "
+        Sql = Sql & " Where P.PaymentTypeID = t.pyttypeid And P.PaymentTypeID<>" & lRefundID & "   and p.branchid=t.branchid   "
         Sql = Sql & " and p.transid=ih.regid and p.branchid=ih.branchid "
         Sql = Sql & " And IH.DeptId=D.DeptID and IH.branchid=d.branchid"
         Sql = Sql & " And P.UserID=U.Userid  And p.paymentmodeid=e.pytmodeid and p.branchid=e.branchid "
@@ -389,7 +392,7 @@ L0:
         For i = 2 To DataGridView1.ColumnCount - 1
             DataGridView1.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next i
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(6, 3, 5, 7)
         Exit Sub
 L0:
         MsgBox(Err.Description)
@@ -403,7 +406,7 @@ L0:
         Sql = Sql & " panelname as Panel,concat(C.PREFIX,'-',consultantname) as ConsultantName,username "
         Sql = Sql & " from PAYMENTDETAIL P,paymenttypemaster t,Registration IH,PatientMaster PM ,"
         Sql = Sql & " PanelMaster N,ConsultantMaster C,UserMaster U,paymentmode E "
-        Sql = Sql & " where P.PaymentTypeID = t.pyttypeid   and p.branchid=t.branchid   "
+        Sql = Sql & " where P.PaymentTypeID = t.pyttypeid And P.PaymentTypeID<>" & lRefundID & "   and p.branchid=t.branchid   "
         Sql = Sql & " And p.transid=ih.regid and p.branchid=ih.branchid "
         Sql = Sql & " And P.UserID=U.Userid  And p.paymentmodeid=e.pytmodeid and p.branchid=e.branchid "
         Sql = Sql & " and ih.panelid= n.panelid and ih.branchid=n.branchid   "
@@ -426,7 +429,7 @@ L0:
         DataGridView1.Columns(10).Width = DataGridView1.Width * 8 / 100
         DataGridView1.Columns(11).Width = DataGridView1.Width * 8 / 100
         DataGridView1.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(-1, 9)
         Exit Sub
 L0:
         MsgBox(Err.Description)
@@ -440,7 +443,7 @@ L0:
         Sql = Sql & "  Count(*) as 'Total' "
         Sql = Sql & "  From PAYMENTDETAIL P,paymenttypemaster t,Registration IH,PatientMaster PM ,"
         Sql = Sql & " PanelMaster N,ConsultantMaster C,UserMaster U,paymentmode E "
-        Sql = Sql & "  Where P.PaymentTypeID = t.pyttypeid And P.branchid = t.branchid"
+        Sql = Sql & "  Where P.PaymentTypeID = t.pyttypeid And P.PaymentTypeID<>" & lRefundID & " And P.branchid = t.branchid"
         Sql = Sql & "  AND ifnull(P.CANCELSTATUS,'N')<>'C' "
         Sql = Sql & "  And p.transid=ih.regid and p.branchid=ih.branchid  And P.UserID=U.Userid  And p.paymentmodeid=e.pytmodeid "
         Sql = Sql & "  And p.branchid=e.branchid  and ih.panelid= n.panelid and ih.branchid=n.branchid "
@@ -460,7 +463,7 @@ L0:
         For i = 1 To DataGridView1.ColumnCount - 1
             DataGridView1.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next i
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(5)
         Exit Sub
 L0:
         MsgBox(Err.Description)
@@ -471,7 +474,7 @@ L0:
         Sql = Sql & "  From PAYMENTDETAIL P,paymenttypemaster t,Registration IH,"
         Sql = Sql & " PatientMaster PM ,PanelMaster N,ConsultantMaster C, "
         Sql = Sql & "  UserMaster U,paymentmode E  "
-        Sql = Sql & " Where P.PaymentTypeID = t.pyttypeid and p.branchid=t.branchid   and p.transid=ih.regid and p.branchid=ih.branchid  "
+        Sql = Sql & " Where P.PaymentTypeID = t.pyttypeid And P.PaymentTypeID<>" & lRefundID & " and p.branchid=t.branchid   and p.transid=ih.regid and p.branchid=ih.branchid  "
         Sql = Sql & "  And P.UserID=U.Userid And p.paymentmodeid=e.pytmodeid and p.branchid=e.branchid  "
         Sql = Sql & "  And ih.panelid= n.panelid and ih.branchid=n.branchid And ih.drinchargeid =c.consultantid "
         Sql = Sql & "  And ih.branchid=c.branchid  and ih.patientid=pm.patientid and p.branchid=pm.branchid "
@@ -488,7 +491,7 @@ L0:
         For i = 2 To DataGridView1.ColumnCount - 1
             DataGridView1.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next i
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(2, 3)
         Exit Sub
 L0:
         MsgBox(Err.Description)
@@ -500,7 +503,7 @@ L0:
         Sql = Sql & "  From PAYMENTDETAIL P,paymenttypemaster t,Registration IH,"
         Sql = Sql & " PatientMaster PM ,PanelMaster N,ConsultantMaster C, "
         Sql = Sql & "  UserMaster U,paymentmode E  "
-        Sql = Sql & " Where P.PaymentTypeID = t.pyttypeid and p.branchid=t.branchid   and p.transid=ih.regid and p.branchid=ih.branchid  "
+        Sql = Sql & " Where P.PaymentTypeID = t.pyttypeid And P.PaymentTypeID<>" & lRefundID & " and p.branchid=t.branchid   and p.transid=ih.regid and p.branchid=ih.branchid  "
         Sql = Sql & "  And P.UserID=U.Userid And p.paymentmodeid=e.pytmodeid and p.branchid=e.branchid  "
         Sql = Sql & "  And ih.panelid= n.panelid and ih.branchid=n.branchid And ih.drinchargeid =c.consultantid "
         Sql = Sql & "  And ih.branchid=c.branchid  and ih.patientid=pm.patientid and p.branchid=pm.branchid "
@@ -516,7 +519,7 @@ L0:
         For i = 2 To DataGridView1.ColumnCount - 1
             DataGridView1.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next i
-        Call CalListTotalServicesDetails()
+        Call CalListTotalServicesDetails(2, 3)
         Exit Sub
 L0:
         MsgBox(Err.Description)

@@ -116,11 +116,14 @@ Public Class OpdClinicTests
         Ui.OnDialog(Of OPDPatientConsultation)(
             Sub(c)
                 Assert.Contains("Queue Patient", c.lblPat.Text)
-                Ui.OnDialog(Of frmDrNotes)(Sub(n)
-                                               n.txtNote1.Text = "Fever for three days"
-                                               n.cmdNewVisit.PerformClick()
-                                           End Sub)
+                For Each typed In {"Ok", "Fever for three days"}
+                    Ui.OnDialog(Of frmDrNotes)(Sub(n)
+                                                   n.txtNote1.Text = typed
+                                                   n.cmdNewVisit.PerformClick()
+                                               End Sub)
+                Next
                 c.TabControl1.SelectedTab = c.tabNotes
+                c.Button2.PerformClick()
                 c.Button2.PerformClick()
                 Ui.OnDialog(Of frmDrPrescription)(Sub(p)
                                                       p.txtName.Text = "Paracip" & item
@@ -150,6 +153,8 @@ Public Class OpdClinicTests
         Assert.Equal("Twice a day", rx("Pridiocity"))
         Assert.Equal(1, CInt(App.Rows("Select Consultationdone From Registration Where RegID=" & v.RegId).Rows(0)(0)))
         Assert.Contains("Consultation Done", Ui.Messages)
+        ' The note under six characters was refused without being called saved.
+        Assert.Equal(1, Ui.Messages.Where(Function(m) m = "Notes saved to Patient record").Count())
         ' The closed visit leaves the pending queue.
         Ui.Run(Sub()
                    queue.optPending.Checked = True
@@ -232,6 +237,24 @@ Public Class OpdClinicTests
         Assert.Equal(4, Ui.Messages.Where(Function(m) m = "Receipt Cancelled Successfully").Count())
         Assert.Equal(1, CInt(App.Rows("Select REGCANCEL From Registration Where RegID=" & v.RegId).Rows(0)(0)))
         Assert.Equal({1, 1}, App.Rows("Select OPDCANCELSTATUS From OPDHeader Where PatientID=" & v.PatientId & " Order by OPDID").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+    End Sub
+
+    <Fact>
+    Public Sub CancelReceiptWithANumberThatMatchesNothingCancelsNothing()
+        Dim v = AddVisit("Kept Patient", Today, 250)
+        Dim f = CType(App.OpenMenu("btnOPD", "Cancel Receipt"), frmCancelReceipt)
+        Ui.Answer("Are you sure you want to Cancel", DialogResult.Yes)
+        Ui.Run(Sub()
+                   f.optReg.Checked = True
+                   For Each no In {v.ReceiptNo, "R999999"}
+                       f.txtReceiptno.Text = no
+                       Raise(f.txtReceiptno, "OnLostFocus", EventArgs.Empty)
+                   Next
+                   f.txtRemarks.Text = "Wrong number"
+                   f.cmdSave.PerformClick()
+               End Sub)
+        Assert.Equal({"Receipt not found"}, Ui.Messages)
+        Assert.Equal(250D, CDec(App.Rows("Select PaidAmount From PaymentDetail Where PaymentID=" & v.PaymentId).Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -352,6 +375,36 @@ Public Class OpdClinicTests
         Assert.Contains("|Duty Doctor|Ward 7|General|5000.00|2000.00|3000.00", balance)
         Assert.Contains("|Duty Doctor|Xray Chest|2.00|900.00|0.00|900.00", ShowReport("btnIPD", {"OptDrServicesSummary", "OPDIPD"}))
         Assert.Empty(Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub HmisReportsLeaveRefundsOutTotalTheirOwnColumnsAndOpenTheIpdRegister()
+        Dim v = ReportData()
+        AddPayment(v.RegId, NewId("PaymentID", "PaymentDetail"), "REF" & v.RegId, 100, ReportDay, "REG", 1, lRefundID)
+        For Each r In {("optDrWiseRegSumm", "|Dr.-Duty Doctor|2|650.00|0|0.00|2|650.00", "Total Count : 2 Total Amount: 650.00 0.00 650.00"),
+                       ("optDrWiseRegdtl", "|Report Patient|", "Total Count : 2 Total Amount: 650.00"),
+                       ("optAgeWiseReg", "|0|0|0|2|2", "Total Count : 2"),
+                       ("optPanelWiseRegSumm", "|General|1|400.00", "Total Count : 2 Total Amount: 650.00"),
+                       ("optServiceSum", "|Xray Chest|1.00|750.00", "Total Count : 1 Total Amount: 750.00 0.00 750.00")}
+            Dim grid = ShowReport("btnOPD", {r.Item1})
+            Assert.Contains(r.Item2, grid)
+            Assert.DoesNotContain("REF" & v.RegId, grid)
+            Assert.Equal(r.Item3, Ui.Run(Function() System.Text.RegularExpressions.Regex.Replace(CType(MainForm.PanelContenar.Tag, frmReportView).lblCount.Text, "\s+", " ").Trim()))
+        Next
+
+        Dim hmis = CType(App.OpenMenu("btnIPD", "Reports"), frmHMISReports)
+        Dim listed As String = Nothing
+        Ui.OnDialog(Of frmIPDRegister)(Sub(f)
+                                           f.dtpkFrom.Value = ReportDay
+                                           f.dtpkTo.Value = ReportDay
+                                           f.cmdShow.PerformClick()
+                                           listed = GridText(f.DataGridView1)
+                                       End Sub)
+        Ui.Run(Sub()
+                   hmis.RadioButton1.Checked = True
+                   Raise(hmis.PicPrint, "OnClick", EventArgs.Empty)
+               End Sub)
+        Assert.Contains("Report Patient", listed)
     End Sub
 
     <Fact>

@@ -372,12 +372,25 @@ Public Class OpdRegistrationTests
         Assert.Equal(1, h.Count)
         Dim pd = App.Rows("Select * From PaymentDetail Where TransID=" & h(0)("OPDID") & " Order by PaymentModeID").Rows
         Assert.Equal({300D, 200D}, pd.Cast(Of DataRow).Select(Function(x) CDec(x("PaidAmount"))))
-        Assert.Equal(1, pdfs.Count)
-        Assert.Contains(ecg, PdfText(pdfs(0)))
         ' The registration list shows what the patient was billed today, and its total.
         Ui.Run(Sub() list.cmdShow.PerformClick())
         Assert.Equal(500, Ui.Run(Function() Val(list.DataGridView1.Rows(0).Cells(9).Value)))
         Assert.EndsWith("500.00", Ui.Run(Function() list.lblCount.Text))
+        ' The bill printed on saving and from each of its two rows in the bill list shows its line and both receipts.
+        Dim billList = CType(App.OpenMenu("btnOPD", "OPD Billing"), frmOPDBillList)
+        Ui.Run(Sub()
+                   For Each x In billList.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(y) CStr(y.Cells(1).Value) = CStr(h(0)("OPDSrNo"))).ToList()
+                       CatchPdf(pdfs)
+                       ClickCell(billList.DataGridView1, 8, x.Index)
+                   Next
+               End Sub)
+        Assert.Equal(3, pdfs.Count)
+        For Each pdf In pdfs
+            Dim text = PdfText(pdf)
+            Assert.Contains(ecg, text)
+            Assert.Matches("Total Paid\s+500\.00", text)
+            Assert.Matches("Balance\(if any\)\s+0\.00", text)
+        Next
     End Sub
 
     <Fact>
