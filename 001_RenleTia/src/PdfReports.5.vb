@@ -167,7 +167,7 @@ Partial Module PdfReports
                 If lgrpName = 0 Or lgrpName <> rsItem.Rows(x)!LabGroupID Then
                     lgrpName = rsItem.Rows(x)!LabGroupID
                     lPrintText = lPrintText & "<tr height='" & lRowHeight & "'>"
-                    lPrintText = lPrintText & "<td  colspan='5' style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'><b>" & rsItem.Rows(x)!LabGroupDesc & "</b></td>"
+                    lPrintText = lPrintText & "<td  colspan='6' style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'><b>" & rsItem.Rows(x)!LabGroupDesc & "</b></td>"
                     lPrintText = lPrintText & "</tr>"
 
                     ' A value counts as out of range only when it is strictly below the lower

@@ -28,13 +28,14 @@ Public Class frmLabGroupAdd
         Dim dt As DataTable
 
         On Error GoTo Err_ShowRecord
-        StrSql = " SELECT   LabGroupID,LabGroupDesc FROM   labgroupmaster "
+        StrSql = " SELECT   LabGroupID,LabGroupDesc,disporder FROM   labgroupmaster "
         StrSql = StrSql & " Where LabGroupID=" & ID & "  AND Branchid=" & Val(Boid)
 
         dt = objFun.GetDataTable(StrSql)
         If dt.Rows.Count > 0 Then
             txtDeptName.Text = objFun.CheckNullSetValue(dt.Rows(0)("LabGroupDesc").ToString, "S")
             ID = objFun.CheckNullSetValue(dt.Rows(0)("LabGroupID").ToString, "N")
+            txtDisporder.Text = objFun.CheckNullSetValue(dt.Rows(0)("disporder").ToString, "N")
         End If
         Exit Sub
 
@@ -57,13 +58,13 @@ Err_ShowRecord:
         End If
         StrSql = " INSERT INTO labgroupmaster ("
         StrSql = StrSql & " LabGroupID,LabGroupDesc,  "
-        StrSql = StrSql & " BRANCHID,edate,userid "
+        StrSql = StrSql & " BRANCHID,edate,userid,disporder "
         StrSql = StrSql & " )"
         ' The description is trimmed and escaped because it is placed inside single quotes in the
         ' SQL text.
         StrSql = StrSql & " VALUES (" & Val(ID) & ",'" & MySqlHelper.EscapeString(Trim(txtDeptName.Text)) & "',  "
         ' edate is stored to the minute only.
-        StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & " )"
+        StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & "," & Val(txtDisporder.Text) & " )"
         ' StrSql is reused to hold the helper's result; an empty string means the insert
         ' succeeded.
         StrSql = objFun.SaveStrSqlFun(StrSql)

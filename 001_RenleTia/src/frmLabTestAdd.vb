@@ -64,6 +64,7 @@ Public Class frmLabTestAdd
             txtServiceName.Text = objFun.CheckNullSetValue(dtTemp.Rows(0)("LabHeadName").ToString, "S")
             txtOPRate.Text = objFun.CheckNullSetValue(dtTemp.Rows(0)("LabOPRate").ToString, "N")
             txtIPDRate.Text = objFun.CheckNullSetValue(dtTemp.Rows(0)("LabIPDRate").ToString, "N")
+            txtDispOrder.Text = objFun.CheckNullSetValue(dtTemp.Rows(0)("disporder").ToString, "N")
             ' Works only because populatecombo has already bound tcDept in Load.
             tcDept.SelectedValue = objFun.CheckNullSetValue(dtTemp.Rows(0)("LabGroupId").ToString, "N")
 

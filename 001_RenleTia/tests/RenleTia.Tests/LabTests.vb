@@ -21,9 +21,16 @@ Public Class LabTests
         Dim groups = CType(App.OpenMenu("btnLab", "Setup", "Lab Groups"), frmLabGroups)
         Ui.OnDialog(Of frmLabGroupAdd)(Sub(f)
                                            f.txtDeptName.Text = "Haematology " & key
+                                           f.txtDisporder.Text = "2"
                                            f.cmdSave.PerformClick()
                                        End Sub)
         Ui.Run(Sub() groups.cmdUser.PerformClick())
+        ' Edit (column 2) saves the group again with the display order it shows.
+        Ui.OnDialog(Of frmLabGroupAdd)(Sub(f) f.cmdSave.PerformClick())
+        Ui.Run(Sub()
+                   groups.cmdShow.PerformClick()
+                   ClickCell(groups.DataGridView1, 2, groups.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Haematology " & key).Index)
+               End Sub)
         Dim units = CType(App.OpenMenu("btnLab", "Setup", "Lab Units"), frmLabUnits)
         Ui.OnDialog(Of frmLabUnitAdd)(Sub(f)
                                           f.txtDeptName.Text = "g/dL " & key
@@ -44,6 +51,7 @@ Public Class LabTests
                                           f.tcDept.SelectedIndex = f.tcDept.FindStringExact("Haematology " & key)
                                           f.txtOPRate.Text = "150"
                                           f.txtIPDRate.Text = "200"
+                                          f.txtDispOrder.Text = "3"
                                           f.cmbType.SelectedIndex = 0
                                           f.tdUnit.SelectedIndex = f.tdUnit.FindStringExact("g/dL " & key)
                                           For Each range In {"Male 13 17", "FeMale 12 15"}
@@ -61,9 +69,9 @@ Public Class LabTests
                                       End Sub)
         Ui.Run(Sub() tests.cmdNewVisit.PerformClick())
 
-        Dim head = App.Rows("Select H.ServiceID,LabOPRate,LabIPDRate,G.LabGroupDesc,H.LabHeadID From labheads H,labgroupmaster G Where H.LabGroupID=G.LabGroupID And H.LabHeadName='Haemoglobin " & key & "'")
+        Dim head = App.Rows("Select H.ServiceID,LabOPRate,LabIPDRate,G.LabGroupDesc,G.disporder,H.DISPORDER,H.LabHeadID From labheads H,labgroupmaster G Where H.LabGroupID=G.LabGroupID And H.LabHeadName='Haemoglobin " & key & "'")
         Dim id = head.Rows(0)("LabHeadID")
-        Assert.Equal({serviceId & " 150 200 Haematology " & key & " " & id}, Texts(head))
+        Assert.Equal({serviceId & " 150 200 Haematology " & key & " 2 3 " & id}, Texts(head))
         Dim ranges = "Select SEX,LOWERVALUE,UPPERVALUE,LABUNITNAME,ResultType From labheadsnormalvalues N,labunitmaster U Where N.UnitID=U.LabUnitID And LabHeadId=" & id & " Order by SEX"
         Dim expected = {"F 12.00 15.00 g/dL " & key & " R", "M 13.00 17.00 g/dL " & key & " R"}
         Assert.Equal(expected, Texts(App.Rows(ranges)))
@@ -79,7 +87,7 @@ Public Class LabTests
                    tests.cmdShow.PerformClick()
                    ClickCell(tests.DataGridView1, 5, RowWith(tests.DataGridView1, 0, id))
                End Sub)
-        Assert.Equal(175D, App.Rows("Select LabOPRate From labheads Where LabHeadID=" & id).Rows(0)(0))
+        Assert.Equal({"175 3"}, Texts(App.Rows("Select LabOPRate,DISPORDER From labheads Where LabHeadID=" & id)))
         Assert.Equal(expected, Texts(App.Rows(ranges)))
         Assert.Equal(1, App.Rows("Select * From labheadprecautions Where HeadId=" & id).Rows.Count)
 
@@ -155,6 +163,8 @@ Public Class LabTests
         For Each part In {"OPD Lab Report", lab, "Arun " & key, "Blood " & key, "Hb " & key, "12.50", "13.00-17.00", "PCV " & key, "52.00", "RBC " & key, "5.20", "Checked"}
             Assert.Contains(part, text)
         Next
+        ' Each result prints on its own row, after its number.
+        Assert.Matches("(?m)^\s*1\s+Hb " & key & "\s+12\.50", text)
         Assert.Equal({"12.50", "52.00"}, BoldResults(pdf))
         Assert.Equal({"3.80", "47.00"}, BoldResults(PrintFromList(list.DataGridView1, list.tcStatus, list.cmdShow, 0, female)))
     End Sub
