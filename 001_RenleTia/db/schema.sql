@@ -1110,6 +1110,7 @@ CREATE TABLE strequisitionheader (
 );
 CREATE TABLE strequisitiondetail (
   reqid decimal(18,0),
+  ITEMID decimal(18,0),
   QuantityIssued decimal(18,2) DEFAULT 0,
   branchid decimal(18,0)
 );
@@ -1188,6 +1189,11 @@ INSERT INTO departmentmaster (deptid, deptname, DISPORDER, IPDDETAIL, OPDDETAILS
 INSERT INTO consultantmaster (ConsultantID, prefix, consultantName, deptid, EmpUserId, NOTINUSE, DispOrder, BRANCHID)
 VALUES (1, 'Dr.', 'Duty Doctor', 1, 1, 0, 1, 1);
 INSERT INTO sexmaster VALUES (1, 'Male', 1, 1, 1, NULL, 0), (2, 'FeMale', 1, 1, 1, NULL, 0);
+-- Stores: item stages, units and GST rates (frmItemCategoryAdd, frmItemsMaster; GST searches want IsGST=1 in the branch).
+INSERT INTO stage_master (sid, Stage_Desc) VALUES (1, 'Raw Material'), (2, 'Semi Finished'), (3, 'Finished Goods');
+INSERT INTO unitmaster (unitid, UnitName) VALUES (1, 'Nos'), (2, 'Strip'), (3, 'Bottle'), (4, 'Box');
+INSERT INTO levismaster (LEVISID, levis, TAXCHARGE, IsGST, BRANCHID) VALUES
+  (1, 'GST 0%', 0, 1, 1), (2, 'GST 5%', 5, 1, 1), (3, 'GST 12%', 12, 1, 1), (4, 'GST 18%', 18, 1, 1);
 
 INSERT INTO ipddefaultvalues (BRANCHID, PAYMENTMODEID, PAYMENTTYPEID, REFUNDID, CREDITNOTEID, PANELID,
   IPDTYPEID, VISITTYPEID, INSURANCEID, REFEREDTYPEID, RELIGIONID, DRID, DEPTID, IPDADVTYPEID,

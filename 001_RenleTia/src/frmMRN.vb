@@ -319,7 +319,7 @@ Public Class frmMRN
         DataGridView1.Columns(Col_NetAmount).Name = "NetAmt"
         DataGridView1.Columns(Col_MRP).Name = "MRP"
     End Sub
-    Private Sub FillGridItems(ByVal lSr As Integer, ByVal pItemId As Integer, ByVal ItemName As String, ByVal BatchNo As String, ByVal Expiry As Date, ByVal pItemQty As Integer, ByVal pItemRATE As Integer, ByVal pGSTID As Long, ByVal pGSTRate As Double, ByVal pMRP As String)
+    Private Sub FillGridItems(ByVal lSr As Integer, ByVal pItemId As Integer, ByVal ItemName As String, ByVal BatchNo As String, ByVal Expiry As Date, ByVal pItemQty As Double, ByVal pItemRATE As Double, ByVal pGSTID As Long, ByVal pGSTRate As Double, ByVal pMRP As String)
         ' Any runtime error in this routine is skipped and the next statement runs. A failure such
         ' as an unreadable image file still lets the totals be recalculated.
         On Error Resume Next

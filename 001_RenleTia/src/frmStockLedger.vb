@@ -52,9 +52,9 @@ Public Class frmStockLedger
         ssql = ssql & "        UNION ALL "
         ssql = ssql & " SELECT sh.ReqId,0 As OpBal,ReqNo,DATE_FORMAT(ReqDate , '%d-%m-%Y'),0,SUM(sd.QuantityIssued) AS Qty"
         ssql = ssql & " FROM strequisitionheader sh,strequisitiondetail sd"
-        ssql = ssql & " WHERE(sh.reqid = sd.reqid And sh.branchid = sd.branchid)"
+        ssql = ssql & " WHERE(sh.reqid = sd.reqid And sh.branchid = sd.branchid) AND sd.itemid=" & lItemId
         ssql = ssql & " AND DATE_FORMAT(ReqDate,'%Y-%m-%d')>='" & Format(dtpkStartDate.Value, "yyyy-MM-dd") & "' "
-        ssql = ssql & " AND DATE_FORMAT(ReqDate,'%Y-%m-%d')<='" & Format(dtpkEndDate.Value, "yyyy-MM-dd") & "'"
+        ssql = ssql & " AND DATE_FORMAT(ReqDate,'%Y-%m-%d')<='" & Format(dtpkEndDate.Value, "yyyy-MM-dd") & "' GROUP BY sh.ReqId"
 
         MyView = Nothing
         MyView = objFun.GetDataTable(ssql)

@@ -1,0 +1,89 @@
+''' <summary>
+''' The STORES menu on the database schema.sql makes: item categories, groups and items, the MRN
+''' that receives them from a supplier, and the stock ledger of an item.
+''' </summary>
+<Collection("App")>
+Public Class StoresTests
+    Public Sub New()
+        App.Start()
+    End Sub
+
+    ''' <summary>Calls a control's protected On... method, as the user's key or click does.</summary>
+    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    Private Shared Sub Pick(ByVal combo As ComboBox, ByVal text As String)
+        combo.SelectedIndex = combo.FindStringExact(text)
+    End Sub
+
+    ''' <summary>Types text in a search box, then clicks the name (column 1) of the first row the list shows.</summary>
+    Private Shared Sub Search(ByVal box As TextBox, ByVal list As DataGridView, ByVal text As String)
+        box.Text = text
+        Raise(box, "OnKeyUp", New KeyEventArgs(Keys.A))
+        Raise(list, "OnCellContentClick", New DataGridViewCellEventArgs(1, 0))
+    End Sub
+
+    ''' <summary>Issue 28: the stage, unit and GST lists schema.sql ships let a category, a group and an item be added, and the MRN keeps a rate of 2.50.</summary>
+    <Fact>
+    Public Sub CategoryItemAndMrnWithAFractionalRateAreMadeFromTheScreens()
+        Ui.OnDialog(Of frmItemCategoryAdd)(Sub(f)
+                                               f.txtTable.Text = "Medicines"
+                                               Pick(f.cmbStage, "Finished Goods")
+                                               f.cmdSave.PerformClick()
+                                           End Sub)
+        Ui.Run(Sub() CType(App.OpenMenu("btnStore", "Item Categories"), frmItemCategoryList).Button1.PerformClick())
+        Ui.OnDialog(Of frmItemGroupAdd)(Sub(f)
+                                            f.txtItemGroup.Text = "Tablets"
+                                            Pick(f.cmbCat, "Medicines")
+                                            f.cmdSaveKOT.PerformClick()
+                                        End Sub)
+        Ui.Run(Sub() CType(App.OpenMenu("btnStore", "Item Groups"), frmItemGroupList).Button1.PerformClick())
+        Ui.OnDialog(Of frmItemsMaster)(Sub(f)
+                                           f.txtItemName.Text = "Paracetamol 500"
+                                           Pick(f.cmbGroup, "Tablets")
+                                           Pick(f.cmbCat, "Medicines")
+                                           Pick(f.cmbUnit, "Strip")
+                                           Pick(f.cmbInUnit, "Box")
+                                           Pick(f.cmbGST, "GST 12%")
+                                           f.cmdSave.PerformClick()
+                                       End Sub)
+        Ui.Run(Sub() CType(App.OpenMenu("btnStore", "Items"), frmItemList).Button1.PerformClick())
+
+        Dim mrn = CType(App.OpenMenu("btnStore", "MRN"), frmMRN)
+        Ui.OnDialog(Of frmSupplierAdd)(Sub(f)
+                                           f.txtName.Text = "Stores Pharma"
+                                           f.cmdSave.PerformClick()
+                                       End Sub)
+        Ui.Run(Sub()
+                   Raise(mrn.txtPartyName, "OnKeyDown", New KeyEventArgs(Keys.F1))
+                   Search(mrn.txtPartyName, mrn.DataGridView2, "Stores Pharma")
+                   mrn.txtBillNo.Text = "5501"
+                   Search(mrn.txtName, mrn.DataGridView2, "Paracetamol 500")
+                   mrn.txtQty.Text = "10"
+                   mrn.txtRate.Text = "2.50"
+                   mrn.cmdAdd.PerformClick()
+                   mrn.cmdSave.PerformClick()
+               End Sub)
+        Dim saved = App.Rows("Select C.ItemCategoryName,S.Stage_Desc,I.ITEMNAME,U.UnitName,L.levis,P.NAME,D.rate,D.Quantity,D.Amount From stitemsinwardheader H,stitemsinwarddetail D,itemsmaster I,itemcategorymaster C,stage_master S,unitmaster U,levismaster L,supplier P" &
+                             " Where H.InwardID=D.InwardID And D.ITEMID=I.ITEMID And I.ITEMCATEGORYID=C.ITEMCATEGORYID And C.sid=S.sid And I.UNITID=U.unitid And I.GSTID=L.LEVISID And H.PartyId=P.PartyId And H.Billno=5501")
+        Assert.Equal({"Medicines|Finished Goods|Paracetamol 500|Strip|GST 12%|Stores Pharma|2.50|10.00|25.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+    End Sub
+
+    ''' <summary>Issue 28: after one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
+    <Fact>
+    Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,BRANCHID) Values (9280001,'Ledger Gauze',1)")
+                   objFun.SaveStrSqlFun("Insert into stitemsinwardheader (InwardID,InwardNo,InwardDate,Billno,Billdate,branchid) Values (9280001,9280001,CurDate(),5502,CurDate(),1)")
+                   objFun.SaveStrSqlFun("Insert into stitemsinwarddetail (InwardID,ITEMID,rate,Quantity,Amount,branchid) Values (9280001,9280001,8,20,160,1)")
+               End Sub)
+        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
+        Dim shown = Ui.Run(Function()
+                               Search(ledger.txtName, ledger.DataGridView2, "Ledger Gauze")
+                               ledger.Button3.PerformClick()
+                               Return ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(4).Value & "|" & r.Cells(5).Value).ToArray()
+                           End Function)
+        Assert.Equal({"Receipt Against MRN 5502 Dated " & Today.ToString("dd-MM-yyyy") & "|20|0"}, shown)
+    End Sub
+End Class
