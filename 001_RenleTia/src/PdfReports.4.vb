@@ -65,7 +65,7 @@ Partial Module PdfReports
         If objds.Rows.Count > 0 Then
             ' The paid amount is read now because objds is replaced by the service lines further
             ' down, after which header fields are no longer reachable.
-            Dim lPAmount As Double = objFun.CheckNullSetValue(objds.Rows(0).Item("PAmount"), "N")
+            Dim lPAmount As Double = objFun.CheckNullSetValue(objds.Compute("Sum(PAmount)", ""), "N")
             '=================================  for Hdr   =============================================
 
             If lPrintonLetterHead > 0 Then

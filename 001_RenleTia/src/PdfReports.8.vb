@@ -150,7 +150,7 @@ Partial Module PdfReports
             lHtml = lHtml & "Gender/Sex"
             lHtml = lHtml & "</td>"
             lHtml = lHtml & "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
-            lHtml = lHtml & "" & dt.Rows(0)("AGEYRS") & ""
+            lHtml = lHtml & "" & dt.Rows(0)("SEX") & ""
             lHtml = lHtml & "</td>"
             lHtml = lHtml & "</tr>"
 

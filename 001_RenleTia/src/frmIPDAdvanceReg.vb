@@ -682,7 +682,7 @@ L0:
     End Sub
     ''' <summary>
     ''' frmMode 2 opens an existing booking, loading by lIPDID. Any other value is forced to 1, a
-    ''' new booking, and enables the mobile-number lookup.
+    ''' new booking, enables the mobile-number lookup and marks the patient new ("N") for validdata.
     ''' </summary>
     Private Sub frmIPDAdvanceReg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The combos must be filled before ShowRegistration sets their SelectedValue, or the ids
@@ -696,6 +696,7 @@ L0:
 
             frmMode = 1
             lSearch = True
+            REGTag = "N"
         End If
     End Sub
 

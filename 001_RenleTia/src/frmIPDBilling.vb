@@ -183,13 +183,13 @@ Public Class frmIPDBilling
 
         ' Receipts are written only for new bills. An edit changes the lines and leaves
         ' PAYMENTDETAIL untouched.
+        Dim lLinesPaymentID As Long = lPaymentID
         If Mode = 1 Then
             If DataGridView3.Rows.Count > 0 Then
                 For i = 0 To DataGridView3.RowCount - 1
                     If Val(DataGridView3.Rows(i).Cells(3).Value) > 0 Then
-                        ' Each payment row allocates its own PaymentID and receipt number. After
-                        ' the loop, lPaymentID holds the last one allocated, and the print call
-                        ' receives that ID.
+                        ' Each payment row allocates its own PaymentID and receipt number; the
+                        ' first gets the lines' PaymentID, whose receipt is printed below.
                         lPaymentID = objFun.GetNextIdbyTable("PaymentID", "PAYMENTDETAIL", "")
                         lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PAYMENTDETAIL", " Where Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
 
@@ -236,7 +236,7 @@ Public Class frmIPDBilling
         End If
 
         ' The print runs only after every insert has succeeded.
-        PrintHtmlIPDReceipt(lIPDID, lPaymentID, 1)
+        PrintHtmlIPDReceipt(lIPDID, lLinesPaymentID, 1)
 
         Me.Close()
 

@@ -236,7 +236,7 @@ L0:
         lStrSQL += " "
         lStrSQL += " pytType AS PayMode,PYTREMARKS as Payment_Remarks"
         lStrSQL += " FROM paymentdetail P,Paymentmode PM "
-        ' Lab payments (IPDLabBilling=1) go to the LAB tab and are left out of the paid total.
+        ' Lab payments (IPDLabBilling=1) go to the LAB tab; CalTotals adds them to the paid total.
         lStrSQL += "    WHERE P.PaymentModeID = PM.PytModeID and (IPDLabBilling=0 or IPDLabBilling is null) "
         lStrSQL += " AND (P.CANCELSTATUS<>'C' OR P.CANCELSTATUS is null) "
         lStrSQL += " AND TransID=" & Val(pIPDID)
@@ -468,7 +468,7 @@ L0:
 
     Private Sub cmdPrintReceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintReceipt.Click
         On Error GoTo L0
-        PdfReports.PrintHtmlIPDReceipt(lIPDID, grdPayments.SelectedCells(1).Value, 0)
+        PdfReports.PrintHtmlIPDReceipt(lIPDID, grdPayments.SelectedRows(0).Cells(1).Value, 0)
         Exit Sub
 L0:
     End Sub
@@ -545,6 +545,9 @@ L0:
         lblServiceDisc.Text = "Total : " & objFun.FCurrency(lServiceDisc)
         lblServiceNet.Text = "Total : " & objFun.FCurrency(lServiceNet)
         lblPytTotal.Text = "Total : " & objFun.FCurrency(lPaymentTotal)
+        For i = 0 To tgLabPayments.Rows.Count - 1
+            lPaymentTotal += Val(tgLabPayments.Rows(i).Cells(4).Value)
+        Next
 
 
         txtTotalPaid.Text = objFun.FCurrency(lPaymentTotal)

@@ -50,6 +50,10 @@ Public Class IpdTests
         Dim path = ""
         Ui.OnDialog(Of frmPDFViewer)(Sub(v) path = v.txtFilePath.Text)
         Ui.Run(print)
+        Return PdfFile(path)
+    End Function
+
+    Private Shared Function PdfFile(ByVal path As String) As String
         Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & path & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Return p.StandardOutput.ReadToEnd()
     End Function
@@ -88,6 +92,21 @@ Public Class IpdTests
         ' The new patient's id comes from the counter registrations and admissions draw theirs from, so no two patients share one.
         Assert.Equal(CompanyCode & Value("Select EmpID From idcontrol").PadLeft(4, "0"c), booking.Rows(0)("PatientID").ToString())
         Assert.Contains(Ui.Messages, Function(m) m.Contains("Advance Registration Number ADv" & Mid(booking.Rows(0)("ADVREGSRNO"), 4)))
+    End Sub
+
+    ''' <summary>Issue 25: a new booking gets the form's checks; without a name nothing is saved.</summary>
+    <Fact>
+    Public Sub AdvanceBookingWithoutANameIsNotSaved()
+        Dim list = CType(App.OpenMenu("btnIPD", "Advance Admission"), frmIPDAdvRegList)
+        Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
+                                             f.txtMobile.Text = "9171000002"
+                                             f.Button1.PerformClick()
+                                         End Sub)
+        ' A save would tell its number after the form has closed, in a box only an answer closes.
+        Ui.Answer("Advance Registration Number", DialogResult.OK)
+        Ui.Run(Sub() list.cmdNewVisit.PerformClick())
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("Patient Name Not Specified"))
+        Assert.Equal("0", Value("Select count(*) From patientmaster Where MobileNo=9171000002"))
     End Sub
 
     ''' <summary>The admission's consultant, surgeon, referrer, IPD type, panel and room.</summary>
@@ -318,6 +337,64 @@ Public Class IpdTests
         Assert.Contains("R9177001", receipt)
         Assert.Matches("Balance\(if any\)\s+150.00", bill)
         Assert.Equal(bill, listed)
+    End Sub
+
+    ''' <summary>Issue 25: a charge paid in two modes prints, on save, the receipt that lists it.</summary>
+    <Fact>
+    Public Sub ChargePaidInTwoModesPrintsTheReceiptThatListsIt()
+        Admit(9178001, "Ipd Two Modes")
+        Exec("Insert into servicemaster (SERVICEID,SERVICENAME,IPDRate,deptid,NOTINUSE,BRANCHID) Values (9178001,'Ipd Traction',750,1,0,1)")
+        Dim file = lImgFolderPath & "FinalIPFBILL" & Value("Select ifnull(max(PaymentID),0)+1 From paymentdetail") & ".pdf"
+        IO.File.Delete(file)
+        Dim d = OpenDetails("IPD9178001")
+        Ui.OnDialog(Of frmIPDBilling)(Sub(b)
+                                          Search(b.txtName, "Ipd Traction")
+                                          b.txtQty.Text = "2"
+                                          b.txtRate.Text = "750"
+                                          b.cmdAdd.PerformClick()
+                                          b.Button4.PerformClick()
+                                          Pick(b.ComboBox1, "Cash")
+                                          b.txtPytPaidAmt.Text = "1000"
+                                          b.cmdAddtoGrid.PerformClick()
+                                          Pick(b.ComboBox1, "Credit Card")
+                                          b.txtPytPaidAmt.Text = "500"
+                                          b.cmdAddtoGrid.PerformClick()
+                                          b.cmdPaid.PerformClick()
+                                          b.cmdSave.PerformClick()
+                                      End Sub)
+        Ui.Run(Sub()
+                   d.TabControl1.SelectedTab = d.tabDiagnosis
+                   d.Button1.PerformClick()
+               End Sub)
+        Dim receipt = PdfFile(file)
+        Assert.Contains("Ipd Traction", receipt)
+        Assert.Contains(Value("Select OLDReceiptNo From paymentdetail P,ipddetail D Where P.PAYMENTID=D.PaymentID And D.IPDID=9178001"), receipt)
+    End Sub
+
+    ''' <summary>Issue 25: lab payments count in the case's paid and balance, Print Receipt prints the selected
+    ''' receipt with the sum of its rows, and the bill shows the patient's sex.</summary>
+    <Fact>
+    Public Sub LabPaymentsCountInTheTotalsAndPrintsShowTheSelectedReceiptAndTheSex()
+        Admit(9179001, "Ipd Totals")
+        Exec("Insert into servicemaster (SERVICEID,SERVICENAME,IPDRate,deptid,NOTINUSE,BRANCHID) Values (9179001,'Ipd Oxygen',1500,1,0,1),(9179002,'Ipd CBC',250,2,0,1)")
+        Exec("Insert into ipddetail (IPDID,IPDDATE,BRANCHID,SERVICEID,quantity,Rate,AMOUNT,NETAMT,CONSULTANTID,PaymentId) Values (9179001,CURDATE(),1,9179001,1,1500,1500,1500,1,9179001),(9179001,CURDATE(),1,9179002,1,250,250,250,1,9179002)")
+        Exec("Insert into paymentdetail (TransID,PAYMENTTYPEID,PAYMENTMODEID,PaidAmount,PAYMENTID,RECEIPTNO,OLDReceiptNo,receiptdate,userid,BRANCHID,TRANSNAME,IPDLabBilling) Values " &
+             "(9179001,1,1,600,9179001,9179001,'R9179001',CURDATE(),1,1,'IPD',0),(9179001,1,1,250,9179002,9179002,'R9179002',CURDATE(),1,1,'LAB',1)," &
+             "(9179001,1,1,400,9179003,9179003,'R9179003',CURDATE(),1,1,'IPD',0),(9179001,1,4,100,9179003,9179003,'R9179003',CURDATE(),1,1,'IPD',0)")
+        Dim d = OpenDetails("IPD9179001")
+        Assert.Equal({"1,350.00", "400.00"}, Ui.Run(Function() {d.txtTotalPaid.Text, d.txtBalance.Text}))
+        Dim receipt = PdfText(Sub()
+                                  d.TabControl1.SelectedTab = d.TabPage2
+                                  ' The first row stays selected too, as after a Ctrl+click on the receipt's row.
+                                  RowOf(d.grdPayments, "R9179003").Selected = True
+                                  d.cmdPrintReceipt.PerformClick()
+                              End Sub)
+        Assert.Contains("R9179003", receipt)
+        Assert.Contains("a sum of 500.00", receipt)
+        Ui.Run(Sub() d.cmdNewVisit.PerformClick())
+        Dim bill = PdfText(Sub() d.cmdPrint.PerformClick())
+        Assert.Matches("Total Paid\s+1,350.00\s+Balance\(if any\)\s+400.00", bill)
+        Assert.Matches("Gender/Sex\s+M\b", bill)
     End Sub
 
     <Fact>
