@@ -268,13 +268,11 @@ L0:
         drtbl = objFun.GetDataTable(SqlStr)
 
         If drtbl.Rows.Count > 0 Then
-            ' For "C" or "B" the sign is reversed to opening + credits - debits. For example, 1000
-            ' + 300 - 100 = 1200, where the other path gives 1000 + 100 - 300 = 800.
             If pCB = "C" Or pCB = "B" Then
                 pOpBal = objFun.CheckNullSetValue(drtbl.Rows(0).Item("OpBal"), "N")
                 pCrAmt = objFun.CheckNullSetValue(drtbl.Rows(0).Item("CrAmt"), "N")
                 pDrAmt = objFun.CheckNullSetValue(drtbl.Rows(0).Item("DrAmt"), "N")
-                GetBalBetween2Dates = pOpBal + pCrAmt - pDrAmt
+                GetBalBetween2Dates = pOpBal + pDrAmt - pCrAmt
             Else
                 pOpBal = objFun.CheckNullSetValue(drtbl.Rows(0).Item("OpBal"), "N")
                 pDrAmt = objFun.CheckNullSetValue(drtbl.Rows(0).Item("DrAmt"), "N")

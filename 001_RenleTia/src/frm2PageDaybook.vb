@@ -296,7 +296,7 @@ Public Class frm2PageDaybook
         If Dt.Rows.Count > 0 Then
             lOpbalance = 0
             ' The balance from the year start up to pFromDate is fetched only when the range
-            ' starts after lFyStartDate. It is added to the stored year opening on the first row.
+            ' starts after lFyStartDate. It already holds the stored year opening.
             If pFromDate > lFyStartDate Then
                 If pCB = "C" Then
                     lOpbalance = GetBalBetween2Dates(lFyStartDate, pFromDate, lCashAccountId, "C")
@@ -328,9 +328,9 @@ Public Class frm2PageDaybook
                     ' and the carried-in balance are both zero, no opening row appears and lStdAmt
                     ' starts from 0.
                     If (objFun.CheckNullSetValue(Dt.Rows(lc).Item("OpBal"), "N") <> 0 And lCashOpening = 0) Or lOpbalance <> 0 Then
-                        lCashBalance = objFun.CheckNullSetValue(Dt.Rows(lc).Item("OpBal"), "N")
-                        ' OpBal 5000 plus carried-in -1200 gives 3800, shown as Dr with lStdAmt
-                        ' 3800. A total of -300 gives Cr with lStdAmt -300; the sign is kept for
+                        lCashBalance = IIf(pFromDate > lFyStartDate, 0, objFun.CheckNullSetValue(Dt.Rows(lc).Item("OpBal"), "N"))
+                        ' The stored opening, or the carried-in balance that holds it: 3800 is shown as
+                        ' Dr with lStdAmt 3800, -300 as Cr with lStdAmt -300; the sign is kept for
                         ' the running balance and dropped only for display.
                         lCashBalance = lCashBalance + lOpbalance
                         lOpbalance = 0
@@ -352,8 +352,9 @@ Public Class frm2PageDaybook
                     lDrAmt = objFun.CheckNullSetValue(Dt.Rows(lc).Item("DrAmt"), "N")
                     lCrAmt = objFun.CheckNullSetValue(Dt.Rows(lc).Item("CrAmt"), "N")
                     ' In the running balance a positive value means debit. Starting at 3800, a Dr
-                    ' 500 row and then a Cr 1200 row leave 3100.
-                    lStdAmt = lStdAmt + lDrAmt - lCrAmt
+                    ' 500 row and then a Cr 1200 row leave 3100; the cash book lists the other side's
+                    ' lines, so there a Dr row is cash paid out and lowers the balance.
+                    lStdAmt = lStdAmt + IIf(pCB = "C", lCrAmt - lDrAmt, lDrAmt - lCrAmt)
                     lDrTotal = lDrTotal + lDrAmt
                     lCrTotal = lCrTotal + lCrAmt
 
@@ -408,25 +409,26 @@ Public Class frm2PageDaybook
 
                     lDrAmt = objFun.CheckNullSetValue(Dt.Rows(lc).Item("DrAmt"), "N")
                     lCrAmt = objFun.CheckNullSetValue(Dt.Rows(lc).Item("CrAmt"), "N")
-                    lStdAmt = lStdAmt + lDrAmt - lCrAmt
+                    lStdAmt = lStdAmt + IIf(pCB = "C", lCrAmt - lDrAmt, lDrAmt - lCrAmt)
                     lDrTotal = lDrTotal + lDrAmt
                     lCrTotal = lCrTotal + lCrAmt
                     FillGridItems(lc + 1, Dt.Rows(lc).Item("Vtype").ToString, Dt.Rows(lc).Item("VoucherNo").ToString, Dt.Rows(lc).Item("VDate").ToString, Dt.Rows(lc).Item("VDesc").ToString, objFun.FCurrency(lDrAmt), objFun.FCurrency(lCrAmt), "", "")
                 End If
             Next
 
-            ' This last row is labelled Day Total but carries the running balance: in the Dr
-            ' column when positive, otherwise in the Cr column.
+            ' The last day's total, then its closing balance: in the Dr column when positive,
+            ' otherwise in the Cr column.
+            FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(lDrTotal), objFun.FCurrency(lCrTotal), "", "")
             If lStdAmt > 0 Then
-                FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
             Else
-                FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lStartdate.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
             End If
 
         End If
         ' CalTotal replaces the sums built in the loop, so the footer comes from the grid cells.
-        ' Every DataGridView1 row feeds lCrTotal and every DataGridView2 row feeds lDrTotal,
-        ' including balance and day-total rows.
+        ' Every voucher row of DataGridView1 feeds lCrTotal and every DataGridView2 row feeds
+        ' lDrTotal; balance and day-total rows do not.
         CalTotal()
         lblPyttotal.Text = objFun.FCurrency(lDrTotal)
         lblRctTotal.Text = objFun.FCurrency(lCrTotal)
@@ -457,9 +459,9 @@ PostDrEntriesCashBookErr:
     End Sub
 
     ''' <summary>
-    ''' Sums whatever objFun.CurConv returns for column 3 of each grid row. DataGridView1 fills
-    ''' lCrTotal (shown as Receipt Total) and DataGridView2 fills lDrTotal (shown as Payments
-    ''' Total).
+    ''' Sums whatever objFun.CurConv returns for column 3 of each voucher row (one whose voucher
+    ''' column is not blank). DataGridView1 fills lCrTotal (shown as Receipt Total) and
+    ''' DataGridView2 fills lDrTotal (shown as Payments Total).
     ''' </summary>
     Private Sub CalTotal()
         Dim i As Integer
@@ -467,7 +469,7 @@ PostDrEntriesCashBookErr:
         lCrTotal = 0
 
         For i = 0 To DataGridView1.RowCount - 1
-            lCrTotal = lCrTotal + objFun.CurConv(DataGridView1.Rows(i).Cells(3).Value)
+            If Trim(DataGridView1.Rows(i).Cells(1).Value) <> "" Then lCrTotal = lCrTotal + objFun.CurConv(DataGridView1.Rows(i).Cells(3).Value)
         Next
 
         For i = 0 To DataGridView2.RowCount - 1
@@ -645,10 +647,8 @@ PostDrEntriesCashBookErr:
 
         ' The Sr. cell is this grid's row count plus one, so numbering is per grid and counts
         ' balance rows too. lSr, pbalanceAmt and pBalCrDr do not reach the row. Amount is
-        ' Val(pDrAmt) + Val(pCrAmt), one side being zero: "1500" and "0" show 1500. Val stops at
-        ' the first character that cannot belong to a number, so an amount string with group
-        ' separators is read only up to that point.
-        Dim row As String() = New String(3) {(DataGridView1.RowCount + 1), VType & " " & pVoucherNo & " " & pVDate, VDesc, objFun.FCurrency(Val(pDrAmt) + Val(pCrAmt))}
+        ' CurConv(pDrAmt) + CurConv(pCrAmt), one side being zero: "1,500.00" and "0" show 1,500.00.
+        Dim row As String() = New String(3) {(DataGridView1.RowCount + 1), VType & " " & pVoucherNo & " " & pVDate, VDesc, objFun.FCurrency(objFun.CurConv(pDrAmt) + objFun.CurConv(pCrAmt))}
 
         DataGridView1.Rows.Add(row)
 
@@ -684,7 +684,7 @@ PostDrEntriesCashBookErr:
         Dim mypadd As New System.Windows.Forms.Padding(10, 10, 2, 10)
         DataGridView2.RowTemplate.DefaultCellStyle.Padding = mypadd
 
-        Dim row As String() = New String(3) {(DataGridView2.RowCount + 1), VType & " " & pVoucherNo & " " & pVDate, VDesc, objFun.FCurrency(Val(pDrAmt) + Val(pCrAmt))}
+        Dim row As String() = New String(3) {(DataGridView2.RowCount + 1), VType & " " & pVoucherNo & " " & pVDate, VDesc, objFun.FCurrency(objFun.CurConv(pDrAmt) + objFun.CurConv(pCrAmt))}
 
         DataGridView2.Rows.Add(row)
 

@@ -31,18 +31,7 @@ Public Class frmAcGroups
 
         If parentId = 0 Then
             Dim parentnode2 As TreeNode
-            parentnode2 = TreeView1.Nodes.Add(pParentNode)
-
-            StrSql = "SELECT      groupid,  GroupName FROM "
-            StrSql = StrSql & "  accountgroups Where groupid=@id"
-            StrSql += "  ORDER BY parentgroupid"
-
-            Dim dt As DataTable = GetData(StrSql, Groupid)
-            For i As Integer = 0 To dt.Rows.Count - 1
-                ' Nodes(parentId) picks a root by its position, not by group id; with parentId 0
-                ' it is the first root added.
-                TreeView1.Nodes(parentId).Nodes.Add(dt.Rows(i)("GroupName"))
-            Next
+            parentnode2 = TreeView1.Nodes.Add(CStr(Groupid), pParentNode)
         Else
             StrSql = "SELECT      groupid,  GroupName FROM "
             StrSql = StrSql & "  accountgroups Where groupid=@id"
@@ -50,7 +39,7 @@ Public Class frmAcGroups
 
             Dim dt As DataTable = GetData(StrSql, Groupid)
             For i As Integer = 0 To dt.Rows.Count - 1
-                TreeView1.Nodes(parentId).Nodes.Add(dt.Rows(i)("GroupName"))
+                TreeView1.Nodes.Find(CStr(parentId), True)(0).Nodes.Add(CStr(Groupid), dt.Rows(i)("GroupName"))
             Next
         End If
 

@@ -75,7 +75,11 @@ Public Class frmBankVoucher
         lStr = lStr & " FROM VOUCHER V, "
         lStr = lStr & " ( " & FAModule.GetQueryAllLedgers() & " )  as P "
         lStr = lStr & " WHERE V.BRANCHID=" & Boid & " AND V.ACCOUNTID=P.ACCOUNTID AND V.BRANCHID=P.BRANCHID "
-        ' The branch account's own line is excluded, so only the head lines appear in the grid.
+        ' The bank's own line (credit of a payment, debit of a receipt) fills the bank box and is
+        ' excluded, so only the head lines appear in the grid.
+        lTable = GetTableP("SELECT ACCOUNTID FROM VOUCHER WHERE BRANCHID=@p0 AND VOUCHERNO=@p1 AND VOUCHERTYPE='B' AND DRCR=IF(VOUCHERCATEGORY='P','C','D')", Boid, lVoucherNo)
+        lBranchAcId = If(lTable.Rows.Count > 0, lTable.Rows(0)(0), 0)
+        cmbBank.SelectedValue = CStr(lBranchAcId)
         lStr = lStr & " AND V.ACCOUNTID<>" & lBranchAcId & ""
         ' Sorting DRCR descending lists D lines before C lines.
         lStr = lStr & " AND VOUCHERNO=" & Me.lVoucherNo & " ORDER BY DRCR DESC "

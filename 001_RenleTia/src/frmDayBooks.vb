@@ -45,7 +45,7 @@ Public Class frmDayBooks
         If tbl.Rows.Count > 0 Then
             lOpeningbalBwDate = 0
             If pFromDate > lFyStartDate Then
-                lOpeningbalBwDate = GetBalBetween2Dates(lFyStartDate, pFromDate, lCashAccountId, "X")
+                lOpeningbalBwDate = GetBalBetween2Dates(lFyStartDate, pFromDate, 0, "X")
             End If
 
 
@@ -118,10 +118,11 @@ Public Class frmDayBooks
                     FillGridItems((i + 1), tbl.Rows(i).Item("Vtype").ToString, tbl.Rows(i).Item("VoucherNo").ToString, tbl.Rows(i).Item("VDate").ToString, tbl.Rows(i).Item("VDesc").ToString, objFun.FCurrency(lDrAmount), objFun.FCurrency(lCrAmount), "", "")
                 End If
             Next
+            FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
             If lBalanceAmount > 0 Then
-                FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
             Else
-                FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lNewDate1.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
             End If
 
             DataGridView1.Columns.Item(0).Width = DataGridView1.Width * 5 / 100     'Sr.No.
@@ -162,6 +163,7 @@ Public Class frmDayBooks
 
         StrSql = StrSql & " AND DATE_FORMAT(VOUCHERDATE,'%Y-%m-%d')>='" & Format(pFromDate, "yyyy-MM-dd") & "' "
         StrSql = StrSql & " AND DATE_FORMAT(VOUCHERDATE,'%Y-%m-%d')<='" & Format(pToDate, "yyyy-MM-dd") & "'"
+        StrSql = StrSql & " AND v.accountid =" & lCashAccountId
         StrSql = StrSql & " Order by VoucherDate"
         tbl = objFun.GetDataTable(StrSql)
         lFlagOpbal = 0
@@ -179,7 +181,7 @@ Public Class frmDayBooks
                     lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     lBalWithDrCr = 0 : lDrAmount = 0 : lCrAmount = 0
                     If (objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N") <> 0 And lFlagOpbal = 0) Or lOpeningbalBwDate <> 0 Then
-                        lBalWithDrCr = objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N")
+                        lBalWithDrCr = IIf(pFromDate > lFyStartDate, 0, objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N"))
                         lBalWithDrCr = lBalWithDrCr + lOpeningbalBwDate : lOpeningbalBwDate = 0
                         If lBalWithDrCr > 0 Then
                             lDrcr = "Dr" : lDrAmount = lBalWithDrCr : lCrAmount = 0 : lBalanceAmount = lDrAmount
@@ -240,10 +242,11 @@ Public Class frmDayBooks
                     FillGridItems((i + 1), tbl.Rows(i).Item("Vtype").ToString, tbl.Rows(i).Item("VoucherNo").ToString, tbl.Rows(i).Item("VDate").ToString, tbl.Rows(i).Item("VDesc").ToString, objFun.FCurrency(lDrAmount), objFun.FCurrency(lCrAmount), "", "")
                 End If
             Next
+            FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
             If lBalanceAmount > 0 Then
-                FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
             Else
-                FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lNewDate1.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
             End If
 
             DataGridView1.Columns.Item(0).Width = DataGridView1.Width * 5 / 100     'Sr.No.
@@ -304,7 +307,7 @@ Public Class frmDayBooks
                     lNewDate1 = CDate(tbl.Rows(i).Item("vdate"))
                     lBalWithDrCr = 0 : lDrAmount = 0 : lCrAmount = 0
                     If (objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N") <> 0 And lFlagOpbal = 0) Or lOpeningbalBwDate <> 0 Then
-                        lBalWithDrCr = objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N")
+                        lBalWithDrCr = IIf(pFromDate > lFyStartDate, 0, objFun.CheckNullSetValue(tbl.Rows(i).Item("OpBal"), "N"))
                         lBalWithDrCr = lBalWithDrCr + lOpeningbalBwDate : lOpeningbalBwDate = 0
                         If lBalWithDrCr > 0 Then
                             lDrcr = "Dr" : lDrAmount = lBalWithDrCr : lCrAmount = 0 : lBalanceAmount = lDrAmount
@@ -365,10 +368,11 @@ Public Class frmDayBooks
                     FillGridItems((i + 1), tbl.Rows(i).Item("Vtype").ToString, tbl.Rows(i).Item("VoucherNo").ToString, tbl.Rows(i).Item("VDate").ToString, tbl.Rows(i).Item("VDesc").ToString, objFun.FCurrency(lDrAmount), objFun.FCurrency(lCrAmount), "", "")
                 End If
             Next
+            FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(lTotalDrAmount), objFun.FCurrency(lTotalCrAmount), "", "")
             If lBalanceAmount > 0 Then
-                FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lNewDate1.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "", "")
             Else
-                FillGridItems("", "", "", "", "Day Total " & lNewDate1.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lNewDate1.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lBalanceAmount)), "", "")
             End If
 
             DataGridView1.Columns.Item(0).Width = DataGridView1.Width * 5 / 100     'Sr.No.

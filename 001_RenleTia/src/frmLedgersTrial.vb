@@ -26,7 +26,7 @@ Public Class frmLedgersTrial
         Y2 = 0
 
         strQuery = GetSQLStr()
-        dtTemp = objFun.GetDataTable(strQuery)
+        dtTemp = GetTableP(strQuery, dtpkStartDate.Value.Date)
         lSRNo = 0
         If dtTemp.Rows.Count > 0 Then
             For Indx = 0 To dtTemp.Rows.Count - 1
@@ -77,6 +77,7 @@ Public Class frmLedgersTrial
         StrSql = StrSql & " ( "
         StrSql = StrSql & " SELECT ACCOUNTID, SUM(IF(drcr='D', voucheramount,0)) AS DrAmt,SUM(IF(drcr='C', voucheramount,0)) AS CrAmt    "
         StrSql = StrSql & " FROM(voucher)"
+        StrSql = StrSql & " WHERE DATE(VoucherDate)<=@p0"
         StrSql = StrSql & " GROUP BY ACCOUNTID"
         StrSql = StrSql & " ) AS v"
         StrSql = StrSql & " WHERE ah.`ACCOUNTID`=v.accountid"

@@ -3,8 +3,8 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' ACCOUNTS: journal, contra, bank and cash vouchers, the voucher list, the statement, ledger
-''' balance and trial balance, the day books and FA Settings. Each test posts on dates of its own,
-''' so the reports see only its vouchers.
+''' balance and trial balance, the day books, the account groups and FA Settings. Each test posts
+''' on dates of its own, so the reports see only its vouchers.
 ''' </summary>
 <Collection("App")>
 Public Class AccountsTests
@@ -106,7 +106,7 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
-    Public Sub LedgerBalanceListsTheChosenGroupsHeadsWithTheirOpeningBalance()
+    Public Sub LedgerBalanceListsTheChosenGroupsHeadsWithTheirOpeningBalanceAsOnItsDate()
         Dim p = Reports()
         Dim f = CType(App.OpenMenu("btnAccounts", "Ledger Balance"), frmLedgersTrial)
         Ui.OnDialog(Of frmSearchSingleItem)(Sub(s) Choose(s, "Acc TB Debtors"))
@@ -114,9 +114,13 @@ Public Class AccountsTests
                               f.txtName.Text = "Acc TB Debtors"
                               Raise(f.txtName, "OnKeyUp", New KeyEventArgs(Keys.S))
                               f.Button3.PerformClick()
-                              Return GridLines(f.DataGridView1)
+                              Dim today = GridLines(f.DataGridView1)
+                              f.dtpkStartDate.Value = New Date(2020, 2, 1)
+                              f.Button3.PerformClick()
+                              Return today.Concat(GridLines(f.DataGridView1))
                           End Function)
-        Assert.Equal({"||Acc TB Party|1,350.00|100.00|1,250.00", "|Grand Total ||1,350.00|100.00|1,250.00"}, rows)
+        Assert.Equal({"||Acc TB Party|1,350.00|100.00|1,250.00", "|Grand Total ||1,350.00|100.00|1,250.00",
+                      "||Acc TB Party|1,300.00|0.00|1,300.00", "|Grand Total ||1,300.00|0.00|1,300.00"}, rows)
     End Sub
 
     <Fact>
@@ -157,12 +161,61 @@ Public Class AccountsTests
                    Next
                End Sub)
         Assert.Empty(Ui.Messages)
-        Assert.Contains("|CP|" & cash & "|20-09-2021|Acc DB Fees - |70.00|0.00|", books(0))
+        Assert.Contains("|CP|" & cash & "|20-09-2021|Cash - |0.00|70.00", books(0))
         Assert.Contains("|BR|" & deposit & "|20-09-2021|Acc DB Bank - |90.00|0.00|", books(1))
         Assert.Contains("|JV|" & journal & "|20-09-2021|Acc DB Gift - |0.00|40.00|", books(2))
         Assert.Contains("|CP " & cash & " 20-09-2021|Acc DB Fees - |70.00", books(3))
         Assert.Contains("|BR " & deposit & " 20-09-2021|Acc DB Bank - |90.00", books(4))
         Assert.Contains("|JV " & journal & " 20-09-2021|Acc DB Gift - |40.00", books(5))
+    End Sub
+
+    <Fact>
+    Public Sub DayBooksOpenTotalAndCloseAsTheStatementDoes()
+        Dim bank = NewHead("Acc DS Bank", lBankGroupId) : NewHead("Acc DS Rent", 8) : NewHead("Acc DS Gift", 7)
+        Ui.Run(Sub() SaveSqlP("Insert into AccountOpBalance (AccountId,FYID,YOB,BranchId) Values (@p0,@p2,5000,@p3),(@p1,@p2,5000,@p3)", bank, lCashAccountId, lFyId, Boid))
+        Dim d1 = New Date(2021, 10, 11), d2 = New Date(2021, 10, 12)
+        Post("Contra Voucher", d1, Nothing, "D", "Acc DS Bank", "2000", "C", "Cash", "2000")
+        Post("Journal Voucher", d1, Nothing, "D", "Acc DS Rent", "300", "C", "Acc DS Gift", "300")
+        Post("Bank Voucher", d2, Sub(f) Ctl(Of ComboBox)(f, "cmbBank").SelectedValue = CStr(bank), "D", "Acc DS Rent", "700", "C", "Acc DS Gift", "900")
+        Post("Cash Voucher", d2, Nothing, "D", "Acc DS Rent", "400", "C", "Acc DS Gift", "650")
+        For Each account In {lCashAccountId, bank}
+            Dim s = Statement(account, d1, d2)
+            Assert.Equal($"{s.Open:0.00}|{String.Join("|", s.Days.Select(Function(d) $"{d.Dr:0.00}/{d.Cr:0.00}"))}|{s.Close:0.00}", DayBook(account, d1, d2, False))
+            ' Two pages show the from date alone, each amount in one column without its side; the
+            ' cash book's footer adds up the day's receipts and payments.
+            s = Statement(account, d2, d2)
+            Assert.Equal($"{Math.Abs(s.Open):0.00}|{s.Days(0).Dr + s.Days(0).Cr:0.00}|{s.Close:0.00}" & If(account = lCashAccountId, $"|{s.Days(0).Dr:0.00}/{s.Days(0).Cr:0.00}", ""), DayBook(account, d2, d2, True))
+        Next
+        Assert.Equal("0.00|2300.00/2300.00|0.00", DayBook(0, d1, d2, False))
+    End Sub
+
+    <Fact>
+    Public Sub AccountGroupsListEachGroupOnceWithItsSubGroupsUnderIt()
+        NewGroup("Acc AG Deposits", 2)
+        Dim f = CType(App.OpenMenu("btnAccounts", "Setup", "Account Groups"), frmAcGroups)
+        Dim tree = Ui.Run(Function() f.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & "(" & String.Join(",", n.Nodes.Cast(Of TreeNode).Select(Function(c) c.Text)) & ")").ToArray())
+        Assert.Equal(CInt(App.Rows("Select Count(*) From AccountGroups Where ParentGroupId=0").Rows(0)(0)), tree.Length)
+        Assert.Contains("Cash-in-Hand()", tree)
+        Assert.Contains("Bank Accounts(Acc AG Deposits)", tree)
+    End Sub
+
+    <Fact>
+    Public Sub BankVoucherSavedAgainFromTheVoucherListStaysAsItWas()
+        Dim bank = NewHead("Acc RS Bank", lBankGroupId), party = NewHead("Acc RS Party", 4)
+        Dim day = New Date(2021, 10, 20)
+        Dim no = Post("Bank Voucher", day, Sub(f) Ctl(Of ComboBox)(f, "cmbBank").SelectedValue = CStr(bank), "D", "Acc RS Party", "700")
+        Dim list = CType(App.OpenMenu("btnAccounts", "Approve Voucher"), frmVoucherList)
+        Dim shown As String = Nothing
+        Ui.OnDialog(Of frmBankVoucher)(Sub(v)
+                                           shown = v.cmbBank.SelectedValue & " " & String.Join(",", GridLines(v.DataGridView1))
+                                           v.cmdOK.PerformClick()
+                                       End Sub)
+        Ui.Run(Sub()
+                   list.dtpkFrom.Value = day : list.dtpkTo.Value = day
+                   ListClick(list, "5", no, 8)
+               End Sub)
+        Assert.Equal(bank & " D|Acc RS Party|700.00|0||" & party, shown)
+        Assert.Equal({"D 700.00 P " & party, "C 700.00 P " & bank}, VoucherLines(no, "B", "2021-10-20", True))
     End Sub
 
     <Fact>
@@ -204,6 +257,48 @@ Public Class AccountsTests
         Assert.Equal(1, Ui.Run(Function() FAModule.SaveVoucherEntry(head, 990001, New Date(2020, 7, 7), "J", "D", 12.5, "check", "V")))
         Assert.Equal(12.5D, CDec(App.Rows("Select VoucherAmount From `" & App.DbName & "`.Voucher Where AccountId=" & head).Rows(0)(0)))
     End Sub
+
+    ''' <summary>The Account Statement's opening balance, each day's debits and credits, and its closing balance (debit positive).</summary>
+    Private Function Statement(ByVal account As Long, ByVal from As Date, ByVal till As Date) As (Open As Double, Days As (Dr As Double, Cr As Double)(), Close As Double)
+        Dim f = CType(App.OpenMenu("btnAccounts", "Account Statement"), frmACLedger)
+        Dim rows = Ui.Run(Function()
+                              f.txtName.Text = CStr(account)
+                              f.dtpkFrom.Value = from : f.dtpkTo.Value = till
+                              f.Button3.PerformClick()
+                              Return GridLines(f.DataGridView1).Select(Function(r) r.Split("|"c)).ToArray()
+                          End Function)
+        Dim balance = Function(r As String()) CDbl(r(7)) * If(r(8) = "Cr", -1, 1)
+        Return (rows.Where(Function(r) r(4) = "Opening Balance").Select(balance).Sum(),
+                rows.Where(Function(r) r(0) <> "").GroupBy(Function(r) r(3)).Select(Function(g) (g.Sum(Function(r) CDbl(r(5))), g.Sum(Function(r) CDbl(r(6))))).ToArray(),
+                balance(rows.Last()))
+    End Function
+
+    ''' <summary>
+    ''' A day book from ACCOUNTS › Day Books (account 0: the journal book; the cash account: the cash
+    ''' book; else that bank's book) as "opening|day totals|closing": on one page as debit minus credit
+    ''' and debit/credit; on two pages the single amounts, the footer's closing and, for cash, its
+    ''' receipts/payments.
+    ''' </summary>
+    Private Function DayBook(ByVal account As Long, ByVal from As Date, ByVal till As Date, ByVal twoPages As Boolean) As String
+        Dim r = CType(App.OpenMenu("btnAccounts", "Day Books"), frmAcReports)
+        Return Ui.Run(Function()
+                          r.dtpkFrom.Value = from : r.dtpkTo.Value = till : r.chk2Page.Checked = twoPages
+                          Dim kind = If(account = 0, r.optJV, If(account = lCashAccountId, r.OptDayBook, r.optBank))
+                          kind.Checked = True
+                          If kind Is r.optBank Then r.cmbBank.SelectedValue = CStr(account)
+                          r.cmdOK.PerformClick()
+                          Dim book = Application.OpenForms.Cast(Of Form).Last()
+                          Dim rows = GridLines(CType(book.Controls.Find("DataGridView1", True)(0), DataGridView)).Select(Function(l) l.Split("|"c)).ToArray()
+                          Dim text = Function(name As String) objFun.CurConv(book.Controls.Find(name, True)(0).Text)
+                          Dim amount = Function(c As String()) If(twoPages, objFun.CurConv(c(3)), objFun.CurConv(c(5)) - objFun.CurConv(c(6)))
+                          Dim label = Function(c As String()) c(If(twoPages, 2, 4))
+                          Dim days = rows.Where(Function(c) label(c).StartsWith("Day Total")).Select(Function(c) If(twoPages, $"{amount(c):0.00}", $"{objFun.CurConv(c(5)):0.00}/{objFun.CurConv(c(6)):0.00}"))
+                          Dim shown = $"{rows.Where(Function(c) label(c) = "Opening Balance").Select(amount).FirstOrDefault():0.00}|{String.Join("|", days)}|{If(twoPages, text("lblClosing"), amount(rows.Last())):0.00}" &
+                                      If(twoPages And account = lCashAccountId, $"|{text("lblRctTotal"):0.00}/{text("lblPyttotal"):0.00}", "")
+                          book.Close()
+                          Return shown
+                      End Function)
+    End Function
 
     ''' <summary>
     ''' The accounts the three reports read, posted once per run: a debtor with 1000 opening debit
@@ -300,10 +395,10 @@ Public Class AccountsTests
                       End Function)
     End Function
 
-    Private Function NewGroup(ByVal name As String) As Long
+    Private Function NewGroup(ByVal name As String, Optional ByVal parent As Long = 0) As Long
         Return Ui.Run(Function()
                           Dim id = objFun.GetNextIdbyTable("GroupId", "AccountGroups", "")
-                          SaveSqlP("Insert into AccountGroups (GroupId,GroupName,ParentGroupId,BranchId) Values (@p0,@p1,0,@p2)", id, name, Boid)
+                          SaveSqlP("Insert into AccountGroups (GroupId,GroupName,ParentGroupId,BranchId) Values (@p0,@p1,@p3,@p2)", id, name, Boid, parent)
                           Return id
                       End Function)
     End Function
