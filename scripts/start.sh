@@ -12,4 +12,5 @@ fi
 dotnet build "$here/001_RenleTia/src/RenleTia.vbproj" -v q -nologo
 cd "$here/001_RenleTia"
 run=""; [ -z "$DISPLAY" ] && run="xvfb-run -a"
-LANG=en_GB.UTF-8 LC_ALL= MONO_IOMAP=all $run mono src/bin/Debug/net48/RenleTia.exe
+# An empty LC_ALL would give Mono the invariant culture (month first), so it is unset.
+env -u LC_ALL LANG=en_GB.UTF-8 MONO_IOMAP=all $run mono src/bin/Debug/net48/RenleTia.exe
