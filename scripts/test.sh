@@ -18,4 +18,20 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null; then
   trap 'kill $sms' EXIT
 fi
 run=""; [ -z "$DISPLAY" ] && run="xvfb-run -a"
-$run dotnet test "$here/RenleTia.slnx" "$@"
+# Mono at times hangs the test host outside any test (starting the UI thread, or aborting in
+# libgdiplus while the test domain unloads after the last test): a run that no test failed but that
+# did not end well, or not within 10 minutes, is made once more.
+log=$(mktemp)
+for try in 1 2; do
+  set +e
+  $run timeout -k 20 600 dotnet test "$here/RenleTia.slnx" "$@" > "$log" 2>&1
+  rc=$?
+  set -e
+  cat "$log"
+  [ $rc -eq 0 ] && break
+  pkill -9 -f testhost.net48 || true
+  grep -qE "^ +Failed [A-Za-z]" "$log" && break
+  [ $try -eq 1 ] && echo "The test host did not end well though no test failed: running the tests once more."
+done
+rm -f "$log" "$here"/001_RenleTia/mono_crash.* "$here"/001_RenleTia/tests/RenleTia.Tests/mono_crash.*
+exit $rc

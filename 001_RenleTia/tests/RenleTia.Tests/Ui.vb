@@ -36,8 +36,20 @@ Public Module Ui
     End Sub
 
     ''' <summary>Ends the UI thread's message loop: Mono's shutdown aborts a thread inside it and at times hangs there.</summary>
+    ''' <remarks>
+    ''' The program's forms, open ones and default instances, are disposed first, while their fonts
+    ''' live: left to the finalizers of the unloading test domain they lay themselves out with fonts
+    ''' already freed, and libgdiplus at times aborts the test host on a double free.
+    ''' </remarks>
     Public Sub Shutdown()
-        host.BeginInvoke(New Action(AddressOf Application.ExitThread))
+        host.BeginInvoke(New Action(Sub()
+                                        Dim forms = Application.OpenForms.Cast(Of Form).ToList()
+                                        forms.AddRange(GetType(RenleTia.My.MyProject.MyForms).GetFields().Select(Function(f) TryCast(f.GetValue(RenleTia.My.MyProject.Forms), Form)).Where(Function(f) f IsNot Nothing))
+                                        For Each f In forms.Distinct()
+                                            If f IsNot host AndAlso Not f.IsDisposed Then f.Dispose()
+                                        Next
+                                        Application.ExitThread()
+                                    End Sub))
         uiThread.Join(10000)
     End Sub
 
