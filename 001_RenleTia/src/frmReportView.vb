@@ -199,29 +199,9 @@ L0:
         DataGridView1.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView1.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Call CalListTotalSummary()
+        Call CalListTotalServicesDetails(4, 5, 6, 7)
     End Sub
 
-    Private Sub CalListTotalSummary()
-        On Error Resume Next
-        lBasic = 0
-        lDisc = 0
-        lNet = 0
-        lcnt = 0
-
-
-        Dim i As Integer
-        For i = 0 To DataGridView1.Rows.Count
-
-            lcnt = lcnt + Val(DataGridView1.Rows(i).Cells(4).Value)
-            lBasic = lBasic + Val(DataGridView1.Rows(i).Cells(5).Value)
-            lDisc = lDisc + Val(DataGridView1.Rows(i).Cells(6).Value)
-            lNet = lNet + Val(DataGridView1.Rows(i).Cells(7).Value)
-
-        Next i
-        lblCount.Text = "Total Count : " & lcnt & " Total Amount: " & objFun.MAKELONG(objFun.FCurrency(lBasic), 15, True, True) & Space(5) _
-            & objFun.MAKELONG(objFun.FCurrency(lDisc), 15, True, True) & Space(5) & objFun.MAKELONG(objFun.FCurrency(lNet), 15, True, True) & Space(5)
-    End Sub
     Public Sub PrintConsultantServiceDetails()
         On Error GoTo L0
         If lOPIPFlag = "O" Then
@@ -318,11 +298,11 @@ L0:
             If Not DataGridView1.Rows(i).IsNewRow Then lcnt = lcnt + If(pCntCol < 0, 1, Val(DataGridView1.Rows(i).Cells(pCntCol).Value))
         Next i
         For Each c In pAmtCols
-            lBasic = 0
+            Dim lSum As Double = 0
             For i = 0 To DataGridView1.Rows.Count - 1
-                lBasic = lBasic + Val(DataGridView1.Rows(i).Cells(c).Value)
+                lSum = lSum + Val(DataGridView1.Rows(i).Cells(c).Value)
             Next i
-            lAmts = lAmts & objFun.MAKELONG(objFun.FCurrency(lBasic), 15, True, True) & Space(5)
+            lAmts = lAmts & objFun.MAKELONG(objFun.FCurrency(lSum), 15, True, True) & Space(5)
         Next
         lblCount.Text = "Total Count : " & lcnt & If(lAmts = "", "", " Total Amount: " & lAmts)
     End Sub
