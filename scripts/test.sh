@@ -7,7 +7,7 @@ bash "$here/scripts/db.sh"
 export RENLETIA_TEST_DB=${RENLETIA_TEST_DB:-renletia_test_$(basename "$here" | tr -c 'a-zA-Z0-9\n' _)}
 export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages} DOTNET_CLI_HOME=${DOTNET_CLI_HOME:-$HOME}
 # Mono keeps GetSetting/SaveSetting under $HOME/.mono: the tests' settings stay their own.
-export HOME=$(mktemp -d) MONO_IOMAP=all
+export HOME=$(mktemp -d) MONO_IOMAP=all FONTCONFIG_FILE="$here/001_RenleTia/fonts.conf"
 # The program reads and writes dates day-first with "/" (dd/MM/yyyy), as under a British locale.
 export LANG=en_GB.UTF-8; unset LC_ALL
 # The SMS gateway's stand-in answers for the gateway's host name on this machine.

@@ -177,6 +177,7 @@ Partial Class Form2
         '
         Me.dtpkRegDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkRegDate.Font = New System.Drawing.Font("Lucida Sans Typewriter", 9.75!)
+        Me.dtpkRegDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkRegDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkRegDate.Location = New System.Drawing.Point(83, 8)
         Me.dtpkRegDate.Name = "dtpkRegDate"

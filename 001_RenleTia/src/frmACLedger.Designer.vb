@@ -180,6 +180,7 @@ Partial Class frmACLedger
         '
         Me.dtpkTo.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkTo.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.CustomFormat = "dd/MM/yyyy"
         Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkTo.Location = New System.Drawing.Point(314, 17)
         Me.dtpkTo.Name = "dtpkTo"
@@ -204,6 +205,7 @@ Partial Class frmACLedger
         '
         Me.dtpkFrom.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkFrom.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.CustomFormat = "dd/MM/yyyy"
         Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkFrom.Location = New System.Drawing.Point(115, 16)
         Me.dtpkFrom.Name = "dtpkFrom"

@@ -33,6 +33,7 @@ Public Class frmCollectionSummary
         DataGridView1.AllowUserToAddRows = False
         Dim padding As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = padding
+        DataGridView1.RowTemplate.MinimumHeight = 30
         DataGridView1.DataSource = rsList
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10)
 
@@ -99,6 +100,7 @@ Public Class frmCollectionSummary
         DataGridView2.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.[True]
         Dim padding As New Padding(4, 4, 2, 4)
         DataGridView2.RowTemplate.DefaultCellStyle.Padding = padding
+        DataGridView2.RowTemplate.MinimumHeight = 30
         DataGridView2.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView2.BackgroundColor = Color.WhiteSmoke
         DataGridView2.DefaultCellStyle.SelectionBackColor = Color.White

@@ -119,6 +119,7 @@ Partial Class frmDrPatients
         'dtpkTo
         '
         Me.dtpkTo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.CustomFormat = "dd/MM/yyyy"
         Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkTo.Location = New System.Drawing.Point(253, 16)
         Me.dtpkTo.Name = "dtpkTo"
@@ -139,6 +140,7 @@ Partial Class frmDrPatients
         'dtpkFrom
         '
         Me.dtpkFrom.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.CustomFormat = "dd/MM/yyyy"
         Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkFrom.Location = New System.Drawing.Point(90, 16)
         Me.dtpkFrom.Name = "dtpkFrom"

@@ -260,6 +260,7 @@ Partial Class frmDrPrescription
         '
         Me.dtpkStartDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkStartDate.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkStartDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkStartDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkStartDate.Location = New System.Drawing.Point(186, 12)
         Me.dtpkStartDate.Name = "dtpkStartDate"

@@ -51,6 +51,7 @@ Public Class frmIPDAdvRegList
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
+        DataGridView1.RowTemplate.MinimumHeight = 30
 
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
@@ -96,6 +97,7 @@ Public Class frmIPDAdvRegList
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
+        DataGridView1.RowTemplate.MinimumHeight = 30
 
         MyArr(0) = CStr(lSr)
         MyArr(1) = pInvoceID

@@ -178,6 +178,7 @@ Partial Class frmIPDAdvanceReg
         '
         Me.dtpkRegDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkRegDate.Font = New System.Drawing.Font("Lucida Sans Typewriter", 9.75!)
+        Me.dtpkRegDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkRegDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkRegDate.Location = New System.Drawing.Point(545, 9)
         Me.dtpkRegDate.Name = "dtpkRegDate"
@@ -238,6 +239,7 @@ Partial Class frmIPDAdvanceReg
         '
         Me.dtpkBookDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkBookDate.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkBookDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkBookDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkBookDate.Location = New System.Drawing.Point(767, 59)
         Me.dtpkBookDate.Name = "dtpkBookDate"
@@ -705,6 +707,7 @@ Partial Class frmIPDAdvanceReg
         '
         Me.dtpkDob.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkDob.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkDob.CustomFormat = "dd/MM/yyyy"
         Me.dtpkDob.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkDob.Location = New System.Drawing.Point(771, 56)
         Me.dtpkDob.Name = "dtpkDob"

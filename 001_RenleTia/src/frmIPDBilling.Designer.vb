@@ -201,6 +201,7 @@ Partial Class frmIPDBilling
         '
         Me.dtpkOPDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkOPDate.Font = New System.Drawing.Font("Lucida Sans Typewriter", 9.75!)
+        Me.dtpkOPDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkOPDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkOPDate.Location = New System.Drawing.Point(480, 9)
         Me.dtpkOPDate.Name = "dtpkOPDate"

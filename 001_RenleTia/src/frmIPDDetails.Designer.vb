@@ -576,6 +576,7 @@ Partial Class frmIPDDetails
         'dtpkAdmissionDate
         '
         Me.dtpkAdmissionDate.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkAdmissionDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkAdmissionDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkAdmissionDate.Location = New System.Drawing.Point(903, 67)
         Me.dtpkAdmissionDate.Name = "dtpkAdmissionDate"
@@ -596,6 +597,7 @@ Partial Class frmIPDDetails
         'dtpkIPDDate
         '
         Me.dtpkIPDDate.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkIPDDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkIPDDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkIPDDate.Location = New System.Drawing.Point(903, 24)
         Me.dtpkIPDDate.Name = "dtpkIPDDate"

@@ -123,6 +123,7 @@ Partial Class frmIPDDischargedPatients
         'dtpkTo
         '
         Me.dtpkTo.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.CustomFormat = "dd/MM/yyyy"
         Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkTo.Location = New System.Drawing.Point(356, 11)
         Me.dtpkTo.Name = "dtpkTo"
@@ -143,6 +144,7 @@ Partial Class frmIPDDischargedPatients
         'dtpkFrom
         '
         Me.dtpkFrom.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.CustomFormat = "dd/MM/yyyy"
         Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkFrom.Location = New System.Drawing.Point(148, 11)
         Me.dtpkFrom.Name = "dtpkFrom"

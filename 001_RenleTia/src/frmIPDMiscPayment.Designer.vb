@@ -203,6 +203,7 @@ Partial Class frmIPDMiscPayment
         'dtpkCardExpiry
         '
         Me.dtpkCardExpiry.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkCardExpiry.CustomFormat = "dd/MM/yyyy"
         Me.dtpkCardExpiry.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkCardExpiry.Location = New System.Drawing.Point(163, 75)
         Me.dtpkCardExpiry.Name = "dtpkCardExpiry"
@@ -274,6 +275,7 @@ Partial Class frmIPDMiscPayment
         'dtpkChqDate
         '
         Me.dtpkChqDate.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkChqDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkChqDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkChqDate.Location = New System.Drawing.Point(163, 43)
         Me.dtpkChqDate.Name = "dtpkChqDate"

@@ -62,6 +62,7 @@ Partial Class frmIPDRegister
         'dtpkTo
         '
         Me.dtpkTo.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.CustomFormat = "dd/MM/yyyy"
         Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkTo.Location = New System.Drawing.Point(347, 11)
         Me.dtpkTo.Name = "dtpkTo"
@@ -82,6 +83,7 @@ Partial Class frmIPDRegister
         'dtpkFrom
         '
         Me.dtpkFrom.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.CustomFormat = "dd/MM/yyyy"
         Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkFrom.Location = New System.Drawing.Point(139, 11)
         Me.dtpkFrom.Name = "dtpkFrom"

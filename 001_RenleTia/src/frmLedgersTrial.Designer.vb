@@ -201,6 +201,7 @@ Partial Class frmLedgersTrial
         '
         Me.dtpkStartDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkStartDate.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkStartDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkStartDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkStartDate.Location = New System.Drawing.Point(123, 14)
         Me.dtpkStartDate.Name = "dtpkStartDate"

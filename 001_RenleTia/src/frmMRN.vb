@@ -84,6 +84,7 @@ Public Class frmMRN
 
         SetGridCols()
         setcontrol()
+        objFun.FillCombo(" SELECT LEVISID, LEVIS, TAXCHARGE FROM LEVISMASTER ORDER BY LEVIS ", cmbGst, "LEVIS", "LEVISID")
         ' Mode 2 opens the record given by Id. Any other value is treated as a new receipt (Mode
         ' 1), which is what Validata and SaveKOT branch on.
         If Mode = 2 Then
@@ -680,6 +681,7 @@ ErrPart:
                 ' The ID picked here stays in lItemId and is what cmdAdd passes to FillGridItems.
                 lItemId = Val(DataGridView2.Rows(e.RowIndex).Cells(0).Value)
                 txtName.Text = Trim(DataGridView2.Rows(e.RowIndex).Cells(1).Value)
+                SelectComboValue(cmbGst, GetTableP("Select GSTID From itemsmaster Where ItemID=@p0", lItemId).Rows(0)("GSTID"))
                 txtMRP.Focus()
             ElseIf lPopupTag = "P" Then
                 txtPartyName.Text = Trim(DataGridView2.Rows(e.RowIndex).Cells(1).Value)
@@ -855,7 +857,7 @@ Err_Line:
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
-        FillGridItems(DataGridView1.RowCount + 1, lItemId, Trim(txtName.Text), Trim(txtBatchNo.Text), Trim(dtpkExpiry.Value), Val(txtQty.Text), Val(txtRate.Text), Val(cmbGst.SelectedValue), 12, Val(txtMRP.Text))
+        FillGridItems(DataGridView1.RowCount + 1, lItemId, Trim(txtName.Text), Trim(txtBatchNo.Text), Trim(dtpkExpiry.Value), Val(txtQty.Text), Val(txtRate.Text), Val(cmbGst.SelectedValue), If(cmbGst.SelectedIndex < 0, 0, Val(cmbGst.SelectedItem("TAXCHARGE").ToString)), Val(txtMRP.Text))
 
     End Sub
     Private Sub txtRate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRate.LostFocus

@@ -205,6 +205,7 @@ Partial Class frmOPDBillList
         'dtpkTo
         '
         Me.dtpkTo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.CustomFormat = "dd/MM/yyyy"
         Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkTo.Location = New System.Drawing.Point(336, 13)
         Me.dtpkTo.Name = "dtpkTo"
@@ -225,6 +226,7 @@ Partial Class frmOPDBillList
         'dtpkFrom
         '
         Me.dtpkFrom.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.CustomFormat = "dd/MM/yyyy"
         Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkFrom.Location = New System.Drawing.Point(144, 13)
         Me.dtpkFrom.Name = "dtpkFrom"

@@ -393,6 +393,7 @@ Partial Class frmOPDLabReport
         Me.dtpkDob.CalendarFont = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtpkDob.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkDob.Font = New System.Drawing.Font("Century Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkDob.CustomFormat = "dd/MM/yyyy"
         Me.dtpkDob.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkDob.Location = New System.Drawing.Point(393, 160)
         Me.dtpkDob.Name = "dtpkDob"
@@ -800,6 +801,7 @@ Partial Class frmOPDLabReport
         '
         Me.dtpkOPDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkOPDate.Font = New System.Drawing.Font("Lucida Sans Typewriter", 9.75!)
+        Me.dtpkOPDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkOPDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkOPDate.Location = New System.Drawing.Point(480, 9)
         Me.dtpkOPDate.Name = "dtpkOPDate"

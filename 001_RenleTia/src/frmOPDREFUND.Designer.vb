@@ -250,6 +250,7 @@ Partial Class frmOPDREFUND
         'dtpkRefundDate
         '
         Me.dtpkRefundDate.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkRefundDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkRefundDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkRefundDate.Location = New System.Drawing.Point(169, 58)
         Me.dtpkRefundDate.Name = "dtpkRefundDate"
@@ -333,6 +334,7 @@ Partial Class frmOPDREFUND
         'dtpkChqDt
         '
         Me.dtpkChqDt.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkChqDt.CustomFormat = "dd/MM/yyyy"
         Me.dtpkChqDt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkChqDt.Location = New System.Drawing.Point(450, 23)
         Me.dtpkChqDt.Name = "dtpkChqDt"

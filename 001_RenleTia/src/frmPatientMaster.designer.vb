@@ -594,6 +594,7 @@ Partial Class frmPatientMaster
         '
         Me.dtpkDob.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkDob.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkDob.CustomFormat = "dd/MM/yyyy"
         Me.dtpkDob.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkDob.Location = New System.Drawing.Point(312, 22)
         Me.dtpkDob.Name = "dtpkDob"

@@ -195,6 +195,7 @@ Partial Class frmStockLedger
         '
         Me.dtpkEndDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkEndDate.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkEndDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkEndDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkEndDate.Location = New System.Drawing.Point(314, 17)
         Me.dtpkEndDate.Name = "dtpkEndDate"
@@ -219,6 +220,7 @@ Partial Class frmStockLedger
         '
         Me.dtpkStartDate.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkStartDate.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkStartDate.CustomFormat = "dd/MM/yyyy"
         Me.dtpkStartDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkStartDate.Location = New System.Drawing.Point(115, 16)
         Me.dtpkStartDate.Name = "dtpkStartDate"

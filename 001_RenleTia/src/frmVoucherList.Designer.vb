@@ -116,6 +116,7 @@ Partial Class frmVoucherList
         'dtpkTo
         '
         Me.dtpkTo.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkTo.CustomFormat = "dd/MM/yyyy"
         Me.dtpkTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkTo.Location = New System.Drawing.Point(365, 15)
         Me.dtpkTo.Name = "dtpkTo"
@@ -135,6 +136,7 @@ Partial Class frmVoucherList
         'dtpkFrom
         '
         Me.dtpkFrom.Font = New System.Drawing.Font("Century Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpkFrom.CustomFormat = "dd/MM/yyyy"
         Me.dtpkFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkFrom.Location = New System.Drawing.Point(119, 15)
         Me.dtpkFrom.Name = "dtpkFrom"

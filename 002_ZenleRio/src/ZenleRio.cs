@@ -149,6 +149,9 @@ namespace ZenleRio
                 Cntrl.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True;
                 Padding padding = new Padding(4, 4, 2, 4);
                 Cntrl.RowTemplate.DefaultCellStyle.Padding = padding;
+                Cntrl.RowTemplate.MinimumHeight = 30;
+                foreach (DataGridViewRow row in Cntrl.Rows)
+                    row.MinimumHeight = 30;
                 Cntrl.CellBorderStyle = DataGridViewCellBorderStyle.None;
                 Cntrl.BackgroundColor = Color.WhiteSmoke;
                 Cntrl.DefaultCellStyle.SelectionBackColor = Color.Orange;
@@ -263,6 +266,9 @@ namespace ZenleRio
                 Cntrl.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
                 Padding padding1 = new Padding(2, 4, 2, 4);
                 Cntrl.RowTemplate.DefaultCellStyle.Padding = padding1;
+                Cntrl.RowTemplate.MinimumHeight = 30;
+                foreach (DataGridViewRow row in Cntrl.Rows)
+                    row.MinimumHeight = 30;
                 Cntrl.DefaultCellStyle.SelectionBackColor = Color.Gold;
                 Cntrl.DefaultCellStyle.SelectionForeColor = Color.White;
                 Cntrl.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None;

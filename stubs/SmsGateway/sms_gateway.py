@@ -2,7 +2,7 @@
 """Stand-in for the SMS gateway (textart.in) that ZenleRio.makehttpurl sends to.
 
 It answers GET /api/sendhttp.php?authkey=...&mobiles=...&message=... and appends each message to
-a log file, one line per message: time, mobiles and message, separated by tabs, as received.
+a log file (created when it starts), one line per message: time, mobiles and message, separated by tabs, as received.
 Point the gateway's host at it with the /etc/hosts line "127.0.0.1 textart.in".
 
 Usage: python3 stubs/SmsGateway/sms_gateway.py [--port 80] [--log /tmp/sms_gateway.log]
@@ -39,6 +39,7 @@ def main():
     args = parser.parse_args()
     server = ThreadingHTTPServer(("127.0.0.1", args.port), Handler)
     server.log = args.log
+    open(args.log, "a").close()
     print("SMS gateway stand-in on 127.0.0.1:%d, logging to %s" % (args.port, args.log), flush=True)
     server.serve_forever()
 

@@ -108,4 +108,21 @@ Public Class StartTests
         Threading.Thread.Sleep(1000)
         Assert.Equal(settled, Ui.Run(Function() resizes))
     End Sub
+
+    ''' <summary>Issue 32: a list's rows are tall enough for their font and padding (Mono draws no text in a row that is not).</summary>
+    <Fact>
+    Public Sub ListRowsAreTallEnoughForTheirFontAndPadding()
+        Dim list = CType(App.OpenMenu("btnAdmin", "User Login"), frmUserList)
+        Ui.Run(Sub()
+                   Dim cell = list.DataGridView1.Rows(0).Cells(2)
+                   Assert.InRange(cell.OwningRow.Height, cell.InheritedStyle.Font.Height + cell.InheritedStyle.Padding.Vertical, 1000)
+               End Sub)
+    End Sub
+
+    ''' <summary>Issue 33: a list's date boxes show their date (Mono draws a Custom format without a pattern as an empty box).</summary>
+    <Fact>
+    Public Sub ListDateBoxesShowTodaysDate()
+        Dim list = CType(App.OpenMenu("btnOPD", "REGISTRATION"), frmRegList)
+        Assert.Equal({Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy")}, Ui.Run(Function() {list.dtpkFrom.Text, list.dtpkTo.Text}))
+    End Sub
 End Class

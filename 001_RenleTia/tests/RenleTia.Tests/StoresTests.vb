@@ -70,6 +70,33 @@ Public Class StoresTests
         Assert.Equal({"Medicines|Finished Goods|Paracetamol 500|Strip|GST 12%|Stores Pharma|2.50|10.00|25.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
+    ''' <summary>Issue 35: the GST box shows the picked item's rate, and each line is stored with the GSTID and rate of its item.</summary>
+    <Fact>
+    Public Sub MrnLinesTakeTheGstOfTheirItems()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9350001,'Gst Five Syrup',2,1),(9350002,'Gst Twelve Gel',3,1)")
+                   objFun.SaveStrSqlFun("Insert into supplier (PartyId,NAME) Values (9350001,'Gst Traders')")
+               End Sub)
+        Dim mrn = CType(App.OpenMenu("btnStore", "MRN"), frmMRN)
+        Dim shown = Ui.Run(Function()
+                               Search(mrn.txtPartyName, mrn.DataGridView2, "Gst Traders")
+                               mrn.txtBillNo.Text = "5503"
+                               Dim boxes As New List(Of String)
+                               For Each item In {"Gst Five Syrup", "Gst Twelve Gel"}
+                                   Search(mrn.txtName, mrn.DataGridView2, item)
+                                   boxes.Add(mrn.cmbGst.Text)
+                                   mrn.txtQty.Text = "10"
+                                   mrn.txtRate.Text = "10"
+                                   mrn.cmdAdd.PerformClick()
+                               Next
+                               mrn.cmdSave.PerformClick()
+                               Return boxes.ToArray()
+                           End Function)
+        Assert.Equal({"GST 5%", "GST 12%"}, shown)
+        Dim saved = App.Rows("Select D.GSTID,D.GSTPER,D.GSTAmt From stitemsinwardheader H,stitemsinwarddetail D Where H.InwardID=D.InwardID And H.Billno=5503 Order by D.ITEMID")
+        Assert.Equal({"2|5.00|5.00", "3|12.00|12.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+    End Sub
+
     ''' <summary>Issue 28: after one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
     <Fact>
     Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
