@@ -134,7 +134,7 @@ Public Class frmAcTrialBalance
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
 
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.True

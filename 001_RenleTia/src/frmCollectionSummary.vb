@@ -33,7 +33,6 @@ Public Class frmCollectionSummary
         DataGridView1.AllowUserToAddRows = False
         Dim padding As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = padding
-        DataGridView1.RowTemplate.MinimumHeight = 30
         DataGridView1.DataSource = rsList
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10)
 
@@ -42,6 +41,7 @@ Public Class frmCollectionSummary
         DataGridView1.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.Raised
 
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.[True]
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
@@ -100,7 +100,7 @@ Public Class frmCollectionSummary
         DataGridView2.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.[True]
         Dim padding As New Padding(4, 4, 2, 4)
         DataGridView2.RowTemplate.DefaultCellStyle.Padding = padding
-        DataGridView2.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView2)
         DataGridView2.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView2.BackgroundColor = Color.WhiteSmoke
         DataGridView2.DefaultCellStyle.SelectionBackColor = Color.White

@@ -71,7 +71,7 @@ ErrHandler:
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
 
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         ' Rows.Count is read before the add, so the serial depends on the rows already in the
         ' grid.
         row = New String() {pDeptID, DataGridView1.Rows.Count, pDeptName, pDeptOrder}

@@ -99,7 +99,7 @@ L0:
 
         Dim cellPadding As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = cellPadding
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         ' The Sr. value counts the grid's rows before this one is added.
         Dim row As String() = New String() {pServiceID, DataGridView1.Rows.Count, pServiceName, _

@@ -314,7 +314,7 @@ Public Class frmIPDBilling
             DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
             Dim Padding1 As System.Windows.Forms.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
             DataGridView1.RowTemplate.DefaultCellStyle.Padding = Padding1
-            DataGridView1.RowTemplate.MinimumHeight = 30
+            objFun.SetGridRowHeight(DataGridView1)
             DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
             DataGridView1.BackgroundColor = Color.WhiteSmoke
             DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Orange
@@ -436,7 +436,7 @@ ErrHand:
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         Dim Padding As System.Windows.Forms.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = Padding
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Orange
@@ -719,7 +719,7 @@ ErrHand:
         DataGridView3.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim Padding2 As System.Windows.Forms.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
         DataGridView3.RowTemplate.DefaultCellStyle.Padding = Padding2
-        DataGridView3.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView3)
         Dim row As String() = New String() {CStr(lSr), CStr(pPayModeID), CStr(pPayMode), CStr(pPaidAmt)}
         DataGridView3.Rows.Add(row)
 

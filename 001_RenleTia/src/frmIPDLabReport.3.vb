@@ -225,7 +225,7 @@ Partial Public Class frmIPDLabReport
         DataGridView3.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim lPadding As New Padding(4, 4, 2, 4)
         DataGridView3.RowTemplate.DefaultCellStyle.Padding = lPadding
-        DataGridView3.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView3)
         Dim Row1() As String = {lSr, pPayModeID, pPayMode, pPaidAmt}
         Dim lvItm As DataGridViewRow
         lvItm = New DataGridViewRow

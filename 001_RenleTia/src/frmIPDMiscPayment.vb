@@ -99,7 +99,7 @@ Public Class frmIPDMiscPayment
         Dim imgDel As Image
         Dim Padding As System.Windows.Forms.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
         DataGridView3.RowTemplate.DefaultCellStyle.Padding = Padding
-        DataGridView3.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView3)
         ' Cell order is relied on elsewhere: cell 1 is saved as PaymentModeID, and cell 3 is
         ' summed into the total and saved as PAIDAMOUNT. One value per column: under Mono extra
         ' values become extra cells, which the image column added below then cannot paint.

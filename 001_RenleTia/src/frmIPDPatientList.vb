@@ -75,7 +75,7 @@ Public Class frmIPDPatientList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim pad As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = pad
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.SelectionBackColor = Color.White
@@ -140,7 +140,7 @@ Public Class frmIPDPatientList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim pad As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = pad
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         Dim row As String() = New String() {lSr, pInvoceID, pInvoiceNo, pInvoiceDate, pInvAmt}
         DataGridView1.Rows.Add(row)

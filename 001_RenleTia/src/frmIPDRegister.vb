@@ -86,7 +86,7 @@ Public Class frmIPDRegister
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
@@ -137,7 +137,7 @@ L0:
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         Dim s As String()
         s = {lSr, pInvoceID, pInvoiceNo, pInvoiceDate, pInvAmt}
         DataGridView1.Rows.Add(s)

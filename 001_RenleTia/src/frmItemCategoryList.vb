@@ -37,7 +37,7 @@ Public Class frmItemCategoryList
 
         Dim padd As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = padd
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
 

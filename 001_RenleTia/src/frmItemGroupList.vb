@@ -47,7 +47,7 @@ Public Class frmItemGroupList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim p As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = p
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke

@@ -135,7 +135,7 @@ L0:
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
 
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         Dim row As String() = New String() {lSr, _
                                              pInvoceID, _

@@ -84,7 +84,7 @@ Public Class frmLabOPDList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim StyleCells As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = StyleCells
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.SelectionBackColor = Color.White

@@ -77,7 +77,7 @@ Public Class frmLabTests
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
@@ -119,7 +119,7 @@ L0:
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New System.Windows.Forms.Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         Dim row As String() = New String() {CStr(lSr), CStr(pInvoceID), CStr(pInvoiceNo), CStr(pInvoiceDate), CStr(pInvAmt)}
         DataGridView1.Rows.Add(row)

@@ -334,6 +334,7 @@ Public Class frmMRN
 
         Dim padding As New System.Windows.Forms.Padding(5, 5, 2, 5)
         Me.DataGridView1.RowTemplate.DefaultCellStyle.Padding = padding
+        objFun.SetGridRowHeight(DataGridView1)
 
         ' For example, with 12% GST, quantity 10 at rate 55 gives 550. Tax is 66.00, CGST and SGST
         ' are 6% and 33.00 each, and net is 616.00.

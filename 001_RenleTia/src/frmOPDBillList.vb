@@ -103,7 +103,7 @@ Public Class frmOPDBillList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim rowPadding As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = rowPadding
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.SelectionBackColor = Color.White
@@ -152,7 +152,7 @@ Public Class frmOPDBillList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim rowPadding As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = rowPadding
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         Dim row As String() = New String() {lSr, pInvoceID, pInvoiceNo, pInvoiceDate, pInvAmt}
         ' Add the row to the grid view

@@ -560,7 +560,7 @@ Public Class frmOPDBillingNew
         Dim p As New Padding(4, 4, 2, 4)
 
         DataGridView3.RowTemplate.DefaultCellStyle.Padding = p
-        DataGridView3.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView3)
         NewRowArr = {lSr, pPayModeID, pPayMode, pPaidAmt}
         DataGridView3.Rows.Add(NewRowArr)
 

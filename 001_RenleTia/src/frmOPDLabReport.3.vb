@@ -298,7 +298,7 @@ Partial Public Class frmOPDLabReport
         DataGridView3.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim lPad As New Padding(4, 4, 2, 4)
         DataGridView3.RowTemplate.DefaultCellStyle.Padding = lPad
-        DataGridView3.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView3)
 
         Dim row As String() = New String() {lSr, pPayModeID, pPayMode, pPaidAmt}
 

@@ -202,7 +202,7 @@ L0:
 
         'Set the padding on all rows
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         items = New String() {lSr, pInvoceID, pInvoiceNo, pInvoiceDate, pInvAmt}
 

@@ -89,7 +89,7 @@ L0:
         Dim lCellPadding As Padding = New Padding(4, 4, 2, 4)
         ' The template padding only applies to rows added after it is set.
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = lCellPadding
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         ' Add text and resize rows to accomodate.
         Dim row As String() = New String() {lSr, pInvoceID, pInvoiceNo, pInvoiceDate, pInvAmt}
         DataGridView1.Rows.Add(row)

@@ -193,6 +193,7 @@ Partial Class frmPopulateMenus
         Me.tgIssue.RowHeadersVisible = False
         DataGridViewCellStyle9.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer))
         Me.tgIssue.RowsDefaultCellStyle = DataGridViewCellStyle9
+        Me.tgIssue.RowTemplate.Height = 45
         Me.tgIssue.Size = New System.Drawing.Size(843, 270)
         Me.tgIssue.TabIndex = 28
         '

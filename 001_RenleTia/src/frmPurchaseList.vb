@@ -50,7 +50,7 @@ Public Class frmPurchaseList
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Dim Pad As New Padding(4, 4, 2, 4)
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = Pad
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
@@ -88,7 +88,7 @@ Public Class frmPurchaseList
         Dim Pad As New Padding(4, 4, 2, 4)
 
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = Pad
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         Dim row() As String = {lSr, pInvoceID, pInvoiceNo, pInvoiceDate, pInvAmt}
         DataGridView1.Rows.Add(row)

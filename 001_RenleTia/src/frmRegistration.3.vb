@@ -197,7 +197,7 @@ err_Handler:
 
             Dim padding As New Padding(4, 4, 2, 4)
             .RowTemplate.DefaultCellStyle.Padding = padding
-            .RowTemplate.MinimumHeight = 30
+            objFun.SetGridRowHeight(DataGridView3)
 
             ' The amount arrives as an Integer, so a fractional payment is rounded before it
             ' reaches the grid.

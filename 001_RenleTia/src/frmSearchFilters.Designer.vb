@@ -90,6 +90,7 @@ Partial Class frmSearchFilters
         Me.tgIssue.RowHeadersVisible = False
         DataGridViewCellStyle6.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer))
         Me.tgIssue.RowsDefaultCellStyle = DataGridViewCellStyle6
+        Me.tgIssue.RowTemplate.Height = 45
         Me.tgIssue.Size = New System.Drawing.Size(353, 447)
         Me.tgIssue.TabIndex = 160
         '

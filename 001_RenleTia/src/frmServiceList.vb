@@ -76,7 +76,7 @@ L0:
 
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         ' The array order must match the header order above. Sr. is the number of rows already in
         ' the grid before this one is added.

@@ -52,7 +52,7 @@ L0:
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         Me.DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
 
         ' Sr. is the grid's row count just before this row is added. Column 0 keeps the UserId for

@@ -79,7 +79,7 @@ Public Class frmVoucherList
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.BackgroundColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -243,7 +243,7 @@ L0:
 
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
-        DataGridView1.RowTemplate.MinimumHeight = 30
+        objFun.SetGridRowHeight(DataGridView1)
 
         Dim InvoiceAddRow() As String = New String(4) {CStr(lSr), CStr(pInvoceID), CStr(pInvoiceNo), CStr(pInvoiceDate), CStr(pInvAmt)}
         Me.DataGridView1.Rows.Add(InvoiceAddRow)

@@ -149,9 +149,7 @@ namespace ZenleRio
                 Cntrl.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True;
                 Padding padding = new Padding(4, 4, 2, 4);
                 Cntrl.RowTemplate.DefaultCellStyle.Padding = padding;
-                Cntrl.RowTemplate.MinimumHeight = 30;
-                foreach (DataGridViewRow row in Cntrl.Rows)
-                    row.MinimumHeight = 30;
+                SetGridRowHeight(Cntrl);
                 Cntrl.CellBorderStyle = DataGridViewCellBorderStyle.None;
                 Cntrl.BackgroundColor = Color.WhiteSmoke;
                 Cntrl.DefaultCellStyle.SelectionBackColor = Color.Orange;
@@ -187,6 +185,15 @@ namespace ZenleRio
             }
         }
 
+
+        // Mono neither grows a row for its cell padding nor draws text that does not fit a row, so
+        // the rows of a padded grid, those there and those to come, are given a height that fits.
+        public void SetGridRowHeight(DataGridView Cntrl)
+        {
+            Cntrl.RowTemplate.MinimumHeight = 30;
+            foreach (DataGridViewRow row in Cntrl.Rows)
+                row.MinimumHeight = 30;
+        }
 
         public string Encrypt(string clearText)
         {
@@ -266,9 +273,7 @@ namespace ZenleRio
                 Cntrl.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
                 Padding padding1 = new Padding(2, 4, 2, 4);
                 Cntrl.RowTemplate.DefaultCellStyle.Padding = padding1;
-                Cntrl.RowTemplate.MinimumHeight = 30;
-                foreach (DataGridViewRow row in Cntrl.Rows)
-                    row.MinimumHeight = 30;
+                SetGridRowHeight(Cntrl);
                 Cntrl.DefaultCellStyle.SelectionBackColor = Color.Gold;
                 Cntrl.DefaultCellStyle.SelectionForeColor = Color.White;
                 Cntrl.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None;
