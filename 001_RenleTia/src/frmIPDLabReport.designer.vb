@@ -759,7 +759,7 @@ Partial Class frmIPDLabReport
         '
         'dtpkOPTime
         '
-        Me.dtpkOPTime.CustomFormat = "HH:MM"
+        Me.dtpkOPTime.CustomFormat = "HH:mm"
         Me.dtpkOPTime.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.dtpkOPTime.Font = New System.Drawing.Font("Lucida Sans Typewriter", 9.75!)
         Me.dtpkOPTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom

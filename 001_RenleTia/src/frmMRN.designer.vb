@@ -509,7 +509,7 @@ Partial Class frmMRN
         '
         'dtpkInwardtime
         '
-        Me.dtpkInwardtime.CustomFormat = "HH:MM"
+        Me.dtpkInwardtime.CustomFormat = "HH:mm"
         Me.dtpkInwardtime.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dtpkInwardtime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpkInwardtime.Location = New System.Drawing.Point(364, 47)

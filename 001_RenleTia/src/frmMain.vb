@@ -142,7 +142,7 @@ L0:
         MsgBox(Err.Description)
     End Sub
 
-    Sub ClickButton(sender As Object, e As System.EventArgs) Handles Me.Click
+    Sub ClickButton(sender As Object, e As System.EventArgs)
         Dim VbDoublefrm As Button = sender
 
         If VbDoublefrm.Tag = 1 Then

@@ -125,4 +125,13 @@ Public Class StartTests
         Dim list = CType(App.OpenMenu("btnOPD", "REGISTRATION"), frmRegList)
         Assert.Equal({Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy")}, Ui.Run(Function() {list.dtpkFrom.Text, list.dtpkTo.Text}))
     End Sub
+
+    ''' <summary>Issue 38: a click on frmMain itself (where Mono delivers a click beside an open message box) leaves the program as it was.</summary>
+    <Fact>
+    Public Sub ClickOnFrmMainItselfLeavesTheProgramAsItWas()
+        Dim shown = App.OpenMenu("btnAdmin", "User Login")
+        Ui.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {EventArgs.Empty}))
+        Assert.Same(shown, Ui.Run(Function() MainForm.PanelContenar.Tag))
+        Assert.Empty(Ui.Messages)
+    End Sub
 End Class
