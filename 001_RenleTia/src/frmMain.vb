@@ -231,7 +231,7 @@ L0:
 L0:
         MsgBox(Err.Description)
     End Sub
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         On Error GoTo L0
         bgr.RunWorkerAsync()
         Exit Sub
@@ -242,7 +242,7 @@ L0:
 
     End Sub
 
-    Private Sub bgr_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub bgr_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgr.DoWork
         On Error GoTo L0
         Me.lblhour.Text = Date.Now.ToString("hh:mm:ss ")
         Me.lblDate.Text = Date.Now.ToLongDateString()

@@ -134,4 +134,20 @@ Public Class StartTests
         Assert.Same(shown, Ui.Run(Function() MainForm.PanelContenar.Tag))
         Assert.Empty(Ui.Messages)
     End Sub
+
+    ''' <summary>Issue 41: frmMain's timer brings the main window's time and date to the clock.</summary>
+    <Fact>
+    Public Sub MainWindowTimeAndDateFollowTheClock()
+        Dim labels = Ui.Run(Function() {MainForm.Controls.Find("lblhour", True)(0), MainForm.Controls.Find("lblDate", True)(0)})
+        Ui.Run(Sub()
+                   For Each l In labels : l.Text = "" : Next
+                   MainForm.Timer2.GetType().GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm.Timer2, {EventArgs.Empty})
+               End Sub)
+        Dim waited = Stopwatch.StartNew()
+        Do While Ui.Run(Function() labels(1).Text) = "" AndAlso waited.ElapsedMilliseconds < 5000
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Matches("^\d\d:\d\d:\d\d $", Ui.Run(Function() labels(0).Text))
+        Assert.Equal(Today.ToLongDateString(), Ui.Run(Function() labels(1).Text))
+    End Sub
 End Class
