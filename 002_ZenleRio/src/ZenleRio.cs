@@ -136,6 +136,8 @@ namespace ZenleRio
 
             if (num1 > 0)
                 centered = Pad(Inp, num2, "L", " ");
+            else
+                centered = Inp;
 
             return RuntimeHelpers.GetObjectValue(centered);
         }
@@ -315,13 +317,13 @@ namespace ZenleRio
 
         public object LeftJustify(int Inp, int Wid)
         {
-            if (Conversions.ToBoolean(this.CheckNullSetValue((object)Inp, "N")))
+            if (this.CheckNullSetValue((object)Inp, "N") == null)
                 return (object)checked(Strings.Space(Wid));
             checked
             {
-                if (Strings.Len((object)Inp) > Wid)
+                if (Strings.Len(Conversions.ToString(Inp)) > Wid)
                     Inp = Conversions.ToInteger(Strings.Left(Conversions.ToString(Inp), Wid));
-                this.NoOfSpaces = checked(Wid - Strings.Len((object)Inp));
+                this.NoOfSpaces = checked(Wid - Strings.Len(Conversions.ToString(Inp)));
                 if (this.NoOfSpaces < 0)
                     this.NoOfSpaces = 0;
                 return (object)(Conversions.ToString(Inp) + checked(Strings.Space(this.NoOfSpaces)));
@@ -330,13 +332,13 @@ namespace ZenleRio
 
         public object RightJustify(int Inp, int Wid)
         {
-            if (Conversions.ToBoolean(this.CheckNullSetValue((object)Inp, "N")))
+            if (this.CheckNullSetValue((object)Inp, "N") == null)
                 return (object)checked(Strings.Space(Wid));
             checked
             {
-                if (Strings.Len((object)Inp) > Wid)
+                if (Strings.Len(Conversions.ToString(Inp)) > Wid)
                     Inp = Conversions.ToInteger(Strings.Right(Conversions.ToString(Inp), Wid));
-                this.NoOfSpaces = checked(Wid - Strings.Len((object)Inp));
+                this.NoOfSpaces = checked(Wid - Strings.Len(Conversions.ToString(Inp)));
                 if (this.NoOfSpaces < 0)
                     this.NoOfSpaces = 0;
                 return (object)(checked(Strings.Space(this.NoOfSpaces)) + Conversions.ToString(Inp));
@@ -345,23 +347,23 @@ namespace ZenleRio
 
         public object CenterText(int Inp, int Wid)
         {
-            if (Conversions.ToBoolean(this.CheckNullSetValue((object)Inp, "N")))
+            if (this.CheckNullSetValue((object)Inp, "N") == null)
                 return (object)checked(Strings.Space(Wid));
             checked
             {
-                this.NoOfSpaces = Wid - Strings.Len((object)Inp);
-                int Left;
-                int Right;
+                this.NoOfSpaces = Wid - Strings.Len(Conversions.ToString(Inp));
+                string Left;
+                string Right;
                 if (this.NoOfSpaces > 0)
                 {
                     int num = this.NoOfSpaces / 2;
-                    Left = Conversions.ToInteger(Strings.Space(num));
-                    Right = Conversions.ToInteger(Strings.Space(this.NoOfSpaces - num));
+                    Left = Strings.Space(num);
+                    Right = Strings.Space(this.NoOfSpaces - num);
                 }
                 else
                 {
-                    Left = Conversions.ToInteger("");
-                    Right = Conversions.ToInteger("");
+                    Left = "";
+                    Right = "";
                 }
                 return (object)(Conversions.ToString(Left) + Conversions.ToString(Inp) + Conversions.ToString(Right));
             }
@@ -672,7 +674,8 @@ namespace ZenleRio
                     if (this.adocn.State == ConnectionState.Closed)
                         this.adocn.Open();
                     string StrSql = "Update Control Set " + pFieldName + "=IFNULL(" + pFieldName + ",0)+1";
-                    this.SaveStrSqlFun(StrSql);
+                    if (Operators.CompareString(this.SaveStrSqlFun(StrSql), "", false) != 0)
+                        return Sstr;
                     if (this.adocn.State == ConnectionState.Closed)
                         this.adocn.Open();
                     string str = " Select " + pFieldName + " From Control";
@@ -699,7 +702,9 @@ namespace ZenleRio
             }
 
             string StrSql = "Update IdControl Set " + pFieldName + "=ifnull(" + pFieldName + ", 0)+1";
-            this.SaveSqlWithoutCommit(StrSql);
+            string error = this.SaveSqlWithoutCommit(StrSql);
+            if (Operators.CompareString(error, "", false) != 0)
+                throw new Exception(error);
             if (this.adocn.State == ConnectionState.Closed)
             {
                 this.adocn.Open();
@@ -845,7 +850,9 @@ namespace ZenleRio
                 }
 
                 string StrSql = "Update BankDefaultValues Set  " + pFieldName + " =IFNULL(" + pFieldName + ",0)+1";
-                this.SaveStrSqlFun(StrSql);
+                string error = this.SaveStrSqlFun(StrSql);
+                if (Operators.CompareString(error, "", false) != 0)
+                    throw new Exception(error);
                 if (this.adocn.State == ConnectionState.Closed)
                 {
                     this.adocn.Open();
@@ -1289,13 +1296,16 @@ namespace ZenleRio
             HttpWebRequest httpWebRequest = (HttpWebRequest)WebRequest.Create(url);
             try
             {
-                if (httpWebRequest.GetResponse().ContentLength <= 0L)
-                    return;
-                StreamReader streamReader = new StreamReader(httpWebRequest.GetResponse().GetResponseStream());
-                string str = "";
-                while (!streamReader.EndOfStream)
-                    str += streamReader.ReadLine();
-                streamReader.Close();
+                using (WebResponse webResponse = httpWebRequest.GetResponse())
+                {
+                    if (webResponse.ContentLength <= 0L)
+                        return;
+                    StreamReader streamReader = new StreamReader(webResponse.GetResponseStream());
+                    string str = "";
+                    while (!streamReader.EndOfStream)
+                        str += streamReader.ReadLine();
+                    streamReader.Close();
+                }
             }
             catch (Exception ProjectError)
             {
