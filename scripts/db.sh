@@ -2,7 +2,7 @@
 # Installs and starts MariaDB on 127.0.0.1:3306, with table names case-insensitive (the code
 # writes PatientMaster and patientmaster alike), and creates the program's database user.
 # Usage: scripts/db.sh [DBNAME]  - with DBNAME, (re)creates that database from db/schema.sql and
-# points its image and report folder settings at this checkout's 001_RenleTia/Imgs (iTextSharp
+# points its image and report folder settings at this checkout's RenleTia/Imgs (iTextSharp
 # loads images from absolute paths only).
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
@@ -20,8 +20,8 @@ for h in localhost 127.0.0.1; do
 done
 if [ -n "$1" ]; then
   mysql -uroot -e "DROP DATABASE IF EXISTS \`$1\`; CREATE DATABASE \`$1\`;"
-  mysql -uroot "$1" < "$here/001_RenleTia/db/schema.sql"
-  imgs="$here/001_RenleTia/Imgs/"
+  mysql -uroot "$1" < "$here/RenleTia/db/schema.sql"
+  imgs="$here/RenleTia/Imgs/"
   mysql -uroot "$1" -e "UPDATE ipddefaultvalues SET ImgFolderPath=REPLACE(ImgFolderPath,'Imgs/','$imgs'),
     logopath=REPLACE(logopath,'Imgs/','$imgs'), logopath1=REPLACE(logopath1,'Imgs/','$imgs'), WaterMarkPath=REPLACE(WaterMarkPath,'Imgs/','$imgs')"
 fi

@@ -7,7 +7,7 @@ bash "$here/scripts/db.sh"
 export RENLETIA_TEST_DB=${RENLETIA_TEST_DB:-renletia_test_$(basename "$here" | tr -c 'a-zA-Z0-9\n' _)}
 export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages} DOTNET_CLI_HOME=${DOTNET_CLI_HOME:-$HOME}
 # Mono keeps GetSetting/SaveSetting under $HOME/.mono: the tests' settings stay their own.
-export HOME=$(mktemp -d) MONO_IOMAP=all FONTCONFIG_FILE="$here/001_RenleTia/fonts.conf"
+export HOME=$(mktemp -d) MONO_IOMAP=all FONTCONFIG_FILE="$here/RenleTia/fonts.conf"
 # The program reads and writes dates day-first with "/" (dd/MM/yyyy), as under a British locale.
 export LANG=en_GB.UTF-8; unset LC_ALL
 # The SMS gateway's stand-in answers for the gateway's host name on this machine.
@@ -33,5 +33,5 @@ for try in 1 2; do
   grep -qE "^ +Failed [A-Za-z]" "$log" && break
   [ $try -eq 1 ] && echo "The test host did not end well though no test failed: running the tests once more."
 done
-rm -f "$log" "$here"/001_RenleTia/mono_crash.* "$here"/001_RenleTia/tests/RenleTia.Tests/mono_crash.*
+rm -f "$log" "$here"/RenleTia/mono_crash.* "$here"/RenleTia/tests/RenleTia.Tests/mono_crash.*
 exit $rc

@@ -1,6 +1,6 @@
 -- Schema and first-run rows for the RenleTia hospital program (MariaDB 10.11).
 -- Load into an empty database: scripts/db.sh DBNAME. Tables and columns are the ones the
--- program's SQL (001_RenleTia/src, 002_ZenleRio) reads and writes, including the columns
+-- program's SQL (RenleTia/src, ZenleRio) reads and writes, including the columns
 -- PosReports.AlterStatement adds; the tables PosReports.CreateTableStatement creates are
 -- copied from it, so both routines find everything already in place.
 -- useractivitiesmaster and reportmaster stay empty: PosReports.DefaultUserMenu and

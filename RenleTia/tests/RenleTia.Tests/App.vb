@@ -18,7 +18,7 @@ End Class
 ''' <summary>
 ''' Starts the program once per test run as StartUp.Main does, on a database made fresh from
 ''' db/schema.sql by scripts/db.sh: the connection settings, StartSession with the first user, the default menu and
-''' report rows, and frmMain's default instance on screen. The working folder is 001_RenleTia, which
+''' report rows, and frmMain's default instance on screen. The working folder is RenleTia, which
 ''' holds the Imgs folder the seeded settings name.
 ''' </summary>
 Public Module App
