@@ -73,7 +73,7 @@ Public Class DashboardTests
         Assert.Empty(Ui.Messages)
     End Sub
 
-    ''' <summary>Issue 6: the forms that sized themselves from MDIHMIS open from frmMain's menus inside its content panel, the dialogs at frmMain's size.</summary>
+    ''' <summary>The forms that sized themselves from MDIHMIS open from frmMain's menus inside its content panel, the dialogs at frmMain's size.</summary>
     <Fact>
     Public Sub FormsThatUsedMdihmisOpenInsideFrmMain()
         For Each row In {"btnAdmin|User Login|frmUserList", "btnOPD|Collection Summary|frmCollectionSummary", "btnStore|MRN|frmMRN",

@@ -94,7 +94,7 @@ Public Class IpdTests
         Assert.Contains(Ui.Messages, Function(m) m.Contains("Advance Registration Number ADv" & Mid(booking.Rows(0)("ADVREGSRNO"), 4)))
     End Sub
 
-    ''' <summary>Issue 25: a new booking gets the form's checks; without a name nothing is saved.</summary>
+    ''' <summary>A new booking gets the form's checks; without a name nothing is saved.</summary>
     <Fact>
     Public Sub AdvanceBookingWithoutANameIsNotSaved()
         Dim list = CType(App.OpenMenu("btnIPD", "Advance Admission"), frmIPDAdvRegList)
@@ -120,7 +120,7 @@ Public Class IpdTests
         Search(f.txtRoomNo, room)
     End Sub
 
-    ''' <summary>Issue 7: frmIPDAddmission admits a booked patient found by mobile number and a new one, and edits an admission.</summary>
+    ''' <summary>frmIPDAddmission admits a booked patient found by mobile number and a new one, and edits an admission.</summary>
     <Fact>
     Public Sub BookedAndNewPatientsAreAdmittedToTheirRoomsAndAnAdmissionIsEdited()
         Exec("Insert into roommaster (ROOMID,ROOMNAME,ROOMRATE,NOTINUSE,BRANCHID) Values (9172001,'Ipd Room 21',1200,0,1),(9172002,'Ipd Room 22',800,0,1)")
@@ -313,7 +313,7 @@ Public Class IpdTests
         Assert.Equal({"Payment Remarks not given", "Payment Posted ", "IPD information updated"}, Ui.Messages)
     End Sub
 
-    ''' <summary>Issue 9: the payment receipt and the final bill print to PDFs that hold the case's data.</summary>
+    ''' <summary>The payment receipt and the final bill print to PDFs that hold the case's data.</summary>
     <Fact>
     Public Sub ReceiptAndFinalBillPdfsHoldTheCasesPaymentAndCharges()
         Admit(9177001, "Ipd Printed")
@@ -339,7 +339,7 @@ Public Class IpdTests
         Assert.Equal(bill, listed)
     End Sub
 
-    ''' <summary>Issue 25: a charge paid in two modes prints, on save, the receipt that lists it.</summary>
+    ''' <summary>A charge paid in two modes prints, on save, the receipt that lists it.</summary>
     <Fact>
     Public Sub ChargePaidInTwoModesPrintsTheReceiptThatListsIt()
         Admit(9178001, "Ipd Two Modes")
@@ -371,7 +371,7 @@ Public Class IpdTests
         Assert.Contains(Value("Select OLDReceiptNo From paymentdetail P,ipddetail D Where P.PAYMENTID=D.PaymentID And D.IPDID=9178001"), receipt)
     End Sub
 
-    ''' <summary>Issue 25: lab payments count in the case's paid and balance, Print Receipt prints the selected
+    ''' <summary>Lab payments count in the case's paid and balance, Print Receipt prints the selected
     ''' receipt with the sum of its rows, and the bill shows the patient's sex.</summary>
     <Fact>
     Public Sub LabPaymentsCountInTheTotalsAndPrintsShowTheSelectedReceiptAndTheSex()

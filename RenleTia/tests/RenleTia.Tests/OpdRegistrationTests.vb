@@ -313,7 +313,7 @@ Public Class OpdRegistrationTests
                                            f.txtPackage.Text = "Ca"
                                            Fire(f.txtPackage, "OnKeyUp", New KeyEventArgs(Keys.A))
                                            Assert.Equal(690, Val(f.txtPaid.Text))
-                                           time = f.dtpkOPTime.Text  ' Issue 38: the time box shows the time the bill keeps.
+                                           time = f.dtpkOPTime.Text  ' The time box shows the time the bill keeps.
                                            SaveBill(f, pdfs)
                                        End Sub)
         Dim h = Bills(mobile).Rows

@@ -110,7 +110,7 @@ Public Class SetupTests
         Assert.Equal({"User Record Saved ", "User Record Saved "}, Ui.Messages)
     End Sub
 
-    ''' <summary>Issue 8: frmDrAdd adds and edits a consultant from frmDrList, with a speciality added through its own list.</summary>
+    ''' <summary>frmDrAdd adds and edits a consultant from frmDrList, with a speciality added through its own list.</summary>
     <Fact>
     Public Sub ConsultantWithANewSpecialityIsAddedEditedAndSetNotInUseFromTheList()
         Dim specialities = CType(App.OpenMenu("btnOPD", "Setup", "Specialities"), frmSpecialityList)
@@ -181,7 +181,7 @@ Public Class SetupTests
         Assert.Equal("Setup Heart Check|General|Setup Holter", opened)
     End Sub
 
-    ''' <summary>Issue 8: frmAddNewUser adds and edits a user from frmUserList.</summary>
+    ''' <summary>frmAddNewUser adds and edits a user from frmUserList.</summary>
     <Fact>
     Public Sub UserAddedFromTheListGetsItsLoginBySmsAndOnceSuspendedIsRefusedAtLogin()
         Dim smsSeen = IO.File.ReadAllLines(Environment.GetEnvironmentVariable("SMS_LOG")).Length
@@ -218,7 +218,7 @@ Public Class SetupTests
         Assert.Equal({"User Record Saved ", "User Record Saved ", "User is suspended"}, Ui.Messages)
     End Sub
 
-    ''' <summary>Issue 10: on an empty menu catalogue, T-code 9999 still opens frmAdmin, whose Default User Menu fills the menus again.</summary>
+    ''' <summary>On an empty menu catalogue, T-code 9999 still opens frmAdmin, whose Default User Menu fills the menus again.</summary>
     <Fact>
     Public Sub DefaultUserMenuRunFromAdminFillsTheMenusOfAnEmptyCatalogue()
         Try
@@ -323,7 +323,7 @@ Public Class SetupTests
         Assert.Equal({"Supplier Record Saved ", "Record Saved "}, Ui.Messages)
     End Sub
 
-    ''' <summary>Issue 10: a panel added from OPD › Setup › Panel is offered at registration until it is edited to Not In Use.</summary>
+    ''' <summary>A panel added from OPD › Setup › Panel is offered at registration until it is edited to Not In Use.</summary>
     <Fact>
     Public Sub PanelAddedIsOfferedAtRegistrationUntilEditedToNotInUse()
         Dim list = CType(App.OpenMenu("btnOPD", "Setup", "Panel"), frmPanelList)

@@ -109,7 +109,7 @@ Public Class StartTests
         Assert.Equal(settled, Ui.Run(Function() resizes))
     End Sub
 
-    ''' <summary>Issue 32: a list's rows are tall enough for their font and padding (Mono draws no text in a row that is not).</summary>
+    ''' <summary>A list's rows are tall enough for their font and padding (Mono draws no text in a row that is not).</summary>
     <Fact>
     Public Sub ListRowsAreTallEnoughForTheirFontAndPadding()
         Dim list = CType(App.OpenMenu("btnAdmin", "User Login"), frmUserList)
@@ -119,14 +119,14 @@ Public Class StartTests
                End Sub)
     End Sub
 
-    ''' <summary>Issue 33: a list's date boxes show their date (Mono draws a Custom format without a pattern as an empty box).</summary>
+    ''' <summary>A list's date boxes show their date (Mono draws a Custom format without a pattern as an empty box).</summary>
     <Fact>
     Public Sub ListDateBoxesShowTodaysDate()
         Dim list = CType(App.OpenMenu("btnOPD", "REGISTRATION"), frmRegList)
         Assert.Equal({Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy")}, Ui.Run(Function() {list.dtpkFrom.Text, list.dtpkTo.Text}))
     End Sub
 
-    ''' <summary>Issue 38: a click on frmMain itself (where Mono delivers a click beside an open message box) leaves the program as it was.</summary>
+    ''' <summary>A click on frmMain itself (where Mono delivers a click beside an open message box) leaves the program as it was.</summary>
     <Fact>
     Public Sub ClickOnFrmMainItselfLeavesTheProgramAsItWas()
         Dim shown = App.OpenMenu("btnAdmin", "User Login")
@@ -135,7 +135,7 @@ Public Class StartTests
         Assert.Empty(Ui.Messages)
     End Sub
 
-    ''' <summary>Issue 41: frmMain's timer brings the main window's time and date to the clock.</summary>
+    ''' <summary>frmMain's timer brings the main window's time and date to the clock.</summary>
     <Fact>
     Public Sub MainWindowTimeAndDateFollowTheClock()
         Dim labels = Ui.Run(Function() {MainForm.Controls.Find("lblhour", True)(0), MainForm.Controls.Find("lblDate", True)(0)})

@@ -24,7 +24,7 @@ Public Class StoresTests
         Raise(list, "OnCellContentClick", New DataGridViewCellEventArgs(1, 0))
     End Sub
 
-    ''' <summary>Issue 28: the stage, unit and GST lists schema.sql ships let a category, a group and an item be added, and the MRN keeps a rate of 2.50.</summary>
+    ''' <summary>The stage, unit and GST lists schema.sql ships let a category, a group and an item be added, and the MRN keeps a rate of 2.50.</summary>
     <Fact>
     Public Sub CategoryItemAndMrnWithAFractionalRateAreMadeFromTheScreens()
         Ui.OnDialog(Of frmItemCategoryAdd)(Sub(f)
@@ -70,7 +70,7 @@ Public Class StoresTests
         Assert.Equal({"Medicines|Finished Goods|Paracetamol 500|Strip|GST 12%|Stores Pharma|2.50|10.00|25.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
-    ''' <summary>Issue 35: the GST box shows the picked item's rate, and each line is stored with the GSTID and rate of its item.</summary>
+    ''' <summary>The GST box shows the picked item's rate, and each line is stored with the GSTID and rate of its item.</summary>
     <Fact>
     Public Sub MrnLinesTakeTheGstOfTheirItems()
         Ui.Run(Sub()
@@ -97,7 +97,7 @@ Public Class StoresTests
         Assert.Equal({"2|5.00|5.00", "3|12.00|12.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
-    ''' <summary>Issue 28: after one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
+    ''' <summary>After one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
     <Fact>
     Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
         Ui.Run(Sub()
