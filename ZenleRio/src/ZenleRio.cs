@@ -39,11 +39,10 @@ namespace ZenleRio
                     this.adocn.Open();
                 }
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
-                int num = (int)Interaction.MsgBox((object)ex.Message, MsgBoxStyle.OkOnly, (object)null);
+                ProjectData.SetProjectError(ex);
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.OkOnly, null);
                 ProjectData.ClearProjectError();
             }
         }
@@ -66,11 +65,10 @@ namespace ZenleRio
                 mySqlDataAdapter.Fill(dataTable2);
                 dataTable1 = dataTable2;
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
-                int num = (int)Interaction.MsgBox((object)ex.Message, MsgBoxStyle.OkOnly, (object)null);
+                ProjectData.SetProjectError(ex);
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.OkOnly, null);
                 ProjectData.ClearProjectError();
             }
             return dataTable1;
@@ -289,10 +287,9 @@ namespace ZenleRio
                 mySqlDataAdapter.Dispose();
                 cmd.Dispose();
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
+                ProjectData.SetProjectError(ex);
                 str = ex.Message;
                 ProjectData.ClearProjectError();
             }
@@ -385,10 +382,9 @@ namespace ZenleRio
                 mySqlCommand.Dispose();
                 str = "";
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
+                ProjectData.SetProjectError(ex);
                 mySqlTransaction.Rollback();
                 str = ex.Message;
                 ProjectData.ClearProjectError();
@@ -410,10 +406,9 @@ namespace ZenleRio
                 this.adocn.Close();
                 str = "";
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
+                ProjectData.SetProjectError(ex);
                 str = ex.Message;
                 ProjectData.ClearProjectError();
             }
@@ -478,9 +473,9 @@ namespace ZenleRio
                     else
                         Sstr = (object)Strings.Trim(Conversions.ToString(pDataTypeCnt));
                 }
-                catch (Exception ProjectError)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.SetProjectError(ex);
                     ProjectData.ClearProjectError();
                 }
                 return Sstr;
@@ -560,10 +555,10 @@ namespace ZenleRio
                     obj.ValueMember = pValueField;
                     mySqlDataAdapter.Dispose();
                 }
-                catch (Exception ProjectError)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ProjectError);
-                    int num = (int)Interaction.MsgBox((object)Information.Err().Description, MsgBoxStyle.OkOnly, (object)null);
+                    ProjectData.SetProjectError(ex);
+                    Interaction.MsgBox(Information.Err().Description, MsgBoxStyle.OkOnly, null);
                     ProjectData.ClearProjectError();
                 }
             }
@@ -586,9 +581,9 @@ namespace ZenleRio
                     else
                         Sstr = (object)"";
                 }
-                catch (Exception ProjectError)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.SetProjectError(ex);
                     ProjectData.ClearProjectError();
                 }
                 return Sstr;
@@ -620,10 +615,10 @@ namespace ZenleRio
                 num = Conversions.ToLong((object)mySqlCommand.ExecuteScalar());
                 mySqlCommand.Dispose();
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                int num2 = (int)Interaction.MsgBox((object)Information.Err().Description, MsgBoxStyle.OkOnly, (object)null);
+                ProjectData.SetProjectError(ex);
+                Interaction.MsgBox(Information.Err().Description, MsgBoxStyle.OkOnly, null);
                 ProjectData.ClearProjectError();
             }
             return num;
@@ -655,9 +650,9 @@ namespace ZenleRio
                     Sstr = "";
                 }
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
+                ProjectData.SetProjectError(ex);
                 ProjectData.ClearProjectError();
             }
             return Sstr;
@@ -685,9 +680,9 @@ namespace ZenleRio
                     else
                         Sstr = (object)1;
                 }
-                catch (Exception ProjectError)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.SetProjectError(ex);
                     ProjectData.ClearProjectError();
                 }
                 return Sstr;
@@ -763,9 +758,9 @@ namespace ZenleRio
                 mySqlDataReader.Close();
                 mySqlCommand.Dispose();
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
+                ProjectData.SetProjectError(ex);
                 ProjectData.ClearProjectError();
             }
             return num;
@@ -831,9 +826,9 @@ namespace ZenleRio
                     mySqlDataReader.Close();
                     this.adocn.Close();
                 }
-                catch (Exception ProjectError)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ProjectError);
+                    ProjectData.SetProjectError(ex);
                     ProjectData.ClearProjectError();
                 }
                 return num;
@@ -1282,10 +1277,9 @@ namespace ZenleRio
                     return;
                 this.MakeRequest(URL);
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
+                ProjectData.SetProjectError(ex);
                 Console.WriteLine("StartSending0", (object)ex.Message);
                 ProjectData.ClearProjectError();
             }
@@ -1307,10 +1301,9 @@ namespace ZenleRio
                     streamReader.Close();
                 }
             }
-            catch (Exception ProjectError)
+            catch (Exception ex)
             {
-                ProjectData.SetProjectError(ProjectError);
-                Exception ex = ProjectError;
+                ProjectData.SetProjectError(ex);
                 Console.WriteLine(ex.Message);
                 ProjectData.ClearProjectError();
             }
