@@ -79,37 +79,36 @@ namespace ZenleRio
             string str;
             if (Strings.Len(ToPadString) < MaxLength)
             {
-                string strLeft = "";
-                string Left = Pad_RLC;
-                if (Operators.CompareString(Left, "L", false) == 0)
+                string padding = "";
+                if (Operators.CompareString(Pad_RLC, "L", false) == 0)
                 {
-                    int LenVariabl;
+                    int i;
                     if (Strings.Len(ToPadString) < MaxLength)
                     {
                         int num = checked(MaxLength - Strings.Len(ToPadString));
-                        LenVariabl = 0;
-                        while (LenVariabl < num)
+                        i = 0;
+                        while (i < num)
                         {
-                            strLeft += pPadChar;
-                            checked { ++LenVariabl; }
+                            padding += pPadChar;
+                            checked { ++i; }
                         }
                     }
-                    str = strLeft + ToPadString;
+                    str = padding + ToPadString;
                 }
-                else if (Operators.CompareString(Left, "R", false) == 0)
+                else if (Operators.CompareString(Pad_RLC, "R", false) == 0)
                 {
                     if (Strings.Len(ToPadString) < MaxLength)
                     {
                         int num = checked(MaxLength - Strings.Len(ToPadString));
-                        for (int LenVariabl = 0; LenVariabl < num; ++LenVariabl)
-                            strLeft += pPadChar;
+                        for (int i = 0; i < num; ++i)
+                            padding += pPadChar;
                     }
-                    str = ToPadString + strLeft;
+                    str = ToPadString + padding;
                 }
                 else
                 {
                     str = null;
-                    if (Operators.CompareString(Left, "C", false) == 0)
+                    if (Operators.CompareString(Pad_RLC, "C", false) == 0)
                     {
                         string centered = ToPadString;
                         if (Conversion.Int(checked(MaxLength - Strings.Len(ToPadString)) / 2.0) > 0.0)
@@ -127,17 +126,17 @@ namespace ZenleRio
 
         public object CenterTextStr(string Inp, int Wid)
         {
-            string centered = "";
-            int num1, num2;
-            num1 = checked(((int)Math.Round(((double)Wid - (double)Strings.Len(Inp)) / 2.0)));
-            num2 = checked((num1 + Strings.Len(Inp)));
+            string centered;
+            int leftSpaces, paddedLength;
+            leftSpaces = checked((int)Math.Round(((double)Wid - Strings.Len(Inp)) / 2.0));
+            paddedLength = checked(leftSpaces + Strings.Len(Inp));
 
-            if (num1 > 0)
-                centered = Pad(Inp, num2, "L", " ");
+            if (leftSpaces > 0)
+                centered = Pad(Inp, paddedLength, "L", " ");
             else
                 centered = Inp;
 
-            return RuntimeHelpers.GetObjectValue(centered);
+            return centered;
         }
 
         public void SetGridFormatting(DataGridView Cntrl, int pFont = 0, int pHdrHeight = 0)
@@ -314,55 +313,55 @@ namespace ZenleRio
 
         public object LeftJustify(int Inp, int Wid)
         {
-            if (this.CheckNullSetValue((object)Inp, "N") == null)
-                return (object)checked(Strings.Space(Wid));
+            if (this.CheckNullSetValue(Inp, "N") == null)
+                return Strings.Space(Wid);
             checked
             {
                 if (Strings.Len(Conversions.ToString(Inp)) > Wid)
                     Inp = Conversions.ToInteger(Strings.Left(Conversions.ToString(Inp), Wid));
-                this.NoOfSpaces = checked(Wid - Strings.Len(Conversions.ToString(Inp)));
+                this.NoOfSpaces = Wid - Strings.Len(Conversions.ToString(Inp));
                 if (this.NoOfSpaces < 0)
                     this.NoOfSpaces = 0;
-                return (object)(Conversions.ToString(Inp) + checked(Strings.Space(this.NoOfSpaces)));
+                return Conversions.ToString(Inp) + Strings.Space(this.NoOfSpaces);
             }
         }
 
         public object RightJustify(int Inp, int Wid)
         {
-            if (this.CheckNullSetValue((object)Inp, "N") == null)
-                return (object)checked(Strings.Space(Wid));
+            if (this.CheckNullSetValue(Inp, "N") == null)
+                return Strings.Space(Wid);
             checked
             {
                 if (Strings.Len(Conversions.ToString(Inp)) > Wid)
                     Inp = Conversions.ToInteger(Strings.Right(Conversions.ToString(Inp), Wid));
-                this.NoOfSpaces = checked(Wid - Strings.Len(Conversions.ToString(Inp)));
+                this.NoOfSpaces = Wid - Strings.Len(Conversions.ToString(Inp));
                 if (this.NoOfSpaces < 0)
                     this.NoOfSpaces = 0;
-                return (object)(checked(Strings.Space(this.NoOfSpaces)) + Conversions.ToString(Inp));
+                return Strings.Space(this.NoOfSpaces) + Conversions.ToString(Inp);
             }
         }
 
         public object CenterText(int Inp, int Wid)
         {
-            if (this.CheckNullSetValue((object)Inp, "N") == null)
-                return (object)checked(Strings.Space(Wid));
+            if (this.CheckNullSetValue(Inp, "N") == null)
+                return Strings.Space(Wid);
             checked
             {
                 this.NoOfSpaces = Wid - Strings.Len(Conversions.ToString(Inp));
-                string Left;
-                string Right;
+                string leftSpaces;
+                string rightSpaces;
                 if (this.NoOfSpaces > 0)
                 {
                     int num = this.NoOfSpaces / 2;
-                    Left = Strings.Space(num);
-                    Right = Strings.Space(this.NoOfSpaces - num);
+                    leftSpaces = Strings.Space(num);
+                    rightSpaces = Strings.Space(this.NoOfSpaces - num);
                 }
                 else
                 {
-                    Left = "";
-                    Right = "";
+                    leftSpaces = "";
+                    rightSpaces = "";
                 }
-                return (object)(Conversions.ToString(Left) + Conversions.ToString(Inp) + Conversions.ToString(Right));
+                return leftSpaces + Conversions.ToString(Inp) + rightSpaces;
             }
         }
 
@@ -417,7 +416,6 @@ namespace ZenleRio
 
         public string MakeMonthFirstDate(string pDate)
         {
-            string str = "";
             string[] strArray = new string[5]
             {
                 "01/",
@@ -462,12 +460,11 @@ namespace ZenleRio
                 {
                     if (Information.VarType(RuntimeHelpers.GetObjectValue(pDataTypeCnt)) == VariantType.Null || Operators.CompareString(Strings.Trim(Conversions.ToString(pDataTypeCnt)), (string)null, false) == 0 || Information.IsDBNull(RuntimeHelpers.GetObjectValue(pDataTypeCnt)))
                     {
-                        string Left = pDatatype;
-                        if (Operators.CompareString(Left, "S", false) == 0)
+                        if (Operators.CompareString(pDatatype, "S", false) == 0)
                             Sstr = (object)"-";
-                        else if (Operators.CompareString(Left, "N", false) == 0)
+                        else if (Operators.CompareString(pDatatype, "N", false) == 0)
                             Sstr = (object)0;
-                        else if (Operators.CompareString(Left, "D", false) == 0)
+                        else if (Operators.CompareString(pDatatype, "D", false) == 0)
                             Sstr = (object)"";
                     }
                     else
@@ -751,7 +748,7 @@ namespace ZenleRio
                 if (mySqlDataReader.HasRows)
                 {
                     mySqlDataReader.Read();
-                    num = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0]))), (object)1, RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0])));
+                    num = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(mySqlDataReader[0]), 1, mySqlDataReader[0]));
                 }
                 else
                     num = 0L;
@@ -771,8 +768,7 @@ namespace ZenleRio
             if (this.adocn.State == ConnectionState.Closed)
                 this.adocn.Open();
 
-            string pQuerystr1 = pQuerystr;
-            MySqlCommand mySqlCommand = new MySqlCommand(pQuerystr1, this.adocn);
+            MySqlCommand mySqlCommand = new MySqlCommand(pQuerystr, this.adocn);
             MySqlDataReader mySqlDataReader = mySqlCommand.ExecuteReader();
             string fieldValue;
             if (mySqlDataReader.HasRows)
@@ -819,7 +815,7 @@ namespace ZenleRio
                     if (mySqlDataReader.HasRows)
                     {
                         mySqlDataReader.Read();
-                        num = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0]))), (object)1, RuntimeHelpers.GetObjectValue((object)mySqlDataReader[0])));
+                        num = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(mySqlDataReader[0]), 1, mySqlDataReader[0]));
                     }
                     else
                         num = 0L;
@@ -880,29 +876,23 @@ namespace ZenleRio
         public string KeyPressed(object pActiveControl, int pKeyPressed)
         {
             string tmpKey = "";
-            int workType;
-            int workType2;
-            int workType3;
-            int workType4;
-            int workType5;
-            int workType6;
 
-            if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is TextBox && (workType = pKeyPressed) == 13)
+            if (pActiveControl is TextBox && pKeyPressed == 13)
             {
-                if (Operators.ConditionalCompareObjectEqual(RuntimeHelpers.GetObjectValue(NewLateBinding.LateGet(RuntimeHelpers.GetObjectValue(pActiveControl), (System.Type)null, "MultiLine", new object[0], (string[])null, (System.Type[])null, (bool[])null)), (object)false, false))
+                if (Operators.ConditionalCompareObjectEqual(NewLateBinding.LateGet(pActiveControl, null, "MultiLine", new object[0], null, null, null), false, false))
                     tmpKey = "{Tab}";
             }
-            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is DataGridView && (workType2 = pKeyPressed) == 13)
+            else if (pActiveControl is DataGridView && pKeyPressed == 13)
                 tmpKey = "{Tab}";
-            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is Button && (workType3 = pKeyPressed) == 13)
+            else if (pActiveControl is Button && pKeyPressed == 13)
             {
                 tmpKey = "{Tab}";
             }
-            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is ComboBox && (workType4 = pKeyPressed) == 13)
+            else if (pActiveControl is ComboBox && pKeyPressed == 13)
                 tmpKey = "{Tab}";
-            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is DateTimePicker && (workType5 = pKeyPressed) == 13)
+            else if (pActiveControl is DateTimePicker && pKeyPressed == 13)
                 tmpKey = "{Tab}";
-            else if ((object)RuntimeHelpers.GetObjectValue(pActiveControl) is CheckBox && (workType6 = pKeyPressed) == 13)
+            else if (pActiveControl is CheckBox && pKeyPressed == 13)
             {
                 tmpKey = "{Tab}";
             }
@@ -1078,143 +1068,143 @@ namespace ZenleRio
             object[,] objArray = new object[32, 2]
             {
         {
-          (object) 0,
-          (object) ""
+          0,
+          ""
         },
         {
-          (object) 1,
-          (object) "One"
+          1,
+          "One"
         },
         {
-          (object) 2,
-          (object) "Two"
+          2,
+          "Two"
         },
         {
-          (object) 3,
-          (object) "Three"
+          3,
+          "Three"
         },
         {
-          (object) 4,
-          (object) "Four"
+          4,
+          "Four"
         },
         {
-          (object) 5,
-          (object) "Five"
+          5,
+          "Five"
         },
         {
-          (object) 6,
-          (object) "Six"
+          6,
+          "Six"
         },
         {
-          (object) 7,
-          (object) "Seven"
+          7,
+          "Seven"
         },
         {
-          (object) 8,
-          (object) "Eight"
+          8,
+          "Eight"
         },
         {
-          (object) 9,
-          (object) "Nine"
+          9,
+          "Nine"
         },
         {
-          (object) 10,
-          (object) "Ten"
+          10,
+          "Ten"
         },
         {
-          (object) 11,
-          (object) "Eleven"
+          11,
+          "Eleven"
         },
         {
-          (object) 12,
-          (object) "Twelve"
+          12,
+          "Twelve"
         },
         {
-          (object) 13,
-          (object) "Thirteen"
+          13,
+          "Thirteen"
         },
         {
-          (object) 14,
-          (object) "Fourteen"
+          14,
+          "Fourteen"
         },
         {
-          (object) 15,
-          (object) "Fifteen"
+          15,
+          "Fifteen"
         },
         {
-          (object) 16,
-          (object) "Sixteen"
+          16,
+          "Sixteen"
         },
         {
-          (object) 17,
-          (object) "Seventeen"
+          17,
+          "Seventeen"
         },
         {
-          (object) 18,
-          (object) "Eighteen"
+          18,
+          "Eighteen"
         },
         {
-          (object) 19,
-          (object) "Nineteen"
+          19,
+          "Nineteen"
         },
         {
-          (object) 20,
-          (object) "Twenty"
+          20,
+          "Twenty"
         },
         {
-          (object) 30,
-          (object) "Thirty"
+          30,
+          "Thirty"
         },
         {
-          (object) 40,
-          (object) "Forty"
+          40,
+          "Forty"
         },
         {
-          (object) 50,
-          (object) "Fifty"
+          50,
+          "Fifty"
         },
         {
-          (object) 60,
-          (object) "Sixty"
+          60,
+          "Sixty"
         },
         {
-          (object) 70,
-          (object) "Seventy"
+          70,
+          "Seventy"
         },
         {
-          (object) 80,
-          (object) "Eighty"
+          80,
+          "Eighty"
         },
         {
-          (object) 90,
-          (object) "Ninety"
+          90,
+          "Ninety"
         },
         {
-          (object) 100,
-          (object) "Hundred"
+          100,
+          "Hundred"
         },
         {
-          (object) 1000,
-          (object) "Thousand"
+          1000,
+          "Thousand"
         },
         {
-          (object) 100000,
-          (object) "Lakh"
+          100000,
+          "Lakh"
         },
         {
-          (object) 10000000,
-          (object) "Crore"
+          10000000,
+          "Crore"
         }
             };
             string Sstr = "";
-            int upper = Information.UBound((Array)objArray, 1);
+            int upper = Information.UBound(objArray, 1);
             checked
             {
                 for (int i = 0; i <= upper; ++i)
                 {
-                    if (Operators.ConditionalCompareObjectEqual((object)Num, RuntimeHelpers.GetObjectValue(objArray[i, 0]), false))
+                    if (Operators.ConditionalCompareObjectEqual(Num, objArray[i, 0], false))
                     {
-                        Sstr = Conversions.ToString(RuntimeHelpers.GetObjectValue(objArray[i, 1]));
+                        Sstr = Conversions.ToString(objArray[i, 1]);
                         break;
                     }
                 }
