@@ -921,16 +921,15 @@ namespace ZenleRio
             {
                 if (e.KeyCode == Keys.Back || e.KeyCode == Keys.Left || (e.KeyCode == Keys.Right || e.KeyCode == Keys.Up || (e.KeyCode == Keys.Delete || e.KeyCode == Keys.Down)))
                     return;
-                string Strings1 = cbo.Text;
-                int num = cbo.FindString(Strings1);
-                if (num < 0)
+                string typed = cbo.Text;
+                int index = cbo.FindString(typed);
+                if (index < 0)
                     return;
-                object obj = RuntimeHelpers.GetObjectValue(cbo.Items[num]);
-                string Strings2 = cbo.GetItemText(RuntimeHelpers.GetObjectValue(obj));
-                string str = Strings2.Substring(Strings1.Length);
-                cbo.Text = Strings1 + str;
-                cbo.SelectionStart = Strings1.Length;
-                cbo.SelectionLength = str.Length;
+                string itemText = cbo.GetItemText(cbo.Items[index]);
+                string completion = itemText.Substring(typed.Length);
+                cbo.Text = typed + completion;
+                cbo.SelectionStart = typed.Length;
+                cbo.SelectionLength = completion.Length;
             }
         }
 
@@ -947,73 +946,70 @@ namespace ZenleRio
         {
             checked
             {
-                string str1;
-                string str2 = Conversions.ToString(Num);
-                if (Strings.InStr(1, str2, ".", CompareMethod.Binary) != 0)
+                string words;
+                string rupees = Conversions.ToString(Num);
+                if (Strings.InStr(1, rupees, ".", CompareMethod.Binary) != 0)
                 {
-                    string paise = Strings.Mid(str2, Strings.InStr(1, str2, ".", CompareMethod.Binary) + 1);
+                    string paise = Strings.Mid(rupees, Strings.InStr(1, rupees, ".", CompareMethod.Binary) + 1);
                     if (Strings.Len(paise) == 1)
                         paise += "0";
                     if (Strings.Len(paise) > 2)
                         paise = Strings.Mid(paise, 1, 2);
-                    str2 = Strings.Mid(str2, 1, Strings.InStr(1, str2, ".", CompareMethod.Binary) - 1);
-                    str1 = Conversions.ToString(Interaction.IIf(Conversions.ToDouble(str2) == 1.0, (object)" Rupee ", (object)" Rupees ")) + NumToWord(new decimal(Conversions.ToDouble(str2))) + Conversions.ToString(Interaction.IIf(Conversions.ToDouble(paise) > 0.0, (object)(" and Paise" + this.cWord3(new decimal(Conversions.ToDouble(paise)))), (object)""));
+                    rupees = Strings.Mid(rupees, 1, Strings.InStr(1, rupees, ".", CompareMethod.Binary) - 1);
+                    words = Conversions.ToString(Interaction.IIf(Conversions.ToDouble(rupees) == 1.0, (object)" Rupee ", (object)" Rupees ")) + NumToWord(new decimal(Conversions.ToDouble(rupees))) + Conversions.ToString(Interaction.IIf(Conversions.ToDouble(paise) > 0.0, (object)(" and Paise" + this.cWord3(new decimal(Conversions.ToDouble(paise)))), (object)""));
                 }
                 else
-                    str1 = Conversions.ToString(Interaction.IIf(Conversions.ToDouble(str2) == 1.0, (object)" Rupee ", (object)" Rupees ")) + NumToWord(new decimal(Conversions.ToDouble(str2)));
-                string str3 = str1 + " Only";
-                return str3;
+                    words = Conversions.ToString(Interaction.IIf(Conversions.ToDouble(rupees) == 1.0, (object)" Rupee ", (object)" Rupees ")) + NumToWord(new decimal(Conversions.ToDouble(rupees)));
+                return words + " Only";
             }
         }
 
         public string NumToWord(decimal Num)
         {
-            string str1 = Conversions.ToString(Num);
+            string digits = Conversions.ToString(Num);
             checked
             {
-                string str2;
-                if (Strings.Len(str1) > 3)
+                string words;
+                if (Strings.Len(digits) > 3)
                 {
-                    str2 = this.cWordG3(new decimal(Conversions.ToDouble(Strings.Mid(str1, 1, Strings.Len(str1) - 3)))) + " " + this.cWord3(new decimal(Conversions.ToDouble(Strings.Mid(str1, Strings.Len(str1) - 2))));
+                    words = this.cWordG3(new decimal(Conversions.ToDouble(Strings.Mid(digits, 1, Strings.Len(digits) - 3)))) + " " + this.cWord3(new decimal(Conversions.ToDouble(Strings.Mid(digits, Strings.Len(digits) - 2))));
                 }
                 else
-                    str2 = this.cWord3(new decimal(Conversions.ToDouble(str1)));
-                return str2;
+                    words = this.cWord3(new decimal(Conversions.ToDouble(digits)));
+                return words;
             }
         }
 
         public string cWordG3(decimal Num)
         {
-            string str = "";
-            string Strings1 = "";
-            string Strings2 = "";
+            string words = "";
+            string part = "";
             checked
             {
-                string Strings3 = Conversions.ToString(Num);
-                if (Strings.Len(Strings3) % 2 != 0)
+                string digits = Conversions.ToString(Num);
+                if (Strings.Len(digits) % 2 != 0)
                 {
-                    Strings2 = Conversions.ToString(Conversions.ToDouble(Strings.Mid(Strings3, 1, 1)));
-                    if (Operators.CompareString(Strings2, "0", false) != 0)
+                    part = Conversions.ToString(Conversions.ToDouble(Strings.Mid(digits, 1, 1)));
+                    if (Operators.CompareString(part, "0", false) != 0)
                     {
-                        Strings1 = this.retWord(Conversions.ToDecimal(Strings2));
-                        Strings2 = Conversions.ToString(Conversions.ToDouble("1" + this.strReplicate("0", Strings.Len(Strings3) - 1) + "000"));
-                        Strings1 = Strings1 + " " + this.retWord(Conversions.ToDecimal(Strings2));
+                        words = this.retWord(Conversions.ToDecimal(part));
+                        part = Conversions.ToString(Conversions.ToDouble("1" + this.strReplicate("0", Strings.Len(digits) - 1) + "000"));
+                        words = words + " " + this.retWord(Conversions.ToDecimal(part));
                     }
-                    Strings3 = Strings.Mid(Strings3, 2);
+                    digits = Strings.Mid(digits, 2);
                 }
-                while (Strings.Len(Strings3) != 0)
+                while (Strings.Len(digits) != 0)
                 {
-                    Strings2 = Conversions.ToString(Conversions.ToDouble(Strings.Mid(Strings3, 1, 2)));
-                    if (Operators.CompareString(Strings2, "0", false) != 0)
+                    part = Conversions.ToString(Conversions.ToDouble(Strings.Mid(digits, 1, 2)));
+                    if (Operators.CompareString(part, "0", false) != 0)
                     {
-                        Strings1 = Strings1 + " " + this.cWord3(Conversions.ToDecimal(Strings2));
-                        Strings2 = Conversions.ToString(Conversions.ToDouble("1" + this.strReplicate("0", Strings.Len(Strings3) - 2) + "000"));
-                        Strings1 = Strings1 + " " + this.retWord(Conversions.ToDecimal(Strings2));
+                        words = words + " " + this.cWord3(Conversions.ToDecimal(part));
+                        part = Conversions.ToString(Conversions.ToDouble("1" + this.strReplicate("0", Strings.Len(digits) - 2) + "000"));
+                        words = words + " " + this.retWord(Conversions.ToDecimal(part));
                     }
-                    Strings3 = Strings.Mid(Strings3, 3);
+                    digits = Strings.Mid(digits, 3);
                 }
-                str = Strings1;
-                return str;
+                return words;
             }
         }
 
@@ -1035,30 +1031,28 @@ namespace ZenleRio
 
         public string cWord3(decimal Num)
         {
-            string str1 = "";
-            string str2 = "";
-            string str3 = "";
+            string words = "";
+            string hundreds = "";
             if (Num < 0M)
                 Num = decimal.Multiply(Num, Decimal.MinusOne);
-            string str4 = Conversions.ToString(Num);
+            string digits = Conversions.ToString(Num);
             checked
             {
-                if (Strings.Len(str4) == 3)
+                if (Strings.Len(digits) == 3)
                 {
-                    str3 = Conversions.ToString(Conversions.ToDouble(Strings.Mid(str4, 1, 1)));
-                    str2 = this.retWord(Conversions.ToDecimal(str3)) + " Hundred";
-                    str4 = Strings.Mid(str4, 2, Strings.Len(str4));
+                    hundreds = Conversions.ToString(Conversions.ToDouble(Strings.Mid(digits, 1, 1)));
+                    words = this.retWord(Conversions.ToDecimal(hundreds)) + " Hundred";
+                    digits = Strings.Mid(digits, 2, Strings.Len(digits));
                 }
 
-                if (Strings.Len(str4) <= 2)
+                if (Strings.Len(digits) <= 2)
                 {
-                    if (Conversions.ToDouble(str4) >= 0.0 & Conversions.ToDouble(str4) <= 20.0)
-                        str2 = str2 + " " + this.retWord(new decimal(Conversions.ToDouble(str4)));
+                    if (Conversions.ToDouble(digits) >= 0.0 & Conversions.ToDouble(digits) <= 20.0)
+                        words = words + " " + this.retWord(new decimal(Conversions.ToDouble(digits)));
                     else
-                        str2 = str2 + " " + this.retWord(new decimal(Conversions.ToDouble(Strings.Mid(str4, 1, 1) + "0"))) + " " + this.retWord(new decimal(Conversions.ToDouble(Strings.Mid(str4, 2, 1))));
+                        words = words + " " + this.retWord(new decimal(Conversions.ToDouble(Strings.Mid(digits, 1, 1) + "0"))) + " " + this.retWord(new decimal(Conversions.ToDouble(Strings.Mid(digits, 2, 1))));
                 }
-                str1 = str2;
-                return str1;
+                return words;
             }
         }
 
