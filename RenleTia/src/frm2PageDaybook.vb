@@ -720,7 +720,7 @@ PostDrEntriesCashBookErr:
     ''' pass assigns the same values, so it settles. A 1263-wide form gives each group box 616
     ''' (616.5 rounded to even), Panel3 starting at 626, and each grid 586 wide.
     ''' </summary>
-    Private Sub frmACLedger_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frm2PageDaybook_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
         Me.Width = frmMain.Width - frmMain.Panel1.Width
         Me.Left = frmMain.Panel1.Width

@@ -215,7 +215,7 @@ Public Class frmAcTrialBalance
             End Using
         End Using
     End Function
-    Private Sub frmACLedger_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmAcTrialBalance_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' The form's height follows the main window, minus its header and Panel9.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
         Panel1.Width = Me.Width

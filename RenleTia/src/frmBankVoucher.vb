@@ -104,7 +104,7 @@ Public Class frmBankVoucher
         End If
     End Sub
 
-    Private Sub frmJournalVoucher_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmBankVoucher_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
         ' When an existing voucher is opened, the form is placed to the right of frmMain.Panel1
         ' and below its header. Otherwise only the height is fitted.
         If lVoucherNo > 0 Then

@@ -91,7 +91,7 @@ Public Class frmContraVoucher
         DataGridView1.DefaultCellStyle.Font = New Font("Lucida Sans", 10) 'change font of cell(contents)
 
     End Sub
-    Private Sub frmJournalVoucher_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmContraVoucher_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' With a voucher number set, the form is sized and placed inside frmMain below the header
         ' and beside Panel1. Otherwise only its height changes.
         If lVoucherNo > 0 Then

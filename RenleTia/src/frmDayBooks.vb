@@ -440,7 +440,7 @@ Public Class frmDayBooks
     Private Sub cmdSave_Click(sender As Object, e As EventArgs)
 
     End Sub
-    Private Sub frmACLedger_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmDayBooks_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
         Me.Width = frmMain.Width - frmMain.Panel1.Width
         Me.Left = frmMain.Panel1.Width

@@ -159,7 +159,7 @@ Public Class frmDrPatients
         End If
     End Sub
 
-    Private Sub frmSavingAcList_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmDrPatients_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' The form is sized to fit below frmMain's PanelHeader and above Panel9.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
         Panel1.Width = Me.Width

@@ -27,7 +27,7 @@ Public Class frmDrPrescription
 
 
 
-    Private Sub frmJournalVoucher_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmDrPrescription_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' The form fills the area right of the menu panel and between the top and bottom panels of
         ' frmMain.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height

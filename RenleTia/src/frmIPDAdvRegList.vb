@@ -154,7 +154,7 @@ Public Class frmIPDAdvRegList
         ShowInvoiceList()
     End Sub
 
-    Private Sub frmIPDPatientList_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmIPDAdvRegList_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ' Height always follows the main window minus its header and Panel9, whatever size is set
         ' elsewhere.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height

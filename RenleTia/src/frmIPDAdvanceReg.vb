@@ -704,7 +704,7 @@ L0:
     ''' Fits the form into frmMain's area below PanelHeader, right of Panel1 and above Panel9.
     ''' GroupBox3 keeps an 80-pixel bottom margin, and any error is ignored.
     ''' </summary>
-    Private Sub frmIPDAddmission_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmIPDAdvanceReg_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo L0
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
         Me.Width = frmMain.Width - frmMain.Panel1.Width

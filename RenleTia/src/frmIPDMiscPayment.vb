@@ -80,7 +80,7 @@ Public Class frmIPDMiscPayment
 
     End Sub
 
-    Private Sub frmOPDBilling_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmIPDMiscPayment_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' KeyPreview is on, so Enter from any child control arrives here first.
             SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))

@@ -7,7 +7,7 @@ Public Class frmItemCategoryList
     Dim dt As DataTable
     Dim StrSql As String
 
-    Private Sub frmItemList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmItemCategoryList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The grid is filled before setcontrol resizes it, so the column widths set in
         ' LOADLISTITEMS use the grid's design width.
         LOADLISTITEMS() : setcontrol()

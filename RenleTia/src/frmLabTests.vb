@@ -171,7 +171,7 @@ L0:
         ShowInvoiceList()
     End Sub
 
-    Private Sub frmIPDRegister_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmLabTests_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' The form's height is tied to the main window's content panel less Panel9, so frmMain
         ' must already be loaded.
         Me.Height = My.Forms.frmMain.PanelContenar.Height - My.Forms.frmMain.Panel9.Height

@@ -146,7 +146,7 @@ Public Class frmLedgersTrial
         Button3.Focus()
     End Sub
 
-    Private Sub frmACLedger_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmLedgersTrial_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' The form height follows the main form, less its header and bottom panel.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
 

@@ -33,7 +33,7 @@ Public Class frmMain
             Call FormPanelNew("frmIPDDischargedPatients")
         End If
     End Sub
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         btnMinimize.BackgroundImage = My.Resources.Icono_Minimizar
         btnMaximize.Image = My.Resources.Icono_Maximizar
         MaximumSize = Screen.FromRectangle(Me.Bounds).WorkingArea.Size
@@ -210,7 +210,7 @@ L0:
     Private Sub Timer1_Tick_1(sender As Object, e As System.EventArgs)
     End Sub
 
-    Private Sub Form1_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMain_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         Me.btnClose.Left = (Me.Panel11.Width - Me.btnClose.Width)
         Me.btnMaximize.Left = (Me.Panel11.Width - Me.btnClose.Width) - Me.btnMaximize.Width
         Me.btnRestore.Left = (Me.Panel11.Width - Me.btnClose.Width) - Me.btnRestore.Width
@@ -218,7 +218,7 @@ L0:
         Me.btnClose.Top = Me.Panel11.Top
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMain_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo L0
 
         If MsgBox("Are you Sure,You want to Close the Software", vbYesNo + vbDefaultButton2) = vbNo Then

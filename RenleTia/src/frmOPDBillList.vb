@@ -210,7 +210,7 @@ Public Class frmOPDBillList
 
     End Sub
 
-    Private Sub frmSavingAcList_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmOPDBillList_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize
         ' The height is tied to the main form, minus its header and Panel9, so this form fills the
         ' space between them.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height

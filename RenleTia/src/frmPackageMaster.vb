@@ -568,7 +568,7 @@ Herr:  MsgBox(Err.Description)
     ''' Sizes the form to fill the frmMain area below the header and to the right of Panel1. The
     ''' grid height follows, leaving 30-pixel margins.
     ''' </summary>
-    Private Sub frmIPDBilling_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmPackageMaster_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         On Error Resume Next
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
         Me.Width = frmMain.Width - frmMain.Panel1.Width

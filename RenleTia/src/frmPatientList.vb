@@ -141,7 +141,7 @@ L0:
         End If
     End Sub
 
-    Private Sub frmSavingAcList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmPatientList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Setting Height raises Resize again, but the second pass computes the same height and
         ' stops there.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height

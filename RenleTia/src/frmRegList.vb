@@ -277,7 +277,7 @@ L0:
     End Sub
 
     
-    Private Sub frmSavingAcList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmRegList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error GoTo L0
         ' The form height follows the main window's content area, less Panel9.
         Me.Height = frmMain.PanelContenar.Height - frmMain.Panel9.Height

@@ -232,7 +232,7 @@ Public Class frmStockLedger
 
     End Sub
 
-    Private Sub frmACLedger_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmStockLedger_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error Resume Next
         ' Sizes the form to fill the MDI area beside the tree view and between the top and bottom
         ' panels. Setting its own size raises Resize again, but the second pass assigns the same

@@ -212,7 +212,7 @@ Public Class frmStockSummary
     ''' Fits the form to the main window, below its top panels and right of its tree view. Setting
     ''' Height and Width here raises Resize again until the size stops changing.
     ''' </summary>
-    Private Sub frmACLedger_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub frmStockSummary_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         On Error Resume Next
 
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height

@@ -286,7 +286,7 @@ L0:
         Me.Close()
     End Sub
 
-    Private Sub frmSavingAcList_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmVoucherList_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         ' The form fills the main window minus its header and bottom panel.
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
