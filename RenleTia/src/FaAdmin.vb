@@ -39,6 +39,7 @@ Public Class FaAdmin
         objFun.FillCombo(SqlStr, cboCashSaleParty, "Name", "PartyId")
         SqlStr = "Select PartyId,Name from Supplier Where Branchid=" & Boid & " Order by Name "
         objFun.FillCombo(SqlStr, cmbSelfParty, "Name", "PartyId")
+        objFun.FillCombo("Select VtypeID,VType from VoucherTypeMaster Order by VType", cmbImprestVoucher, "VType", "VtypeID")
     End Sub
 
     Private Sub FaAdmin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -87,6 +88,8 @@ Public Class FaAdmin
             cmbTDS.SelectedValue = objFun.CheckNullSetValue(dt.Rows(0)("TDSGroupId"), "N")
             cmbRndoff.SelectedValue = objFun.CheckNullSetValue(dt.Rows(0)("RndOffAcID"), "N")
             cmbRebate.SelectedValue = objFun.CheckNullSetValue(dt.Rows(0)("RebateAcID"), "N")
+            cmbImprestAc.SelectedValue = objFun.CheckNullSetValue(dt.Rows(0)("ImprestAcID"), "N")
+            cmbImprestVoucher.SelectedValue = objFun.CheckNullSetValue(dt.Rows(0)("ImprestVcID"), "N")
             ' Only D, M and Y check an option; any other stored value leaves all three unchecked,
             ' and the next save writes M.
             lVoucherNumbing = objFun.CheckNullSetValue(dt.Rows(0)("VoucherNumbering"), "S")

@@ -225,12 +225,16 @@ Public Class AccountsTests
         Ui.Run(Sub()
                    Assert.Equal(CStr(lCashAccountId), f.cmbCashAc.SelectedValue)
                    f.cmbRndoff.SelectedValue = CStr(roundOff)
+                   f.cmbImprestAc.SelectedValue = CStr(lCashAccountId)
                    f.cmdSave.PerformClick()
                End Sub)
         Assert.Equal({"Information Updated"}, Ui.Messages)
-        Dim saved = App.Rows("Select RndOffAcID, CashAccountId, BankGPID, TDSGroupId, VoucherNumbering From FAVoucherSetting Where BranchId=1")
+        ' Saved again unchanged, the imprest account stays as loaded.
+        Dim again = CType(App.OpenMenu("btnAccounts", "Setup", "FA Settings"), FaAdmin)
+        Ui.Run(Sub() again.cmdSave.PerformClick())
+        Dim saved = App.Rows("Select RndOffAcID, CashAccountId, BankGPID, TDSGroupId, VoucherNumbering, ImprestAcID From FAVoucherSetting Where BranchId=1")
         Assert.Equal(1, saved.Rows.Count)
-        Assert.Equal(New Object() {CDec(roundOff), 1D, 2D, 9D, "Y"}, saved.Rows(0).ItemArray)
+        Assert.Equal(New Object() {CDec(roundOff), 1D, 2D, 9D, "Y", 1D}, saved.Rows(0).ItemArray)
         Assert.Equal(roundOff, lRndOffAcID)
         Assert.Equal({1L, 2L}, {lCashAccountId, lBankGroupId})
     End Sub
