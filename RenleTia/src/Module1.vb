@@ -161,15 +161,15 @@ ErrHnd:
         With adoTable
             If .Rows.Count > 0 Then
                 ' Query column 0 goes only into Tag and is never shown. The item text is column 1,
-                ' and SubItems(j) is column j from 1 on, so column 1 fills both the first and
-                ' second list columns. Rows are appended to what is already in the list, and an
+                ' and the sub-items that follow are columns 2 onward, one per list column. Rows
+                ' are appended to what is already in the list, and an
                 ' error partway leaves the rows added so far.
                 For i = 0 To .Rows.Count - 1
                     LItem = New ListViewItem
                     ' ToString turns a NULL into "", so nulls show as blanks. A query with fewer
                     ' than two columns fails here and ends in the message box.
                     LItem.Text = UCase(Trim(adoTable.Rows(i).Item(1).ToString))
-                    For j = 1 To .Columns.Count - 1
+                    For j = 2 To .Columns.Count - 1
                         LItem.SubItems.Add(UCase(Trim(adoTable.Rows(i).Item(j).ToString)))
                     Next
                     LItem.Tag = adoTable.Rows(i).Item(0)
@@ -248,6 +248,7 @@ ErrHnd:
                                     ByVal pStateID As Long, ByVal pDistrictID As Long, Optional ByVal pUID As Double = 0) As Long
         Dim mStrSql As String, lKeyFldValue As String
         Dim lNewID As Long
+        lNewID = pPatientID
         lKeyFldValue = "P" & objFun.Pad(lNewID, 6, "L", 0)
         mStrSql = " Insert into PatientMaster ("
         mStrSql = mStrSql & "  PATIENTID, PATIENTCODE, PREFIX, "
@@ -444,6 +445,7 @@ ErrHndl:
                 lPrintOPDReceiptAuto = objFun.CheckNullSetValue(.Rows(0)("PrintOPDReceiptAuto").ToString, "N")
                 ' This affects report colours only once SetCssColor runs.
                 lReportDarkBlackHdr = objFun.CheckNullSetValue(.Rows(0)("ReportHeaderBlack").ToString, "N")
+                SetCssColor()
 
                 lRefundID = objFun.CheckNullSetValue(.Rows(0)("REFUNDID").ToString, "N")
                 lCreditNoteID = objFun.CheckNullSetValue(.Rows(0)("CREDITNOTEID").ToString, "N")
