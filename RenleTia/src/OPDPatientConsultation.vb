@@ -88,7 +88,7 @@ Public Class OPDPatientConsultation
             'Personal Detials
             PatientGenralDetail = objFun.MAKELONG("Name", 15, False, False) & objFun.MAKELONG(objFun.CheckNullSetValue(Dt.Rows(0).Item("Name"), "S"), 50, False, False) + vbCrLf + vbCrLf
             PatientGenralDetail = PatientGenralDetail & objFun.MAKELONG("Age/Gender", 15, False, False) & objFun.MAKELONG(objFun.CheckNullSetValue(Dt.Rows(0).Item("PAge"), "N") & "/" & objFun.CheckNullSetValue(Dt.Rows(0).Item("Sex"), "S"), 50, False, False) + vbCrLf + vbCrLf
-            PatientGenralDetail = PatientGenralDetail & objFun.MAKELONG("Gardian", 15, False, False) & objFun.MAKELONG(objFun.CheckNullSetValue(Dt.Rows(0).Item("GName"), "N") & "/" & objFun.CheckNullSetValue(Dt.Rows(0).Item("Sex"), "S"), 50, False, False) + vbCrLf + vbCrLf
+            PatientGenralDetail = PatientGenralDetail & objFun.MAKELONG("Gardian", 15, False, False) & objFun.MAKELONG(objFun.CheckNullSetValue(Dt.Rows(0).Item("GName"), "N"), 50, False, False) + vbCrLf + vbCrLf
             PatientGenralDetail = PatientGenralDetail & objFun.MAKELONG("Mobile/Email", 15, False, False) & objFun.MAKELONG(objFun.CheckNullSetValue(Dt.Rows(0).Item("MobileNo"), "N") & "/" & objFun.CheckNullSetValue(Dt.Rows(0).Item("PATIENTEMAIL"), "S"), 50, False, False) + vbCrLf + vbCrLf
             PatientGenralDetail = PatientGenralDetail & objFun.MAKELONG("Address", 15, False, False) & objFun.MAKELONG(objFun.CheckNullSetValue(Dt.Rows(0).Item("Address1"), "N") & "/" & objFun.CheckNullSetValue(Dt.Rows(0).Item("CityName"), "S"), 50, False, False) + vbCrLf + vbCrLf
             lblPatientGeneralDt.Text = PatientGenralDetail
