@@ -32,9 +32,9 @@ Partial Module PdfReports
             doc.Open()
 
             table = New PdfPTable(1)
-            table.TotalWidth = 1000.0F
+            table.TotalWidth = doc.PageSize.Width - doc.LeftMargin - doc.RightMargin
             table.DefaultCell.Border = 3
-            ' LockedWidth makes the table use the fixed TotalWidth of 1000 points.
+            ' LockedWidth makes the table use the fixed TotalWidth, the page width inside the margins.
             table.LockedWidth = True
             table.SetWidths(New Single(0) {1.0F})
 
