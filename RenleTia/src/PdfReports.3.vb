@@ -66,6 +66,7 @@ Partial Module PdfReports
             ' with quantity 1 and discount 0, so Rate, Amount and Net are all equal. For example,
             ' a fee of 500 prints 500 in all three.
             lConsultationFee = objFun.CheckNullSetValue(dtData.Rows(0)("REGAMOUNT"), "N")
+            lSubTotal = lConsultationFee
 
             ' A positive lPrintonLetterHead reserves space for a preprinted letterhead instead of
             ' drawing the header image. The space is lPrintNoOfBlankLineHdr rows of lRowHeight
@@ -202,6 +203,11 @@ Partial Module PdfReports
                                 & " R/o " & objFun.CheckNullSetValue(dtData.Rows(0)("address"), "S") & " </b> a sum of "
             lReportFilePath = lReportFilePath & "<b> " & objFun.FCurrency(lConsultationFee) & " </b>"
             lReportFilePath = lReportFilePath & " on account of services given below:"
+            lHtmlCodeHdr = lHtmlCodeHdr & "<tr height='" & lRowTitleHeight & "'>"
+            lHtmlCodeHdr = lHtmlCodeHdr & "<td colspan='5' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 1px solid' >"
+            lHtmlCodeHdr = lHtmlCodeHdr & lReportFilePath
+            lHtmlCodeHdr = lHtmlCodeHdr & "</td>"
+            lHtmlCodeHdr = lHtmlCodeHdr & "</tr>"
 
 
             ' The nested service table has seven columns inside one colspan-5 cell. Its footer

@@ -169,6 +169,9 @@ Public Class OpdRegistrationTests
         Assert.Contains(regSrNo, label)
         Assert.Contains("Mr.-Arun Test", label)
         Assert.Contains(receiptNo, receipt)
+        Assert.Matches("Received with thanks from Mr.-Arun Test", receipt)
+        ' The fee's line (rate, quantity, amount, discount, net), then the Sub-Total row's amount, discount and net.
+        Assert.Matches("Consultation Fee\s+350\s+1\s+350\s+0\s+350\s+350\s+0\s+350\s", receipt)
         Assert.Matches("Total Paid\s+350\.00", receipt)
     End Sub
 
