@@ -9,8 +9,7 @@ Partial Module PdfReports
     ''' </summary>
     Public Sub PrintHtmlIPDLABReport(ByVal pReceiptid As Long, ByVal pDirectPrint As Short)
         Dim llabgroupid As Long
-        ' Any runtime error jumps to L0 at the end, so the sub exits without output and the caller
-        ' is not told.
+        ' Any runtime error jumps to L0 at the end, which shows its message.
         On Error GoTo L0
         Dim lDtRcd As DataTable
         Dim i As Integer
@@ -276,7 +275,9 @@ Partial Module PdfReports
             ' pDirectPrint is passed on unchanged as a Short.
             PdfStampWithNewFile(lLogoPath, lFileName, lFinalReportName, CShort(Val(pDirectPrint)))
         End If
+        Exit Sub
 L0:
+        MsgBox(Err.Description)
     End Sub
 #End Region
 End Module
