@@ -252,8 +252,8 @@ Partial Module PdfReports
             lStrQuery &= " AND ID.BRANCHID=" & Boid & "  AND ID.OPDID=" & Val(dtBillView.Rows(0).Item("OPDID")) & "   and IPDDETAIL='Y' "
             lStrQuery &= " And ID.ConsultantID=C.ConsultantID and ID.Branchid=C.Branchid "
             lStrQuery &= " Union All "
-            lStrQuery &= " Select distinct ID.OPDID,d.deptname as SERVICENAME ,0 ,0,sum(Amount) ,0,sum(DISCAMT) , "
-            lStrQuery &= " sum(NETAMT) ,0 ,0,REPEATORDERTYPE, 0,'', ConsultantName"
+            lStrQuery &= " Select distinct ID.OPDID,d.deptname as SERVICENAME ,0 ,0,sum(if(CANCELSTATUS='C',0,Amount)) ,0,sum(if(CANCELSTATUS='C',0,DISCAMT)) , "
+            lStrQuery &= " sum(if(CANCELSTATUS='C',0,NETAMT)) ,0 ,0,REPEATORDERTYPE, 0,'', ConsultantName"
             lStrQuery &= " FROM OPDDETAIL ID,SERVICEMASTER S,departmentmaster d,PAYMENTDETAIL N,ConsultantMaster C "
             lStrQuery &= " where Id.SERVICEID = s.SERVICEID And Id.BRANCHID = s.BRANCHID "
 
