@@ -215,7 +215,7 @@ Err_:
 
                 lStrFin = lStrFin + "<td width='3%'   style='font-family:Century Gothic;font-size: 9pt;border: 0px solid '> " & i + 1 & " </td>"
                 lStrFin = lStrFin + "<td width='10%'   style='font-family:Century Gothic;font-size: 9pt;border: 0px solid color: black;'> " & tDt.Rows(i).Item("RegNo") & " </td>"
-                lStrFin = lStrFin + "<td width='15%'   style='font-family:Century Gothic;font-size: 9pt;border: 0px solid color: black;'> " & tDt.Rows(i).Item("PtName") & " </td>"
+                lStrFin = lStrFin + "<td width='15%'   style='font-family:Century Gothic;font-size: 9pt;border: 0px solid color: black;'> " & System.Net.WebUtility.HtmlEncode(tDt.Rows(i).Item("PtName").ToString()) & " </td>"
                 lStrFin = lStrFin + "<td width='10%'   style='font-family:Century Gothic;font-size: 9pt;border: 0px solid color: black;'> " & tDt.Rows(i).Item("ReceiptNo") & " </td>"
                 lStrFin = lStrFin + "<td width='10%'    style='font-family:Century Gothic;font-size: 9pt;border: 0px solid color: black;'> " & tDt.Rows(i).Item("Date") & " </td>"
                 lStrFin = lStrFin + "<td width='8%'    style='font-family:Century Gothic;font-size: 9pt;border: 0px solid color: black;'> " & tDt.Rows(i).Item("Mode") & " </td>"
@@ -267,6 +267,8 @@ Err_:
 
         Exit Sub
 Err_:
+        If frmSt IsNot Nothing Then frmSt.Close()
+        MsgBox(Err.Description)
     End Sub
 
     Public Sub ExportDataGridviewToPDf(ByVal pDataGrid As DataGridView, ByVal pDirectPrint As Short, Optional ByVal pLandScape As Integer = 0)
@@ -323,7 +325,8 @@ Err_:
         On Error GoTo Err_
 
         Dim pdfReader As PdfReader = New PdfReader(sourceFilePath)
-        Dim pdfStamper As PdfStamper = New PdfStamper(pdfReader, New FileStream(destinationFilePath, FileMode.Create))
+        Dim outStream As FileStream = New FileStream(destinationFilePath, FileMode.Create)
+        Dim pdfStamper As PdfStamper = New PdfStamper(pdfReader, outStream)
 
         ' Create watermark image
         Dim watermarkImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(watermarkImagePath)
@@ -337,8 +340,10 @@ Err_:
         Next
 
         pdfStamper.Close()
+        pdfReader.Close()
 
         If (Val(pDirectPrint) = 1) Then
+            PrintPdfDirectly(destinationFilePath)
             Exit Sub
         End If
         frmPdV = New frmPDFViewer
@@ -349,6 +354,8 @@ Err_:
         Exit Sub
 Err_:
         MsgBox(Err.Description)
+        If outStream IsNot Nothing Then outStream.Close()
+        If pdfReader IsNot Nothing Then pdfReader.Close()
 
     End Sub
 
