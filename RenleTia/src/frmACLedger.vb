@@ -226,6 +226,7 @@ Public Class frmACLedger
             frm = New frmSearchSingleItem
             frm.lTag = "ACH" : frm.lStartChar = Trim(txtName.Text)
             frm.txtName.Focus() : frm.ShowDialog()
+            frm.Dispose()
             lAccountId = lSingleSearchId
             txtName.Text = lSingleSearchId
             Button3.Focus()
