@@ -41,6 +41,7 @@ Public Class frmBOM
     ''' </summary>
     Dim lSearchTag As String
     Dim lItemId As Long
+    Dim lDeleteImg As Image
 
     Private Sub cmdclose_Click(sender As Object, e As EventArgs) Handles cmdclose.Click
         Me.Close()
@@ -49,7 +50,7 @@ Public Class frmBOM
     Private Sub txtUnit_KeyDown(sender As Object, e As KeyEventArgs) Handles txtUnit.KeyDown
         On Error Resume Next
 
-        If (e.KeyCode = Keys.Down) Then
+        If (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up) Then
             DataGridView2.Focus()
         ElseIf (e.KeyCode = Keys.Enter) Then
 
@@ -63,20 +64,11 @@ Public Class frmBOM
     End Sub
 
 
-    Private Sub txtUnit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtUnit.KeyPress
-        On Error Resume Next
-
-        If (e.KeyChar = Convert.ToChar(Keys.Up)) Then
-            DataGridView2.Focus()
-        End If
-
-    End Sub
-
     Private Sub txtName_KeyDown(sender As Object, e As KeyEventArgs) Handles txtName.KeyDown
         On Error Resume Next
 
 
-        If (e.KeyCode = Keys.Down) Then
+        If (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up) Then
             DataGridView2.Focus()
         ElseIf (e.KeyCode = Keys.Enter) Then
 
@@ -87,20 +79,11 @@ Public Class frmBOM
 
     End Sub
 
-    Private Sub txtName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtName.KeyPress
-        On Error Resume Next
-
-
-        If (e.KeyChar = Convert.ToChar(Keys.Up)) Then
-            DataGridView2.Focus()
-        End If
-
-    End Sub
-
 
     Private Sub txtUnit_KeyUp(sender As Object, e As KeyEventArgs) Handles txtUnit.KeyUp
         On Error Resume Next
 
+        If e.KeyCode = Keys.Enter Then Exit Sub
         DataGridView2.Visible = True
         DataGridView2.RowTemplate.Height = 35
         DataGridView2.AllowUserToAddRows = False
@@ -126,7 +109,8 @@ Public Class frmBOM
         On Error Resume Next
 
         ' Searching starts only from the second character. The unit search in txtUnit_KeyUp has no
-        ' such minimum and queries on every key release.
+        ' such minimum and queries on every key release but Enter.
+        If e.KeyCode = Keys.Enter Then Exit Sub
         If Len(txtName.Text) < 2 Then Exit Sub
         DataGridView2.Visible = True
         DataGridView2.RowTemplate.Height = 35
@@ -176,7 +160,8 @@ Public Class frmBOM
         On Error Resume Next
 
 
-        If (e.KeyCode = Keys.Down) Then
+        If (e.KeyCode = Keys.Enter) Then
+            e.Handled = True
 
             If lSearchTag = "U" Then
                 lUnitID = Val(DataGridView2.SelectedCells.Item(0).Value)
@@ -258,12 +243,12 @@ Public Class frmBOM
         'this procedure is use to save table 
 
         cmd = New MySqlCommand
-        cmd.Transaction = Transaction
         cmd.Connection = sqlcon
 
         ' Every statement below runs inside this transaction, so a failure at any step rolls back
         ' the deletes and inserts together.
         Transaction = sqlcon.BeginTransaction
+        cmd.Transaction = Transaction
 
 
         Try
@@ -409,8 +394,12 @@ Public Class frmBOM
         Dim path As String
         Dim img As Image
         path = lImgFolderPath & "delete.png"
-        img = Image.FromFile(path)
-        ImaColumn.Image = img
+        If lDeleteImg Is Nothing Then
+            img = Image.FromFile(path)
+            lDeleteImg = New Bitmap(img)
+            img.Dispose()
+        End If
+        ImaColumn.Image = lDeleteImg
         DataGridView1.Columns.Add(ImaColumn)
         ImaColumn.HeaderText = "Image"
         ImaColumn.Name = "img"
@@ -520,6 +509,7 @@ Public Class frmBOM
                 FillGridItems(k + 1, dt.Rows(k).Item("ItemId"), dt.Rows(k).Item("UnitId"), _
                                 dt.Rows(k).Item("ItemName"), dt.Rows(k).Item("UnitName"), _
                                 dt.Rows(k).Item("ItemQty"), 0)
+                DataGridView1.Rows(DataGridView1.RowCount - 1).Cells.Item(Col_Qty).Value = dt.Rows(k).Item("ItemQty")
 
             Next
         End If
@@ -536,16 +526,19 @@ L0:
 
 
         ' Quantity must be positive and a name typed. Item and unit ids come from the last popup
-        ' picks, and they are not cleared after the row is added.
+        ' picks, and they are cleared after the row is added.
         If Val(txtQty.Text) > 0 And Len(txtName.Text) > 0 Then
 
-            ' pItemQty is an Integer, so a fractional quantity is rounded. For example, 2.7
-            ' becomes 3.
+            ' pItemQty is an Integer, so the typed quantity is written to the row after it is
+            ' added.
             FillGridItems(DataGridView1.RowCount + 1, lItemId, lUnitID, Trim(txtName.Text), Trim(txtUnit.Text), (Val(txtQty.Text)), 0)
+            DataGridView1.Rows(DataGridView1.RowCount - 1).Cells.Item(Col_Qty).Value = Val(txtQty.Text)
 
             txtName.Text = ""
             txtQty.Text = 0
             txtUnit.Text = ""
+            lItemId = 0
+            lUnitID = 0
 
         End If
 
