@@ -9,6 +9,7 @@ Public Class frmCollectionSummary
 
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
         ShowInvoiceList(dtpkFrom.Value, dtpkTo.Value)
+        ShowSale(dtpkFrom.Value, dtpkTo.Value)
     End Sub
 
     Private Sub ShowInvoiceList(ByVal pFromDate As Date, ByVal pToDate As Date)
@@ -167,6 +168,7 @@ Public Class frmCollectionSummary
         ' width at bind time.
         setcontrol()
         ShowInvoiceList(dtpkFrom.Value, dtpkTo.Value)
+        ShowSale(dtpkFrom.Value, dtpkTo.Value)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click
