@@ -206,6 +206,7 @@ Public Class frmContraVoucher
         frmSearch.lStartChar = Trim(txtName.Text)
         frmSearch.txtName.Focus()
         frmSearch.ShowDialog()
+        frmSearch.Dispose()
         lAcHeadId = lSingleSearchId
         txtName.Text = lSingleSearchName
         txtAmount.Focus()
@@ -325,10 +326,11 @@ Public Class frmContraVoucher
             ' formatted as dd-MM-yyyy.
             lVoucherNo = FAModule.GenerateVoucherno(VoucherFilter, lVtypeId, dtpkStartDate.Value.ToString("dd-MM-yyyy"), "J", "X")
         Else
-            ' In edit mode every Voucher row with this branch and number is deleted, and the loop
+            ' In edit mode every Voucher row with this branch, voucher type and number is deleted, and the loop
             ' below inserts the grid lines again. The saved voucher is whatever the grid holds at
             ' that moment.
             DeleteQry = "Delete from Voucher Where Branchid=" & Boid _
+                & " And VoucherType='J' And VoucherCategory='T'" _
                 & " And VoucherNo=" & lVoucherNo
             objFun.SaveStrSqlFun(DeleteQry)
             lVoucherNo = lVoucherNo
