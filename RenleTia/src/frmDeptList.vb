@@ -42,6 +42,7 @@ Public Class frmDeptList
             Next
         End If
 
+        If DataGridView1.Columns.Count = 0 Then Exit Sub
         objFun.SetGridFormatting(DataGridView1, 0, 0)
 
         DataGridView1.Columns(0).Visible = False
