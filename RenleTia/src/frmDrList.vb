@@ -160,6 +160,7 @@ L0:
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         Dim Frm As frmDrAdd
         Dim lMsg As String
+        If e.RowIndex < 0 Then Exit Sub
 
 
         ' Index 10 is the Not In Use button column and index 9 is Edit Record, as FillGridItems
