@@ -150,7 +150,7 @@ Public Class frmDrPatients
         ' Column 9 is the button column. The query returns nine columns (indexes 0 to 8), and the
         ' button column is added after binding, so it lands at 9. Adding or removing a selected
         ' field shifts this index.
-        If e.ColumnIndex = 9 Then
+        If e.ColumnIndex = 9 And e.RowIndex >= 0 Then
             Dim frmpatcon As OPDPatientConsultation = New OPDPatientConsultation()
             frmpatcon.lRegId = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frmpatcon.ShowDialog()
