@@ -79,7 +79,7 @@ Public Class frmDrPrescription
     End Function
     Private Sub txtName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyDown
         On Error Resume Next
-        If e.KeyCode = Keys.Down Then
+        If e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.Up Then
             DataGridView2.Focus()
 
         ElseIf e.KeyCode = Keys.Enter Then
@@ -88,10 +88,8 @@ Public Class frmDrPrescription
     End Sub
     Private Sub txtName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtName.KeyPress
         On Error Resume Next
-        If e.KeyChar = Convert.ToChar(Keys.Up) Then
-            DataGridView2.Focus()
-
-        End If
+        ' A typed character means the name no longer matches the item picked from the list.
+        lAcHeadId = 0
     End Sub
     Private Sub txtName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyUp
         On Error Resume Next
@@ -253,9 +251,13 @@ Public Class frmDrPrescription
         If Len(txtName.Text) <= 2 Then
             Exit Sub
         End If
-        ' lAcHeadId holds the item picked from the suggestion grid. If a name is typed without a
-        ' pick, the earlier pick, or 0, is stored.
+        ' lAcHeadId holds the item picked from the suggestion grid. A name typed without a pick
+        ' is not added.
+        If lAcHeadId = 0 Then
+            Exit Sub
+        End If
         FillGridItems(txtName.Text, Val(txtDays.Text), cmbPeriod.Text, Trim(txtNarration.Text), lAcHeadId)
+        lAcHeadId = 0
         txtName.Text = ""
         txtDays.Text = ""
         txtNarration.Text = ""
@@ -309,6 +311,7 @@ Public Class frmDrPrescription
         If DataGridView1.RowCount = 0 Then
             bData = False
             sMsg = sMsg & "Voucher Entry not found" & vbCrLf
+            MsgBox(sMsg)
 
 
         End If
