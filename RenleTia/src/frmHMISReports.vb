@@ -49,8 +49,8 @@ Public Class frmHMISReports
     End Sub
 
     ''' <summary>
-    ''' The first checked option in this chain wins. Each tab page is its own radio group, so
-    ''' options on different tabs can be checked together. If none is checked, nothing happens.
+    ''' The first checked option in this chain wins; ReportOption_CheckedChanged keeps only the
+    ''' last-checked option checked across the tabs. If none is checked, nothing happens.
     ''' </summary>
     Private Sub PicPrint_Click(sender As Object, e As EventArgs) Handles PicPrint.Click
         If OptDrServicesSummary.Checked = True Then
@@ -138,6 +138,18 @@ Public Class frmHMISReports
         ElseIf OptDailyCollection.Checked = True Then
             Call PrintDailyCollection(dtpkFrom.Value, dtpkTo.Value, lFilter, 0, lOPIPFlag)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Each tab page is its own radio group, so checking an option clears those on the other tabs.
+    ''' </summary>
+    Private Sub ReportOption_CheckedChanged(sender As Object, e As EventArgs) Handles OptDrServicesSummary.CheckedChanged, OptDrServicesDetails.CheckedChanged, optServiceSum.CheckedChanged, optIPDBal.CheckedChanged, RadioButton1.CheckedChanged, optDischargedPatient.CheckedChanged, optAdmittedIPDs.CheckedChanged, OptDailyCollection.CheckedChanged, optDrWiseRegSumm.CheckedChanged, optDrWiseRegdtl.CheckedChanged, optAgeWiseReg.CheckedChanged, optPanelWiseRegSumm.CheckedChanged, optPanelWiseRegdtl.CheckedChanged
+        If Not CType(sender, RadioButton).Checked Then Exit Sub
+        For Each page As TabPage In TabControl1.TabPages
+            For Each opt In page.Controls.OfType(Of RadioButton)()
+                If opt IsNot sender Then opt.Checked = False
+            Next
+        Next
     End Sub
 
     Private Sub PicClose_Click(sender As Object, e As EventArgs) Handles PicClose.Click
