@@ -362,13 +362,6 @@ Partial Public Class frmIPDAddmission
             mStr += iVal & ".Gardian Prefix Not Specified. " & vbCrLf
         End If
 
-        ' Gender is also checked above, so an empty gender is listed twice under two numbers.
-        If Len(Trim(cmbSex.Text)) = 0 Then
-            bolVal = False
-            iVal += 1
-            mStr += iVal & ".Patient Sex  Not Specified. " & vbCrLf
-        End If
-
         If Len(Trim(txtFirstName.Text)) = 0 Then
             bolVal = False
             iVal += 1
