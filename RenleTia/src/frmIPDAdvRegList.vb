@@ -167,8 +167,8 @@ Public Class frmIPDAdvRegList
     Private Sub DataGridView1_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         On Error Resume Next
 
-        If e.ColumnIndex = 9 Then
-        ElseIf e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 8 Then
+        ElseIf e.ColumnIndex = 9 Then
             Dim iForm As New frmIPDDetails
             iForm.lIPDID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             iForm.ShowDialog()
