@@ -55,9 +55,16 @@ Partial Public Class frmIPDLabReport
             sql = "Delete from labipdheader Where Branchid=" & Boid & " And LABIPDID=" & lLABOPDID
             cmd.CommandText = sql
             cmd.ExecuteNonQuery()
-            sql = "Delete from labipddetail Where Branchid=" & Boid & " And LABIPDID=" & lLABOPDID
+            ' Only detail rows for tests shown in the grid are replaced. Saved rows the grid could
+            ' not show are kept.
+            sql = "Delete from labipddetail Where Branchid=" & Boid & " And LABIPDID=" & lLABOPDID & " And LABHEADID=@LabHeadId"
             cmd.CommandText = sql
-            cmd.ExecuteNonQuery()
+            For r As Integer = 0 To DataGridView1.RowCount - 1
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("@LabHeadId", Val(DataGridView1.Rows(r).Cells(6).Value))
+                cmd.ExecuteNonQuery()
+            Next
+            cmd.Parameters.Clear()
         End If
         ' A zero doctor, department, panel or insurance id falls back to the branch default before
         ' the header is written.
