@@ -20,7 +20,7 @@ Partial Public Class frmIPDLabReport
                     & " CONCAT (c.Prefix,'-',CONSULTANTNAME) AS CNAME,VISITTYPEID,REGAMOUNT," _
                     & " P.STATEID,P.DistrictID,P.PINCODE,R.PANELID,PANELNAME,R.deptid ," _
                     & " OPDTYPE,REGTIME ,CARDNO,RFILENO,REGPAIDAMT,R.REGNO,R.REGSRNO,PaymentID , " _
-                    & " P.FIRSTNAME,P.LASTNAME,R.RegID "
+                    & " P.FIRSTNAME,P.LASTNAME,R.RegID,P.PREFIX "
         ' These are inner joins, so a registration with no matching panel, consultant, OPD type or
         ' department in the same branch returns no row and leaves every field unchanged.
         strQry = strQry & " from PatientMaster P,Registration R ,"
@@ -209,6 +209,7 @@ L0:
         objFrm.lStartChar = Trim(txtSearch.Text)
         objFrm.txtName.Focus()
         objFrm.ShowDialog()
+        objFrm.Dispose()
         txtPatientID.Text = lSingleSearchId
         txtSearch.Text = lSingleSearchName
         ShowPatientInfoOnly(lSingleSearchId)
