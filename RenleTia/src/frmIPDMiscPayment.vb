@@ -39,6 +39,12 @@ Public Class frmIPDMiscPayment
             lPaymentNo = objFun.GetNextIdbyTable("ReceiptNo", "PAYMENTDETAIL", " Where Branchid=" & Boid & " And CFyID=" & lFyId & "  ")
             lIPDSrNO = "R" & Trim(objFun.Pad(lPaymentNo, 6, "L", "0"))
         Else
+            mCommand.CommandText = "Select ReceiptNo from paymentdetail where paymentid=@PaymentID And Branchid=@Branchid Limit 1"
+            mCommand.Parameters.AddWithValue("@PaymentID", lPaymentID)
+            mCommand.Parameters.AddWithValue("@Branchid", Boid)
+            lPaymentNo = Val(mCommand.ExecuteScalar() & "")
+            mCommand.CommandText = "Select oldReceiptNo from paymentdetail where paymentid=@PaymentID And Branchid=@Branchid Limit 1"
+            lIPDSrNO = mCommand.ExecuteScalar() & ""
             StrSql = "Delete from paymentdetail where paymentid=" & lPaymentID & " And Branchid=" & Boid
             mCommand.CommandText = StrSql
             mCommand.ExecuteNonQuery()
