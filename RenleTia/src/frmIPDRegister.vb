@@ -52,7 +52,7 @@ Public Class frmIPDRegister
     Private Sub ShowInvoiceList(Optional ByVal pAcCatId As Long = 0, Optional ByVal pAcTypeId As Long = 0)
         Dim rsGrid As DataTable = New DataTable
         ' Clearing also removes the designer's Edit image column, so after binding the grid holds
-        ' only the 13 query columns, indices 0 to 12, in SELECT order.
+        ' only the 13 query columns, indices 0 to 12, in SELECT order; the Print button follows at 13.
         DataGridView1.Columns.Clear()
         StrSql = " SELECT IH.IPDID,IH.OLDIPDNO,billno,concat( DATE_FORMAT(IH.IPDDATE,'%d-%m-%Y'),' : ',IH.IPDTIME) as Date, CONCAT_WS( ' ',P.`AGEYRS`,   p.prefix  ,Patientname) AS PName, "
         ' MySQL CONCAT yields NULL when any part is NULL, so Guardian or Dr_Name goes blank if a
@@ -83,6 +83,11 @@ Public Class frmIPDRegister
         ' IPDID stays in cell 0 though hidden; the click handler reads the admission key from
         ' there.
         DataGridView1.Columns(0).Visible = False
+        Dim colPrint As New DataGridViewButtonColumn
+        colPrint.HeaderText = "Print"
+        colPrint.Text = "Print"
+        colPrint.UseColumnTextForButtonValue = True
+        DataGridView1.Columns.Add(colPrint)
         DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
         DataGridView1.RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
         DataGridView1.RowTemplate.DefaultCellStyle.Padding = New Padding(4, 4, 2, 4)
