@@ -42,19 +42,21 @@ ErrHand:
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("HUnitID", "HospitalUnits", "")
         ElseIf frmId = 2 Then
-            ' Editing replaces the row: the old one for this unit and branch is deleted, and the
-            ' insert below writes it back under the same ID.
-            StrSql = " DELETE FROM HospitalUnits WHERE HUnitID=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
+            ' Editing rewrites the row for this unit and branch in place, in a single statement,
+            ' keeping the same ID.
+            StrSql = SaveSqlP(" UPDATE HospitalUnits SET HUnitName=@p0, edate=@p1, userid=@p2 WHERE HUnitID=@p3 AND BRANCHID=@p4", _
+                              Trim(txtDeptName.Text), DateTime.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(ID), Boid)
         End If
-        StrSql = " INSERT INTO HospitalUnits ("
-        StrSql = StrSql & " HUnitID,HUnitName,  "
-        StrSql = StrSql & " BRANCHID,edate,userid "
-        StrSql = StrSql & " )"
-        ' Single quotes are doubled so a name like O'Neil stays inside the SQL string literal.
-        StrSql = StrSql & " VALUES (" & Val(ID) & ",'" & Replace(Trim(txtDeptName.Text), "'", "''") & "',  "
-        StrSql = StrSql & " " & Boid & " ,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & " )"
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        If frmId <> 2 Then
+            StrSql = " INSERT INTO HospitalUnits ("
+            StrSql = StrSql & " HUnitID,HUnitName,  "
+            StrSql = StrSql & " BRANCHID,edate,userid "
+            StrSql = StrSql & " )"
+            ' Single quotes are doubled so a name like O'Neil stays inside the SQL string literal.
+            StrSql = StrSql & " VALUES (" & Val(ID) & ",'" & Replace(Trim(txtDeptName.Text), "'", "''") & "',  "
+            StrSql = StrSql & " " & Boid & " ,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & " )"
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         ' A non-empty return is taken as failure, and the form stays open.
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", vbInformation)
