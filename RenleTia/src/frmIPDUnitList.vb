@@ -55,12 +55,13 @@ L0:
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If e.ColumnIndex = 10 Then
             Exit Sub
-        ElseIf e.ColumnIndex = 2 Then
+        ElseIf e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then
             Dim ed As New frmIPDUnitAdd
             ed.frmId = 2
             ' Cells(0) is the hidden HUnitID; Val turns an empty cell into 0.
             ed.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             ed.ShowDialog()
+            ed.Dispose()
             Exit Sub
         End If
 
@@ -70,6 +71,7 @@ L0:
         Dim ed As New frmIPDUnitAdd
         ed.frmId = 1
         ed.ShowDialog()
+        ed.Dispose()
     End Sub
 
     Private Sub frmIPDUnitList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
