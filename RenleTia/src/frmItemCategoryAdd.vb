@@ -30,20 +30,21 @@ Err_Handler:
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("ItemCategoryId", "ITEMCATEGORYMASTER", "")
         ElseIf frmId = 2 Then
-            ' Edit replaces the row: delete by ID and branch, then the insert below writes it
-            ' again with the same ID.
-            StrSql = " DELETE FROM ITEMCATEGORYMASTER WHERE ItemCategoryId=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
+            ' Edit updates the row in place by ID and branch, keeping the same ID.
+            StrSql = SaveSqlP(" UPDATE ITEMCATEGORYMASTER SET ItemCategoryName=@p0, displayorder=@p1, USERID=1, EDATE=@p2, sid=@p3 WHERE ItemCategoryId=@p4 AND BRANCHID=@p5", _
+                              Trim(txtTable.Text), Val(txtDisporder.Text), Date.Now.ToString("yyyy-MM-dd HH:mm"), Val(cmbStage.SelectedValue), Val(ID), Boid)
         End If
 
-        StrSql = " INSERT INTO ITEMCATEGORYMASTER (ItemCategoryId,  ItemCategoryName, displayorder, "
-        StrSql = StrSql & " BRANCHID,USERID,EDATE,sid )"
-        ' Backslashes are doubled because MySQL treats them as escapes, and single quotes are
-        ' doubled, so O'Neil\ is written as 'O''Neil\\'.
-        StrSql = StrSql & " VALUES (" & Val(ID) & ",'" & Replace(Replace(Trim(txtTable.Text), "\", "\\"), "'", "''") & "'," & Val(txtDisporder.Text) & ", "
-        StrSql = StrSql & " " & Boid & " ,1,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & Val(cmbStage.SelectedValue) & " )"
+        If frmId <> 2 Then
+            StrSql = " INSERT INTO ITEMCATEGORYMASTER (ItemCategoryId,  ItemCategoryName, displayorder, "
+            StrSql = StrSql & " BRANCHID,USERID,EDATE,sid )"
+            ' Backslashes are doubled because MySQL treats them as escapes, and single quotes are
+            ' doubled, so O'Neil\ is written as 'O''Neil\\'.
+            StrSql = StrSql & " VALUES (" & Val(ID) & ",'" & Replace(Replace(Trim(txtTable.Text), "\", "\\"), "'", "''") & "'," & Val(txtDisporder.Text) & ", "
+            StrSql = StrSql & " " & Boid & " ,1,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & Val(cmbStage.SelectedValue) & " )"
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         ' A non-empty return is treated as failure and the dialog stays open.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", MsgBoxStyle.Information)
             Exit Sub
