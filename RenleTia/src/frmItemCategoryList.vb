@@ -94,7 +94,7 @@ L0:
             Dim frm As New frmItemCategoryAdd
             ' 2 opens an existing row by ID; Button1 passes 1 for a new one.
             frm.frmId = 2
-            frm.lblHdr.Text = "Add Category"
+            frm.lblHdr.Text = "Modify Category"
             frm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frm.Show()
         End If
