@@ -71,10 +71,17 @@ err:
         If frmId = 1 Then
             Me.ID = objFun.GetNextIdbyTable("ItemGroupId", "ITEMGROUPMASTER", "")
         ElseIf frmId = 2 Then
-            ' Editing deletes the old row and inserts a new one under the same ItemGroupId, so the
-            ' insert below serves both add and edit.
-            StrSql = " DELETE FROM ITEMGROUPMASTER WHERE ItemGroupId=" & Val(Me.ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
+            ' Editing updates the existing row in place under the same ItemGroupId, so the
+            ' insert below serves only add.
+            StrSql = SaveSqlP(" UPDATE ITEMGROUPMASTER SET ItemGroupDesc=@p0, DISPLAYORDER=@p1, ITEMCATEGORYID=@p2, USERID=@p3, EDATE=@p4 WHERE ItemGroupId=@p5 AND BRANCHID=@p6", _
+                              Trim(txtItemGroup.Text), Val(txtDisporder.Text), Val(cmbCat.SelectedValue), lUserId, Date.Now.ToString("yyyy-MM-dd HH:mm"), Val(Me.ID), Boid)
+            If Len(StrSql) > 0 Then
+                MsgBox("Error in saving the record", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+            MsgBox("Item Record Saved ", MsgBoxStyle.Information)
+            Me.Close()
+            Exit Sub
         End If
         StrSql = " INSERT INTO ITEMGROUPMASTER (  ItemGroupId,  ItemGroupDesc, "
         StrSql = StrSql & " DISPLAYORDER,  ITEMCATEGORYID,  BRANCHID,"
