@@ -103,6 +103,7 @@ Public Class frmItemGroupList
             objItemGroupAdd.frmId = 2
             objItemGroupAdd.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(4).Value)
             objItemGroupAdd.ShowDialog()
+            objItemGroupAdd.Dispose()
         End If
     End Sub
 
@@ -110,6 +111,7 @@ Public Class frmItemGroupList
         Dim objItemGroupAdd As New frmItemGroupAdd
         objItemGroupAdd.frmId = 1
         objItemGroupAdd.ShowDialog()
+        objItemGroupAdd.Dispose()
     End Sub
 
     Private Sub frmItemGroupList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
