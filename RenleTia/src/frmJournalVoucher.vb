@@ -337,9 +337,9 @@ Public Class frmJournalVoucher
                 lVoucherNo = GenerateVoucherno(VoucherFilter, lVtypeId, dtpkStartDate.Value.ToString("dd-MM-yyyy"), "J", "X") 'VType, Category
 
             Else
-                ' Editing replaces the voucher wholesale. All stored lines for this number are
+                ' Editing replaces the voucher wholesale. All stored journal lines for this number are
                 ' deleted, then every grid row is inserted again under the same number.
-                sqlstr = "Delete from Voucher Where Branchid=" & boid & " And VoucherNo=" & lVoucherNo
+                sqlstr = "Delete from Voucher Where Branchid=" & boid & " And VoucherNo=" & lVoucherNo & " And VoucherType='J' And VoucherCategory='V'"
                 objFun.SaveStrSqlFun(sqlstr)
                 lVoucherNo = lVoucherNo
             End If
