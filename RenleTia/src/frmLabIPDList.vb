@@ -99,6 +99,7 @@ Public Class frmLabIPDList
 
         Exit Sub
 L0:
+        MsgBox(Err.Description)
     End Sub
     ''' <summary>
     ''' Columns 3 to 12 share 98% of the grid width. For example, at a width of 986, 10% gives 98.6,
@@ -184,6 +185,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 12 Then
             PrintHtmlIPDLABReport(Val(Me.DataGridView1.Rows(e.RowIndex).Cells(2).Value), 0)
         ElseIf e.ColumnIndex = 11 Then
