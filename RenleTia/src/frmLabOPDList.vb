@@ -26,8 +26,8 @@ Public Class frmLabOPDList
         SendKeys.Send("{F4}")
     End Sub
     Private Sub ShowList()
-        ' Any failure jumps to the end silently, leaving the grid as far as it got and the total
-        ' not recalculated.
+        ' Any failure jumps to the end, which reports the error and recalculates the total from
+        ' the rows the grid holds.
         On Error GoTo L0
         Dim TblCurrents As New DataTable
         ' Clearing first keeps repeated refreshes from stacking extra button columns.
@@ -115,7 +115,8 @@ Public Class frmLabOPDList
         CalListTotal()
         Exit Sub
 L0:
-
+        MsgBox("Unable to load the list: " & Err.Description)
+        CalListTotal()
     End Sub
     Private Sub CalListTotal()
         On Error Resume Next
@@ -141,6 +142,10 @@ L0:
         ' PaidAmount 9, Status 10), so the two button columns added after the results land at 11
         ' (Create) and 12 (Print); reordering the query shifts these.
         If e.ColumnIndex = 12 Then
+            If Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value) <= 0 Then
+                MsgBox("Report has not been prepared yet")
+                Exit Sub
+            End If
             PdfReports.PrintHtmlOPDLABReport(CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value)), 0)
         ElseIf e.ColumnIndex = 11 Then
             Dim frmObj As New frmOPDLabReport
