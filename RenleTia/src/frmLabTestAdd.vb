@@ -193,11 +193,11 @@ L0:
         Next
 
         For i = 0 To tgNormalValues.RowCount - 1
-            StrSql = " Insert into  LabHeadsNormalValues (LabHeadId, SEX,TESTNORMALVALUE,"
+            StrSql = " Insert into  LabHeadsNormalValues (LabHeadId, SEX,Sexid,TESTNORMALVALUE,"
             StrSql = StrSql & " branchid, CompanyID, userid, edate, "
             StrSql = StrSql & "  LOWERVALUE,UPPERVALUE,UNITID, "
             StrSql = StrSql & "  ResultType ) values "
-            StrSql = StrSql & " ('" & Val(id) & "',@Sex,@TestNormalValue,"
+            StrSql = StrSql & " ('" & Val(id) & "',@Sex,@Sexid,@TestNormalValue,"
             StrSql = StrSql & " " & Boid & "," & CompanyID & "," & lUserId & ",'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "', "
 
             ' Cells 3, 4 and 7 are lower, upper and unit ID. Text in the lower or upper cell
@@ -207,6 +207,7 @@ L0:
             ' Cells 1, 5 and 8 are gender, normal text and result type. Gender is cut to its first
             ' letter.
             cmd.Parameters.AddWithValue("@Sex", Mid(Trim(tgNormalValues.Rows(i).Cells(1).Value), 1, 1))
+            cmd.Parameters.AddWithValue("@Sexid", Val(tgNormalValues.Rows(i).Cells(6).Value))
             cmd.Parameters.AddWithValue("@TestNormalValue", Trim(tgNormalValues.Rows(i).Cells(5).Value))
             cmd.Parameters.AddWithValue("@ResultType", Trim(tgNormalValues.Rows(i).Cells(8).Value))
             cmd.ExecuteNonQuery()
@@ -502,11 +503,11 @@ L0:
     End Sub
     ''' <summary>
     ''' Every width is a share of tgInterpretations.Width, even for the other grids. At width 842,
-    ''' 5% gives 42, 80% gives 674 and 7% gives 59 after rounding. If a grid has no columns yet, the
-    ''' first failing line jumps to L0, and the widths after it are left unset without any message.
+    ''' 5% gives 42, 80% gives 674 and 7% gives 59 after rounding. If a grid has no columns yet, each
+    ''' failing line is skipped without any message, and the remaining widths are still set.
     ''' </summary>
     Private Sub setColWidth()
-        On Error GoTo L0
+        On Error Resume Next
 
         tgInterpretations.Columns(0).Width = tgInterpretations.Width * 5 / 100
         tgInterpretations.Columns(1).Width = tgInterpretations.Width * 80 / 100
