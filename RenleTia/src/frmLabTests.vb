@@ -37,7 +37,7 @@ Public Class frmLabTests
 
     Private Sub ShowInvoiceList(Optional ByVal pAcCatId As Long = 0, Optional ByVal pAcTypeId As Long = 0)
         ' Any failure here, such as a query error or fewer than five returned columns, skips the
-        ' remaining layout and returns without a message.
+        ' remaining layout and shows the error message.
         On Error GoTo L0
         Dim dt As New DataTable
 
@@ -110,6 +110,7 @@ Public Class frmLabTests
         CalListTotal()
         Exit Sub
 L0:
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub FillGridItems(ByVal lSr As Integer, ByVal pInvoceID As Integer, ByVal pInvoiceNo As Integer, ByVal pInvoiceDate As Date, ByVal pInvAmt As Integer)
@@ -196,6 +197,7 @@ L0:
             ' this line does not throw on an empty value.
             P.id = CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
             P.ShowDialog()
+            P.Dispose()
             ' Rebuild the list after the dialog closes so edits made there show in the grid.
             ShowInvoiceList()
         End If
@@ -211,5 +213,6 @@ L0:
         frmLab = New frmLabTestAdd
         frmLab.frmId = 1
         frmLab.ShowDialog()
+        ShowInvoiceList()
     End Sub
 End Class
