@@ -14,7 +14,7 @@ Public Class frmLabUnitAdd
         End If
     End Sub
 
-    Private Sub frmLabUnitAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmLabUnitAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))
         End If
