@@ -43,7 +43,7 @@ L0:
         If e.ColumnIndex = 10 Then Exit Sub
         ' Column 2 is the edit button, and hidden cell 0 holds LABUNITID. frmId 2 opens for edit;
         ' the add button uses 1.
-        If e.ColumnIndex = 2 Then  'edit
+        If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then  'edit
             Dim sStock As New frmLabUnitAdd
             sStock.frmId = 2
             sStock.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
