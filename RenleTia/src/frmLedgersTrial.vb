@@ -71,16 +71,16 @@ Public Class frmLedgersTrial
         StrSql = StrSql & " ) AS opBal,"
         StrSql = StrSql & "      v.dramt, v.cramt"
         StrSql = StrSql & "         FROM "
-        ' This is an inner join on the voucher totals, so an account with an opening balance but
-        ' no voucher rows does not appear in the list.
-        StrSql = StrSql & " ( " & GetQueryAllLedgers() & " )  as ah, "
+        ' This is a left join on the voucher totals, so an account with an opening balance but
+        ' no voucher rows still appears in the list; a ledger with neither is left out.
+        StrSql = StrSql & " ( " & GetQueryAllLedgers() & " )  as ah LEFT JOIN "
         StrSql = StrSql & " ( "
         StrSql = StrSql & " SELECT ACCOUNTID, SUM(IF(drcr='D', voucheramount,0)) AS DrAmt,SUM(IF(drcr='C', voucheramount,0)) AS CrAmt    "
         StrSql = StrSql & " FROM(voucher)"
         StrSql = StrSql & " WHERE DATE(VoucherDate)<=@p0"
         StrSql = StrSql & " GROUP BY ACCOUNTID"
         StrSql = StrSql & " ) AS v"
-        StrSql = StrSql & " WHERE ah.`ACCOUNTID`=v.accountid"
+        StrSql = StrSql & " ON ah.`ACCOUNTID`=v.accountid WHERE (v.accountid Is Not Null Or ah.ACCOUNTID In (Select ACCOUNTID From AccountOpbalance))"
         ' Only a positive group id filters the list. Zero means all groups.
         If Val(lGroupID) > 0 Then
             StrSql = StrSql & " AND ah.GROUPID=" & lGroupID
@@ -141,6 +141,7 @@ Public Class frmLedgersTrial
         frmSearchSingle.lStartChar = Trim(txtName.Text)
         frmSearchSingle.txtName.Focus()
         frmSearchSingle.ShowDialog()
+        frmSearchSingle.Dispose()
         lGroupID = lSingleSearchId
         txtName.Text = lSingleSearchName
         Button3.Focus()

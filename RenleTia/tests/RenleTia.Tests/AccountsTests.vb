@@ -117,10 +117,15 @@ Public Class AccountsTests
                               Dim today = GridLines(f.DataGridView1)
                               f.dtpkStartDate.Value = New Date(2020, 2, 1)
                               f.Button3.PerformClick()
-                              Return today.Concat(GridLines(f.DataGridView1))
+                              Dim february = GridLines(f.DataGridView1)
+                              ' Before its first voucher the head still shows its opening balance.
+                              f.dtpkStartDate.Value = New Date(2020, 1, 5)
+                              f.Button3.PerformClick()
+                              Return today.Concat(february).Concat(GridLines(f.DataGridView1))
                           End Function)
         Assert.Equal({"||Acc TB Party|1,350.00|100.00|1,250.00", "|Grand Total ||1,350.00|100.00|1,250.00",
-                      "||Acc TB Party|1,300.00|0.00|1,300.00", "|Grand Total ||1,300.00|0.00|1,300.00"}, rows)
+                      "||Acc TB Party|1,300.00|0.00|1,300.00", "|Grand Total ||1,300.00|0.00|1,300.00",
+                      "||Acc TB Party|1,000.00|0.00|1,000.00", "|Grand Total ||1,000.00|0.00|1,000.00"}, rows)
     End Sub
 
     <Fact>
