@@ -203,7 +203,7 @@ Public Class frmOPDBillList
 
             PrintHtmlOPDBill(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value), 0)
 
-        ElseIf e.ColumnIndex = 8 Then
+        ElseIf e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
             ' The Print button is column 8 because it follows the eight query columns.
             PrintHtmlOPDBill(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value), 0)
         End If
