@@ -92,7 +92,7 @@ Partial Public Class frmOPDLabReport
 
         newTextandImageColumn.HeaderText = "Image"
         newTextandImageColumn.Name = "img"
-        newTextandImageColumn.DisplayIndex = 24
+        newTextandImageColumn.DisplayIndex = DataGridView1.Columns.Count - 1
 
         objFun.SetGridFormatting(DataGridView1, 0, 0)
 
@@ -153,7 +153,7 @@ Partial Public Class frmOPDLabReport
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
 
-        If e.ColumnIndex = 24 Then
+        If e.ColumnIndex = 10 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
                 ' This removes the first selected row, so a row must be selected when the delete
@@ -305,7 +305,10 @@ Partial Public Class frmOPDLabReport
         DataGridView3.Rows.Add(row)
         Dim newTextandImageColumn As New DataGridViewImageColumn()
 
-        Dim nImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+        Dim nImage As Image
+        Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+            nImage = New Bitmap(lTmpImage)
+        End Using
         newTextandImageColumn.Image = nImage
 
         DataGridView3.Columns.Add(newTextandImageColumn)

@@ -244,9 +244,9 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
-        ' Column 24 is the delete button. The totals are recalculated after removal so the net
-        ' amount matches the remaining rows.
-        If e.ColumnIndex = 24 Then
+        ' Column 10 is the delete image FillGridItems adds after the ten text columns. The totals
+        ' are recalculated after removal so the net amount matches the remaining rows.
+        If e.ColumnIndex = 10 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView1.Rows.RemoveAt(DataGridView1.SelectedRows(0).Index)
                 Call CalListTotal()
