@@ -76,9 +76,9 @@ Partial Public Class frmOPDLabReport
             txtAgeM.Text = objFun.CheckNullSetValue(rs.Rows(0)("PATIENTAGEMONTHS"), "N")
             txtAgeD.Text = objFun.CheckNullSetValue(rs.Rows(0)("PATIENTAGEDAYS"), "N")
 
-            ' This overwrites the Male/FeMale text set earlier with the raw Sex column, so the
-            ' combo ends up showing the stored value.
-            cmbSex.Text = objFun.CheckNullSetValue(rs.Rows(0)("Sex"), "S")
+            ' This sets the Male/FeMale text again from the Sex column, matching the mapping
+            ' used earlier.
+            cmbSex.Text = If(objFun.CheckNullSetValue(rs.Rows(0)("Sex"), "S") = "M", "Male", "FeMale")
             cmbGradian.Text = objFun.CheckNullSetValue(rs.Rows(0)("GPREGIX"), "S")
             txtGName.Text = objFun.CheckNullSetValue(rs.Rows(0)("GARDIANNAME"), "S")
             txtAdd.Text = objFun.CheckNullSetValue(rs.Rows(0)("address1"), "S")
@@ -97,7 +97,7 @@ L0:
         On Error GoTo L0
         Dim rs As New DataTable
         Dim Sqls As String
-        Sqls = " Select P.PatientId,P.PatientCode,CONCAT (P.PREFIX ,'-',P.PATIENTNAME) AS NAME,"
+        Sqls = " Select P.PatientId,P.PatientCode,P.PREFIX,CONCAT (P.PREFIX ,'-',P.PATIENTNAME) AS NAME,"
         Sqls = Sqls & "  P.AGEYRS,P.PATIENTAGEMONTHS,P.PATIENTAGEDAYS ,CONCAT_WS('-', P.AGEYRS,P.PATIENTAGEMONTHS,P.PATIENTAGEDAYS) as PAge,"
         Sqls = Sqls & " P.SEX,P.PATIENTEMAIL,ADDRESS1,CONCAT( P.GPREGIX,'-',P.GARDIANNAME) AS GName,"
         Sqls = Sqls & " ADDRESS2, PHONE1,d.deptName,IsNew,"
@@ -321,6 +321,7 @@ L0:
         pForm.lStartChar = Trim(txtSearch.Text)
         pForm.txtName.Focus()
         pForm.ShowDialog()
+        pForm.Dispose()
         ' The chosen id and name come back through lSingleSearchId and lSingleSearchName, which
         ' are read after the dialog closes.
         txtPatientID.Text = lSingleSearchId
