@@ -13,7 +13,7 @@ Public Class frmOPDVisitDetails
     End Sub
     Private Sub ShowPatientVisits(ByVal pPatientId As Long)
 
-        ' Any error jumps to L0 and ends without a message.
+        ' Any error jumps to L0 and shows its message.
         On Error GoTo L0
         Dim S As String
 
@@ -34,6 +34,7 @@ Public Class frmOPDVisitDetails
 
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub frmOPDVisitDetails_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
