@@ -45,7 +45,7 @@ Public Class frmPackageList
         DtBill.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
         DtBill.FlatStyle = FlatStyle.Flat
         DtBill.CellTemplate.Style.BackColor = Color.Crimson
-        DtBill.CellTemplate.Style.ForeColor = Color.Crimson
+        DtBill.CellTemplate.Style.ForeColor = Color.White
         DtBill.UseColumnTextForButtonValue = True
 
 
