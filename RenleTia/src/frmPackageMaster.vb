@@ -147,8 +147,8 @@ Public Class frmPackageMaster
                 sqlstr = sqlstr + "  " & Val(Val(DataGridView1.Rows(i).Cells(5).Value)) & ", "
                 sqlstr = sqlstr + "   " & Val(DataGridView1.Rows(i).Cells(2).Value) & "," & Val(DataGridView1.Rows(i).Cells(3).Value) & ", " & Val(DataGridView1.Rows(i).Cells(4).Value) & ","
                 sqlstr = sqlstr + "  '" & Val(DataGridView1.Rows(i).Cells(3).Value) & "'," & Val(DataGridView1.Rows(i).Cells(6).Value) & "," & Val(DataGridView1.Rows(i).Cells(7).Value) & ","
-                ' Every detail row gets the form-level lDrId, not the row's own Col_DrID cell.
-                sqlstr = sqlstr + "  " & Val(DataGridView1.Rows(i).Cells(Col_NetAmount).Value) & "," & Val(lDrId) & "," & Val(DataGridView1.Rows(i).Cells(Col_DrCutPer).Value) & ","
+                ' Each detail row takes its consultant id from its own Col_DrID cell.
+                sqlstr = sqlstr + "  " & Val(DataGridView1.Rows(i).Cells(Col_NetAmount).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_DrID).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_DrCutPer).Value) & ","
                 ' ItemLineNo is the grid position, not a running count of saved rows. If grid rows
                 ' 0 and 2 are saved and row 1 is skipped, they get line numbers 1 and 3.
                 ' ShowRecord orders by this value, so the grid order comes back.
@@ -161,6 +161,7 @@ Public Class frmPackageMaster
 
         ' Close runs the FormClosing confirmation, so the user is asked again after a successful
         ' save.
+        fMode = 2
         MsgBox("Package " & txtPackageDesc.Text & " created Successfully")
         Close()
     End Sub
@@ -173,7 +174,7 @@ Public Class frmPackageMaster
         Dim sqlstr As String, pAppointNo As Double
         Dim mFilterRow() As DataRow
         Dim lTable As New DataTable
-        sqlstr = " Select PackageID,PackageDesc,DeptName,PackageCost,"
+        sqlstr = " Select PackageID,PackageNo,PackageDesc,DeptName,PackageCost,"
         sqlstr = sqlstr & " Packagedeptid,s.edate,s.DETAILEDINOPD,s.DETAILEDINIPD   "
         sqlstr = sqlstr & "  From PackageMaster s,departmentmaster d "
         ' This is an inner join on department within the same branch. If the department row is
@@ -186,6 +187,7 @@ Public Class frmPackageMaster
             txtDept.Text = objFun.CheckNullSetValue(lTable.Rows(0).Item("DeptName"), "S")
             lblTotalAmt.Text = objFun.CheckNullSetValue(lTable.Rows(0).Item("PackageCost"), "N")
             lDeptId = objFun.CheckNullSetValue(lTable.Rows(0).Item("Packagedeptid"), "N")
+            lPackageNo = objFun.CheckNullSetValue(lTable.Rows(0).Item("PackageNo"), "N")
             If objFun.CheckNullSetValue(lTable.Rows(0).Item("DETAILEDINOPD"), "N") > 0 Then
                 chkOPDDetail.Checked = True
             Else
@@ -319,7 +321,7 @@ Herr:  MsgBox(Err.Description)
         lSr = DataGridView1.RowCount + 1
         Dim svals As String() = New String() {lSr, lProductStr, pItemQty, pItemRATE, lAmt, pItemId, 0, 0, lAmt, "",
                                     pGSTID, pGSTRate, lGSTAmt, 0, 0, lCgstPer, lCgstAmt,
-                        lSGSTPER, LSGSTAMT, lNetAmt, pOrderType, pAddOnAmt, ItemName, pItemNote}
+                        lSGSTPER, LSGSTAMT, lNetAmt, pOrderType, pAddOnAmt, 0, pItemNote}
         DataGridView1.Rows.Add(svals)
         Dim btnDelete As New DataGridViewImageColumn()
         DataGridView1.Columns.Add(btnDelete)
@@ -641,7 +643,7 @@ Herr:  MsgBox(Err.Description)
         On Error Resume Next
         Dim frmS As New frmSearchSingleItem
         frmS.lTag = "D"
-        frmS.lStartChar = Trim(txtName.Text)
+        frmS.lStartChar = Trim(txtDept.Text)
         frmS.txtName.Focus()
         frmS.ShowDialog()
         lDeptId = lSingleSearchId
