@@ -11,7 +11,7 @@ Public Class frmPatientList
     End Sub
 
     Private Sub ShowInvoiceList(ByVal pMobileNo As Long, ByVal pName As String)
-        ' Any failure leaves the sub silently, with the grid only partly built.
+        ' Any failure leaves the sub with an error message, with the grid only partly built.
         On Error GoTo L0
         Dim dt As New DataTable()
         Dim objBtnCol As DataGridViewButtonColumn
@@ -74,6 +74,7 @@ Public Class frmPatientList
         Call CalListTotal()
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     'Add Item in View Item to User Control
