@@ -12,7 +12,7 @@ Public Class frmPatientMaster
         StrSql &= " P.SEX,P.PATIENTEMAIL,ADDRESS1,"
         StrSql &= " ADDRESS2, PHONE1,"
         StrSql &= " PHONE2,MOBILENO,P.RELIGIONID,"
-        StrSql &= " P.COUNTRYID,OCCUPATION, "
+        StrSql &= " P.COUNTRYID,OCCUPATION,DOB, "
         StrSql &= " CITYNAME ,UID ,"
 
         StrSql &= " P.STATEID,P.DistrictID,P.PINCODE,P.GPREGIX,P.GARDIANNAME  ,"
@@ -51,6 +51,10 @@ Public Class frmPatientMaster
             txtAdd.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("Address1").ToString, "S")
             txtEmail.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("PATIENTEMAIL").ToString, "S")
             txtUHID.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("PatientID").ToString, "N")
+            txtOcuupation.Text = objFun.CheckNullSetValue(mData.Rows(0).Item("OCCUPATION").ToString, "S")
+            If Not IsDBNull(mData.Rows(0).Item("DOB")) Then
+                dtpkDob.Value = CDate(mData.Rows(0).Item("DOB"))
+            End If
 
         End If
         Exit Sub

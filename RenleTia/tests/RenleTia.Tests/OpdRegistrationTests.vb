@@ -433,6 +433,8 @@ Public Class OpdRegistrationTests
                                              f.txtCity.Text = "Ludhiana"
                                              f.txtAdd.Text = "Lake Road"
                                              f.txtMobile.Text = mobile
+                                             f.txtOcuupation.Text = "Teacher"
+                                             f.dtpkDob.Value = New Date(1990, 5, 1)
                                              f.cmbState.SelectedValue = "1"
                                              f.cmdSave.PerformClick()
                                          End Sub)
@@ -463,6 +465,8 @@ Public Class OpdRegistrationTests
         Assert.Equal(1, p.Count)
         Assert.Equal("Hill Road", p(0)("Address1"))
         Assert.Equal(36D, CDec(p(0)("AgeYrs")))
+        ' The edit keeps the occupation and birth date it did not touch.
+        Assert.Equal({"Teacher", "1990-05-01"}, {CStr(p(0)("Occupation")), CDate(p(0)("dob")).ToString("yyyy-MM-dd")})
         Assert.Equal("Mrs.", p(0)("Prefix"))
         Assert.Equal("F", p(0)("Sex"))
     End Sub
