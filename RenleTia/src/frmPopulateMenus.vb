@@ -4,6 +4,7 @@ Imports ZenleRio
 Public Class frmPopulateMenus
 
     Dim StrSql As String
+    Dim blnSaveFailed As Boolean
     Private Const Col_ActivityID = 0
     Private Const Col_Department = 1
     Private Const Col_ActivityName = 2
@@ -29,12 +30,14 @@ Public Class frmPopulateMenus
         Return Replace(Replace(Convert.ToString(pValue), "\", "\\"), "'", "''")
     End Function
     ''' <summary>
-    ''' Loads the rows for the department typed or picked in cmbMainDept. Any error jumps to L0 and
-    ''' leaves the grid as it is. With zero rows, FillGridItems never runs, so the grid has no
-    ''' columns, Columns(0) raises, and the handler exits quietly with an empty grid.
+    ''' Loads the rows for the department typed or picked in cmbMainDept. Any error jumps to L0,
+    ''' which reports it. With zero rows, FillGridItems never runs, so the grid has no
+    ''' columns and the sub exits early with an empty grid.
     ''' </summary>
     Private Sub POpulateMenusGrid()
         On Error GoTo L0
+        ' Under Mono, clearing the columns while a cell is current raises an index error.
+        tgIssue.CurrentCell = Nothing
         tgIssue.Columns.Clear()
         StrSql = "Select ActivityId,Department,ActivityName,ifnull(frmName,'-') as FName,ifnull(IsSubMenu,0) as SubMenu,TCode,ifnull(TCODEorder,0) as MOrder"
         StrSql = StrSql & "  From Useractivitiesmaster Where Department='" & SqlText(Trim(cmbMainDept.Text)) & "' "
@@ -53,6 +56,7 @@ Public Class frmPopulateMenus
                 FillGridItems(objFun.CheckNullSetValue(dt.Rows(I)("ActivityID"), "N"), objFun.CheckNullSetValue(dt.Rows(I)("Department"), "S"), objFun.CheckNullSetValue(dt.Rows(I)("ActivityName"), "S"), objFun.CheckNullSetValue(dt.Rows(I)("FName"), "S"), objFun.CheckNullSetValue(dt.Rows(I)("SubMenu"), "N"), objFun.CheckNullSetValue(dt.Rows(I)("TCode"), "N"), objFun.CheckNullSetValue(dt.Rows(I)("MOrder"), "N"))
             Next
         End If
+        If tgIssue.Columns.Count = 0 Then Exit Sub
         tgIssue.Columns(0).Visible = False
         ' The visible columns share 96% of the grid width. For a width of 843, the 22% columns get
         ' 185 and the 10% columns get 84.
@@ -64,6 +68,7 @@ Public Class frmPopulateMenus
         tgIssue.Columns(6).Width = tgIssue.Width * 10 / 100
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
     Private Sub frmPopulateMenus_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.Height = frmMain.Height - frmMain.PanelHeader.Height - frmMain.Panel9.Height
@@ -79,6 +84,7 @@ L0:
     ''' </summary>
     Private Sub UpdateMenuData()
         On Error GoTo L0
+        blnSaveFailed = False
         If tgIssue.Rows.Count > 0 Then
             Dim ActivityId As Long
             For x As Integer = 0 To tgIssue.Rows.Count - 1
@@ -97,11 +103,14 @@ L0:
                     StrSql = StrSql & " '" & SqlText(tgIssue.Rows(x).Cells(5).Value) & "' ," & Val(tgIssue.Rows(x).Cells(6).Value) & " "
                     StrSql = StrSql & " )"
                     objFun.SaveStrSqlFun(StrSql)
+                    tgIssue.Rows(x).Cells(Col_ActivityID).Value = CStr(ActivityId)
                 End If
             Next
         End If
         Exit Sub
 L0:
+        blnSaveFailed = True
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub tgIssue_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgIssue.CellEnter
@@ -116,6 +125,7 @@ L0:
     ''' </summary>
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         UpdateMenuData()
+        If blnSaveFailed Then Exit Sub
         PopulateCombo()
         POpulateMenusGrid()
     End Sub
