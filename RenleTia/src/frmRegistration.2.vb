@@ -15,6 +15,8 @@ Partial Public Class frmRegistration
         ' Stays True until the commit. The handler rolls back only while it is True, so an error
         ' from the SMS or printing never tries to undo committed rows.
         Dim singleTrans As Boolean = True
+        ' True once this save has assigned a new patient ID.
+        Dim bNewPatient As Boolean = False
         cmd = New MySqlCommand
         cmd.Connection = adocn
         cmd.Transaction = Transaction
@@ -39,6 +41,7 @@ Partial Public Class frmRegistration
                 txtRegNo.Text = lRegSrNo
                 lCardIsNew = "Y"
                 lPatientId = objFun.GetNextId("EmpID")
+                bNewPatient = True
                 ' The UHID is CompanyCode followed by a four-digit padded counter. For example,
                 ' CompanyCode 12 and counter 7 give 120007.
                 lPatientId = CLng(CompanyCode & Trim(objFun.Pad(lPatientId, 4, "L", "0")))
@@ -187,6 +190,7 @@ ErrHandller:
         MsgBox(Err.Description)
         If singleTrans Then
             Transaction.Rollback()
+            If bNewPatient Then lPatientId = 0
         End If
 
     End Sub
