@@ -77,8 +77,9 @@ Partial Public Class frmRegistration
         End If
 
         Exit Sub
-' Any error ends the lookup silently, with no message.
+' Any error ends the lookup and its description is shown to the user.
 err_Handler:
+        MsgBox(Err.Description)
 
     End Sub
 
@@ -191,7 +192,7 @@ err_Handler:
         On Error Resume Next
         Dim lvItem As String()
         With DataGridView3
-            .ColumnCount = 4
+            If .ColumnCount < 4 Then .ColumnCount = 4
             .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
             .RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
 
@@ -208,6 +209,7 @@ err_Handler:
                                    }
             DataGridView3.Rows.Add(lvItem)
 
+            If Not DataGridView3.Columns.Contains("img") Then
             Dim dc As New System.Windows.Forms.DataGridViewImageColumn
 
             Dim img As Image = Image.FromFile(lImgFolderPath & "del.png")
@@ -217,6 +219,7 @@ err_Handler:
             DataGridView3.Columns.Add(dc)
             dc.HeaderText = "Image"
             dc.Name = "img"
+            End If
             DataGridView3.Columns(0).Width = 0
             DataGridView3.Columns(1).Width = 0
 
@@ -261,6 +264,7 @@ err_Handler:
         If e.ColumnIndex = 4 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView3.Rows.RemoveAt(DataGridView3.SelectedRows(0).Index)
+                CalTotalPyt()
             End If
         Else
 
@@ -384,7 +388,7 @@ err_Handler:
 
         Dim frm As New frmSearchSingleItem
         frm.lTag = "SM"
-        frm.lStartChar = Trim(txtSearch.Text)
+        frm.lStartChar = Trim(txtState.Text)
         frm.txtName.Focus()
         frm.ShowDialog()
         lStateId = lSingleSearchId
@@ -407,7 +411,7 @@ err_Handler:
         ' The district list is filtered by the chosen state. lStateId stays 0 until a state has
         ' been picked.
         frm.lSearchFilterGroupId = lStateId
-        frm.lStartChar = Trim(txtSearch.Text)
+        frm.lStartChar = Trim(txtDiscrict.Text)
         frm.txtName.Focus()
         frm.ShowDialog()
         lDistrictID = lSingleSearchId
