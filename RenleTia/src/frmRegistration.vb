@@ -324,10 +324,10 @@ Partial Public Class frmRegistration
                 txtCity.Text = objFun.CheckNullSetValue(.Rows(0)("CityName"), "S")
                 txtEmail.Text = objFun.CheckNullSetValue(.Rows(0)("PATIENTEMAIL"), "S")
                 txtAdd.Text = objFun.CheckNullSetValue(.Rows(0)("address1"), "S")
-                ' Setting the department here does not refill the doctor list, because only
-                ' tcDept's LostFocus does that. drInchargeID is selected only if it is already
-                ' among tcDr's items.
+                ' The doctor list is refilled for the loaded department before drInchargeID is
+                ' selected among tcDr's items.
                 tcDept.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("DeptID"), "N")
+                PopulateDr(objFun.CheckNullSetValue(.Rows(0)("DeptID"), "N"))
                 tcDr.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("drInchargeID"), "N")
                 tcReferedBy.SelectedValue = objFun.CheckNullSetValue(.Rows(0)("RefDrID"), "N")
                 ' The visit type comes from lRevisitId, not from the row's VISITTYPEID.
