@@ -90,7 +90,7 @@ L0:
 
         ' Column 5 is the Edit button added after the five query columns (indices 0 to 4). Adding
         ' or removing a selected field shifts this index.
-        If e.ColumnIndex = 5 Then
+        If e.ColumnIndex = 5 AndAlso e.RowIndex >= 0 Then
             fAdd = New frmRoomMasterAd
             fAdd.frmId = 2
             fAdd.ID = CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
