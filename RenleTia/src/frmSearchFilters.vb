@@ -84,9 +84,9 @@ L0:
     Private Sub tgIssue_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgIssue.CellContentDoubleClick
         If e.ColumnIndex = 1 Then
             On Error GoTo L0
-            ' Text longer than two characters counts as a pick, so a double-click clears it. Apply
+            ' Any text counts as a pick, so a double-click clears it. Apply
             ' then skips the row.
-            If Len(tgIssue.Rows(e.RowIndex).Cells(2).Value) > 2 Then
+            If Len(tgIssue.Rows(e.RowIndex).Cells(2).Value) > 0 Then
                 tgIssue.Rows(e.RowIndex).Cells(2).Value = ""
                 tgIssue.Rows(e.RowIndex).Cells(3).Value = 0
             Else
