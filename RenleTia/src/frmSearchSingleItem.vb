@@ -74,14 +74,6 @@ Public Class frmSearchSingleItem
         txtName.Focus()
     End Sub
 
-    Private Sub txtName_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtName.KeyPress
-        On Error Resume Next
-        ' Convert.ToChar(Keys.Up) is character code 38, which is "&", so typing an ampersand moves
-        ' focus to the grid.
-        If e.KeyChar = Convert.ToChar(Keys.Up) Then
-            DataGridView2.Focus()
-        End If
-    End Sub
     Private Sub txtName_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyUp
         On Error Resume Next
         ' Items fill only once at least one character is typed; every other tag refills on each
@@ -254,7 +246,7 @@ Public Class frmSearchSingleItem
         If e.ColumnIndex = 1 Then
             ' Here FillGridItems runs before the event, so handlers already see the new shared
             ' values.
-            FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(DataGridView2.SelectedCells(2).Value))
+            FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(Convert.ToString(DataGridView2.SelectedCells(2).Value)))
             RaiseEvent OptionSelected(Trim(DataGridView2.SelectedCells(1).Value), Val(DataGridView2.SelectedCells(0).Value))
             Me.Close()
         End If
@@ -267,20 +259,20 @@ Public Class frmSearchSingleItem
             ' On this path the event fires before FillGridItems, so a handler that reads
             ' lSingleSearchId still sees the values cleared at load.
             RaiseEvent OptionSelected(Trim(DataGridView2.SelectedCells(1).Value), Val(DataGridView2.SelectedCells(0).Value))
-            FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(DataGridView2.SelectedCells(2).Value))
+            FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(Convert.ToString(DataGridView2.SelectedCells(2).Value)))
             Me.Close()
         End If
     End Sub
 
     Private Sub txtName_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyDown
         On Error Resume Next
-        If e.KeyCode = Keys.Down Then
-            ' Down moves into the result list; Enter picks the current grid selection without
+        If e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.Up Then
+            ' Down or Up moves into the result list; Enter picks the current grid selection without
             ' leaving the text box.
             DataGridView2.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
             RaiseEvent OptionSelected(Trim(DataGridView2.SelectedCells(1).Value), Val(DataGridView2.SelectedCells(0).Value))
-            FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(DataGridView2.SelectedCells(2).Value))
+            FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(Convert.ToString(DataGridView2.SelectedCells(2).Value)))
             Me.Close()
 
         End If
