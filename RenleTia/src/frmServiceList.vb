@@ -132,7 +132,7 @@ L0:
         If e.ColumnIndex = 10 Then Exit Sub
         ' Column 6 is the Edit Record button. The service is identified by the hidden ServiceID in
         ' column 0.
-        If e.ColumnIndex = 6 Then
+        If e.ColumnIndex = 6 AndAlso e.RowIndex >= 0 Then
             Dim frm As New frmServiceAdd
             frm.frmId = 2
             frm.ID = CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
