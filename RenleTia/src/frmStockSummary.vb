@@ -239,7 +239,6 @@ Public Class frmStockSummary
         If e.ColumnIndex = 0 Or e.ColumnIndex = 1 Then
             ' Column 0 of the suggestion list holds the ItemID.
             lItemId = Val(DataGridView2.Rows(e.RowIndex).Cells(0).Value)
-            DataGridView1.CurrentCell.Value = Trim(DataGridView2.SelectedCells(1).Value)
             txtName.Text = Trim(DataGridView2.SelectedCells(1).Value)
             Me.DataGridView2.Visible = False
         End If
