@@ -51,7 +51,7 @@ L0:
     End Sub
 
     Private Sub txtSearch_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Return Then
+        If e.KeyCode = Keys.Return AndAlso lSelectedIndex >= 0 AndAlso lSelectedIndex < LV.Items.Count Then
             LV.Items(lSelectedIndex).Checked = True
         End If
     End Sub
@@ -77,8 +77,8 @@ L0:
             itm = LV.Items.Item(index)
             Try
                 ' Only the first item starting with the typed text is highlighted. Shorter item
-                ' texts make Substring throw, and the catch deselects them but leaves their
-                ' colours unchanged.
+                ' texts make Substring throw, and the catch deselects them and clears their
+                ' colours.
                 If found = False And itm.Text.Substring(0, lastLength) = str Then
                     LV.Items.Item(index).Selected = True
                     LV.Items.Item(index).BackColor = Color.Black
@@ -93,8 +93,11 @@ L0:
                 End If
             Catch ex As Exception
                 LV.Items.Item(index).Selected = False
+                LV.Items.Item(index).BackColor = Color.White
+                LV.Items.Item(index).ForeColor = Color.Black
             End Try
         Next
+        If Not found Then lSelectedIndex = -1
     End Sub
 
     Private Sub LV_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles LV.KeyDown
@@ -105,7 +108,7 @@ L0:
                 LV.Items(lSelectedIndex).Checked = True
                 ' Reset so the next Return uses the selection unless typing finds a new match.
                 lSelectedIndex = 0
-            Else
+            ElseIf LV.SelectedItems.Count > 0 Then
                 LV.SelectedItems(0).Checked = True
             End If
         End If
