@@ -204,6 +204,7 @@ L0:
         FrmNotes.lOPIDTag = 1
         ' The grids are not reloaded when the dialog closes. Refresh Queue reloads them.
         FrmNotes.ShowDialog()
+        FrmNotes.Dispose()
     End Sub
 
 
@@ -221,6 +222,7 @@ L0:
         frmBill.Mode = 1
         frmBill.txtPatientID.Text = lPatientId
         frmBill.ShowDialog()
+        frmBill.Dispose()
     End Sub
 
     Private Sub cmdPrescription_Click(sender As System.Object, e As System.EventArgs) Handles cmdPrescription.Click
@@ -231,6 +233,7 @@ L0:
         Frm.lOPDIPDTag = 1
         Frm.lDrID = lConsultantId
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub cmdConsultationDone_Click(sender As System.Object, e As System.EventArgs) Handles cmdConsultationDone.Click

@@ -41,6 +41,7 @@ L0:
             frm.frmId = 2
             frm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frm.ShowDialog()
+            frm.Dispose()
             ShowList()
         End If
     End Sub
@@ -49,6 +50,7 @@ L0:
         Dim frm As New frmAccountHeadAdd
         frm.frmId = 1
         frm.ShowDialog()
+        frm.Dispose()
         ShowList()
     End Sub
 

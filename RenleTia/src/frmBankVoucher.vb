@@ -195,6 +195,7 @@ Public Class frmBankVoucher
         lForm.lStartChar = Trim(txtName.Text)
         lForm.txtName.Focus()
         lForm.ShowDialog()
+        lForm.Dispose()
         ' lAcHeadId is the id stored in the hidden column when the line is added.
         lAcHeadId = lSingleSearchId
         txtName.Text = lSingleSearchName
@@ -416,6 +417,7 @@ Public Class frmBankVoucher
             objform = New frmDisplayMsg
             objform.Label1.Text = lMsg
             objform.ShowDialog()
+            objform.Dispose()
         End If
 
     End Function

@@ -117,6 +117,7 @@ L0:
         lForm.lTag = "ACH"
         lForm.lStartChar = Trim(txtName.Text)
         lForm.ShowDialog()
+        lForm.Dispose()
         lAcHeadId = lSingleSearchId
         txtName.Text = lSingleSearchName
         txtAmount.Focus()
@@ -195,6 +196,7 @@ L0:
             objform = New frmDisplayMsg
             objform.Label1.Text = lMsg
             objform.ShowDialog()
+            objform.Dispose()
         End If
     End Function
 

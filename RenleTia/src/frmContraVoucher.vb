@@ -366,6 +366,7 @@ Public Class frmContraVoucher
             Dim frmMsg As New frmDisplayMsg
             frmMsg.Label1.Text = lMsg
             frmMsg.ShowDialog()
+            frmMsg.Dispose()
         End If
         Return bReturn
     End Function

@@ -374,6 +374,7 @@ Public Class frmDashBoardBilling
         obj.dtpkFrom.Value = Now.Date
 
         obj.ShowDialog()
+        obj.Dispose()
     End Sub
 
     Private Sub cmdRegd_Click(sender As Object, e As EventArgs) Handles cmdRegd.Click
@@ -384,6 +385,7 @@ Public Class frmDashBoardBilling
         obj.dtpkFrom.Value = lFromDate
         obj.dtpkFrom.Value = Now.Date
         obj.ShowDialog()
+        obj.Dispose()
 
     End Sub
 
@@ -395,6 +397,7 @@ Public Class frmDashBoardBilling
         obj.dtpkFrom.Value = lFromDate
         obj.dtpkFrom.Value = Now.Date
         obj.ShowDialog()
+        obj.Dispose()
 
     End Sub
 
@@ -409,6 +412,7 @@ Public Class frmDashBoardBilling
         obj.dtpkFrom.Value = Now.Date
 
         obj.ShowDialog()
+        obj.Dispose()
     End Sub
 
     Private Sub cmdIPDD_Click(sender As Object, e As EventArgs)
@@ -420,5 +424,6 @@ Public Class frmDashBoardBilling
         obj.dtpkFrom.Value = lFromDate
         obj.dtpkFrom.Value = Now.Date
         obj.ShowDialog()
+        obj.Dispose()
     End Sub
 End Class

@@ -137,6 +137,7 @@ ErrHandler:
             ' Cell 0 is the hidden DeptID column. Val gives 0 if the cell is not numeric.
             lForm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             lForm.ShowDialog()
+            lForm.Dispose()
             ' Reload after the editor closes so that edits show in the grid.
             ShowUserList()
         End If
@@ -148,6 +149,7 @@ ErrHandler:
 
         Dim lForm As New frmDeptAdd
         lForm.ShowDialog()
+        lForm.Dispose()
 
 
     End Sub

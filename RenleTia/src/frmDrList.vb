@@ -180,6 +180,7 @@ L0:
             Frm.frmId = 2
             Frm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             Frm.ShowDialog()
+            Frm.Dispose()
         ElseIf (e.ColumnIndex = 71) Then
             lMsg = "Dear Sir, Your Login id is " & DataGridView1.Rows(e.RowIndex).Cells(1).Value & ""
             lMsg += " Thanks & Regards"
@@ -191,6 +192,7 @@ L0:
     Private Sub cmdUser_Click(sender As Object, e As EventArgs) Handles cmdUser.Click
         Dim Frm As New frmDrAdd
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub frmDrList_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize

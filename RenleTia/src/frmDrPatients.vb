@@ -154,6 +154,7 @@ Public Class frmDrPatients
             Dim frmpatcon As OPDPatientConsultation = New OPDPatientConsultation()
             frmpatcon.lRegId = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frmpatcon.ShowDialog()
+            frmpatcon.Dispose()
         ElseIf e.ColumnIndex = 10 Then
 
         End If
@@ -174,6 +175,7 @@ Public Class frmDrPatients
         frm.REGTag = "N"
         frm.frmMode = frmMode.AddRecord
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub CmbAcCat_SelectedIndexChanged(sender As Object, e As EventArgs)
@@ -186,5 +188,6 @@ Public Class frmDrPatients
         frm.lblHdr.Text = "Patient Re-Visit Entry"
         frm.frmMode = frmMode.AddRecord
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 End Class

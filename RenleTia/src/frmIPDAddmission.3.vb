@@ -192,6 +192,7 @@ Partial Public Class frmIPDAddmission
         ' Closing the matching dialog without a pick sets lPatientId to 0, so a save then creates
         ' a new patient.
         lPatientId = frm.lRegId
+        frm.Dispose()
 
         If lPatientId > 0 Then
             ' A patient with a Registration row loads the full registration. Otherwise only the
@@ -247,6 +248,7 @@ Partial Public Class frmIPDAddmission
         frm.txtName.Focus()
 
         frm.ShowDialog()
+        frm.Dispose()
         lRoomId = lSingleSearchId
         txtRoomNo.Text = lSingleSearchName
         Button1.Focus()
@@ -266,6 +268,7 @@ Partial Public Class frmIPDAddmission
         frm.txtName.Focus()
 
         frm.ShowDialog()
+        frm.Dispose()
         lRoomTypeId = lSingleSearchId
         txtRoomType.Text = lSingleSearchName
         txtRoomNo.Focus()
@@ -288,6 +291,7 @@ Partial Public Class frmIPDAddmission
         frm.txtName.Focus()
 
         frm.ShowDialog()
+        frm.Dispose()
         ' The box shows the patient id, not the name.
         txtSearch.Text = lSingleSearchId
 

@@ -143,6 +143,7 @@ Public Class frmIPDAdvRegList
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
         Dim iForm As New frmIPDDetails
         iForm.ShowDialog()
+        iForm.Dispose()
     End Sub
 
     Private Sub CmbAcCat_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
@@ -172,6 +173,7 @@ Public Class frmIPDAdvRegList
             Dim iForm As New frmIPDDetails
             iForm.lIPDID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             iForm.ShowDialog()
+            iForm.Dispose()
         End If
 
         ' Reloads after any cell click, so a patient admitted from the details dialog drops out.
@@ -188,6 +190,7 @@ Public Class frmIPDAdvRegList
         ' pressed.
         iFrm.frmMode = frmMode.AddRecord
         iFrm.ShowDialog()
+        iFrm.Dispose()
     End Sub
 
     Private Sub frmIPDAdvRegList_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load

@@ -669,6 +669,7 @@ L0:
         frmShowList.lStrSql = vSql
         frmShowList.ShowDialog()
         lPatientId = frmShowList.lRegId
+        frmShowList.Dispose()
 
         ' A patient with any Registration row loads their latest registration. Otherwise only the
         ' PatientMaster details are filled.

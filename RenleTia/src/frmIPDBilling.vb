@@ -944,6 +944,7 @@ ErrHand:
         frmSearchSingleitemName.lStartChar = Trim(txtName.Text)
         frmSearchSingleitemName.txtName.Focus()
         frmSearchSingleitemName.ShowDialog()
+        frmSearchSingleitemName.Dispose()
         ' The service id is kept for cmdAdd. The quantity resets to 1 for the next line.
         lServiceId = lSingleSearchId
         txtName.Text = lSingleSearchName
@@ -967,6 +968,7 @@ ErrHand:
             frmSearchSingleitemName.lStartChar = Trim(txtPackage.Text)
             frmSearchSingleitemName.txtName.Focus()
             frmSearchSingleitemName.ShowDialog()
+            frmSearchSingleitemName.Dispose()
             lPackageId = lSingleSearchId
             txtPackage.Text = lSingleSearchName
             txtQty.Text = "1"

@@ -429,6 +429,7 @@ L0:
         lfrm.lRefId = lIPDID
         lfrm.lOPIDTag = 1
         lfrm.ShowDialog()
+        lfrm.Dispose()
     End Sub
 
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
@@ -452,6 +453,7 @@ L0:
         lfrm.Mode = 1
         lfrm.lIPDID = lIPDID
         lfrm.ShowDialog()
+        lfrm.Dispose()
         ShowRegistration(lIPDID)
         SaveIPDData()
     End Sub
@@ -464,6 +466,7 @@ L0:
         lfrm.lOPDIPDTag = 1
         lfrm.lDrID = lConsultantId
         lfrm.ShowDialog()
+        lfrm.Dispose()
     End Sub
 
     Private Sub cmdPrintReceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintReceipt.Click
@@ -479,6 +482,7 @@ L0:
         lfrm.lPaymentTrans = "IPD"
         lfrm.lTransID = lIPDID
         lfrm.ShowDialog()
+        lfrm.Dispose()
         ShowRegistration(lIPDID)
         SaveIPDData()
     End Sub
@@ -633,6 +637,7 @@ L0:
                 lfrm.lPaymentID = Val(grdPayments.Rows(e.RowIndex).Cells(1).Value)
                 lfrm.lIPDID = lIPDID
                 lfrm.ShowDialog()
+                lfrm.Dispose()
             End If
         ElseIf e.ColumnIndex = 8 Then
             PdfReports.PrintHtmlIPDReceipt(lIPDID, Val(grdPayments.Rows(e.RowIndex).Cells(1).Value), 0)
@@ -650,6 +655,7 @@ L0:
         lfrm.txtOPDNo.Text = Trim(txtIPDNO.Text)
         lfrm.txtOPDNo.Enabled = False
         lfrm.ShowDialog()
+        lfrm.Dispose()
 
     End Sub
 
@@ -659,6 +665,7 @@ L0:
         lfrm.lPaymentTrans = "IPD"
         lfrm.lTransID = lIPDID
         lfrm.ShowDialog()
+        lfrm.Dispose()
     End Sub
 
     Private Sub cmdLabOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLabOrder.Click
@@ -668,6 +675,7 @@ L0:
         lfrm.IsLabBilling = 1
 
         lfrm.ShowDialog()
+        lfrm.Dispose()
 
         ' The lab order is reloaded and then saved, the same way as services.
         ShowRegistration(lIPDID)

@@ -219,6 +219,7 @@ Public Class frmIPDDischargedPatients
         Dim frmObj As New frmIPDDetails
 
         frmObj.ShowDialog()
+        frmObj.Dispose()
     End Sub
 
     Private Sub CmbAcCat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -252,6 +253,7 @@ Public Class frmIPDDischargedPatients
             frmObj.lIPDID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
 
             frmObj.ShowDialog()
+            frmObj.Dispose()
             ' The list is reloaded after the details dialog closes, so edits made there show up in
             ' the grid.
             Call ShowInvoiceList()
@@ -268,6 +270,7 @@ L0:
         Dim frmObj As New frmIPDAddmission
         frmObj.frmMode = 1
         frmObj.ShowDialog()
+        frmObj.Dispose()
     End Sub
 
 End Class

@@ -301,6 +301,7 @@ Partial Public Class frmIPDLabReport
         ' The dialog returns the chosen patient in lRegId. A value of zero or less means nothing
         ' was picked, and the form is left unchanged.
         lPatientID = FRef.lRegId
+        FRef.Dispose()
 
         If lPatientID > 0 Then
             ' Patients with a Registration row get the full registration view; all others get only

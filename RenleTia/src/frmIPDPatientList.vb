@@ -180,6 +180,7 @@ Public Class frmIPDPatientList
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
         Dim frmDetails As New frmIPDDetails
         frmDetails.ShowDialog()
+        frmDetails.Dispose()
     End Sub
 
     Private Sub CmbAcCat_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
@@ -210,11 +211,13 @@ Public Class frmIPDPatientList
             frmIpdAddMissionForm.frmMode = 2
             frmIpdAddMissionForm.lIPDID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frmIpdAddMissionForm.ShowDialog()
+            frmIpdAddMissionForm.Dispose()
             ShowInvoiceList()
         ElseIf e.ColumnIndex = 8 Then
             Dim frmIpdDetailForm As New frmIPDDetails
             frmIpdDetailForm.lIPDID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frmIpdDetailForm.ShowDialog()
+            frmIpdDetailForm.Dispose()
             ShowInvoiceList()
         End If
     End Sub
@@ -227,6 +230,7 @@ Public Class frmIPDPatientList
         Dim frmIpdAddMissionForm As New frmIPDAddmission
         frmIpdAddMissionForm.frmMode = 1
         frmIpdAddMissionForm.ShowDialog()
+        frmIpdAddMissionForm.Dispose()
     End Sub
 
     Private Sub frmIPDPatientList_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

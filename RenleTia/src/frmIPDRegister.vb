@@ -180,6 +180,7 @@ L0:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim objForm As New frmIPDDetails
         objForm.ShowDialog()
+        objForm.Dispose()
     End Sub
 
     Private Sub CmbAcCat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -216,6 +217,7 @@ L0:
             ' changes show.
             objfrm.lIPDID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             objfrm.ShowDialog()
+            objfrm.Dispose()
             Call ShowInvoiceList()
         End If
 
@@ -229,5 +231,6 @@ L0:
         Dim objfrm As New frmIPDAddmission
         objfrm.frmMode = 1
         objfrm.ShowDialog()
+        objfrm.Dispose()
     End Sub
 End Class

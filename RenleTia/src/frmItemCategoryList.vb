@@ -104,6 +104,7 @@ L0:
         Dim frm As New frmItemCategoryAdd
         frm.frmId = 1
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 

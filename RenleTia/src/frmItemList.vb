@@ -103,6 +103,7 @@ Public Class frmItemList
             chil.frmId = 2
             chil.lblItemid.Text = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             chil.ShowDialog()
+            chil.Dispose()
         ElseIf e.ColumnIndex = 9 AndAlso e.RowIndex >= 0 Then
             Dim BOQ As New frmBOM
             ' A bomid above 0 gives Mode 2 and a bomid of 0 gives Mode 1, matching the Yes/No BOQ
@@ -115,6 +116,7 @@ Public Class frmItemList
             BOQ.lblHdr.Text = "BOQ for :" & Trim(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
             BOQ.lProductID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             BOQ.ShowDialog()
+            BOQ.Dispose()
         End If
         ' Any cell click reloads the grid, so changes made in the dialog show once it closes.
         LOADLISTITEMS()
@@ -124,6 +126,7 @@ Public Class frmItemList
         Dim chil As New frmItemsMaster
         chil.frmId = 1
         chil.ShowDialog()
+        chil.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -377,6 +377,7 @@ Public Class frmJournalVoucher
             Dim frmD As New frmDisplayMsg
             frmD.Label1.Text = Msg
             frmD.ShowDialog()
+            frmD.Dispose()
         End If
     End Function
 

@@ -49,6 +49,7 @@ L0:
             FrmEdit.frmId = 2
             FrmEdit.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             FrmEdit.ShowDialog()
+            FrmEdit.Dispose()
         End If
     End Sub
 
@@ -56,6 +57,7 @@ L0:
         Dim FrmEdit As New frmLabGroupAdd
         FrmEdit.frmId = 1
         FrmEdit.ShowDialog()
+        FrmEdit.Dispose()
     End Sub
 
     Private Sub frmLabGroups_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -208,6 +208,7 @@ L0:
             End If
             frmss.lSex = Trim(DataGridView1.Rows(e.RowIndex).Cells(7).Value)
             frmss.ShowDialog()
+            frmss.Dispose()
             ShowList()
         ElseIf e.ColumnIndex = 10 Then
 
@@ -234,6 +235,7 @@ L0:
         Dim frmss As New frmOPDBillingNew
         frmss.Mode = 1
         frmss.ShowDialog()
+        frmss.Dispose()
         ShowList()
 
     End Sub

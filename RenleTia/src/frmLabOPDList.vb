@@ -169,6 +169,7 @@ L0:
 
             frmObj.lSex = Trim(CStr(DataGridView1.Rows(e.RowIndex).Cells(7).Value))
             frmObj.ShowDialog()
+            frmObj.Dispose()
             ' Reloading after the dialog lets a newly prepared row leave the Pending view.
             ShowList()
         End If
@@ -190,6 +191,7 @@ L0:
         frmObj.IsLabBilling = 1
         frmObj.Mode = 1
         frmObj.ShowDialog()
+        frmObj.Dispose()
         ShowList()
     End Sub
 
@@ -203,5 +205,6 @@ L0:
         frmObj.lblHdr.Text = "Patient Re-Visit Entry"
         frmObj.frmMode = 1
         frmObj.ShowDialog()
+        frmObj.Dispose()
     End Sub
 End Class

@@ -548,6 +548,7 @@ L0:
         frm.lStartChar = Trim(txtServiceHead.Text)
         frm.txtName.Focus()
         frm.ShowDialog()
+        frm.Dispose()
         lServiceId = lSingleSearchId
         txtServiceHead.Text = lSingleSearchName
         txtServiceName.Text = lSingleSearchName

@@ -163,6 +163,7 @@ L0:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim lIPD As New frmIPDDetails
         lIPD.ShowDialog()
+        lIPD.Dispose()
     End Sub
 
     Private Sub CmbAcCat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -48,6 +48,7 @@ L0:
             sStock.frmId = 2
             sStock.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             sStock.ShowDialog()
+            sStock.Dispose()
         End If
     End Sub
 
@@ -56,6 +57,7 @@ L0:
         Dim frmUserCreationAdd As New frmLabUnitAdd()
         frmUserCreationAdd.frmId = 1
         frmUserCreationAdd.ShowDialog()
+        frmUserCreationAdd.Dispose()
     End Sub
 
     Private Sub frmLabUnits_Resize(sender As Object, e As EventArgs) Handles Me.Resize

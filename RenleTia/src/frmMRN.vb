@@ -627,6 +627,7 @@ ErrPart:
             frm = New frmItemsMaster
             frm.frmId = 1
             frm.ShowDialog()
+            frm.Dispose()
 
         End If
 
@@ -733,6 +734,7 @@ ErrPart:
             frm = New frmSupplierAdd
             frm.frmId = 1
             frm.ShowDialog()
+            frm.Dispose()
             Exit Sub
         End If
         If e.KeyCode = Keys.Enter Then

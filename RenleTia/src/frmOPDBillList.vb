@@ -226,6 +226,7 @@ Public Class frmOPDBillList
         Dim pfrmOPDBilling As New frmOPDBillingNew
         pfrmOPDBilling.Mode = 1
         pfrmOPDBilling.ShowDialog()
+        pfrmOPDBilling.Dispose()
         ' The list reloads after the modal billing form closes, so a new bill shows without
         ' pressing Refresh.
         ShowList(dtpkFrom.Value, dtpkTo.Value)
@@ -243,6 +244,7 @@ Public Class frmOPDBillList
         pRegistration.lblHdr.Text = "Patient Re-Visit Entry"
         pRegistration.frmMode = 1
         pRegistration.ShowDialog()
+        pRegistration.Dispose()
     End Sub
 
     Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles Button1.Click
@@ -252,6 +254,7 @@ Public Class frmOPDBillList
         pfrmOPDBilling.IsLabBilling = 1
         pfrmOPDBilling.Mode = 1
         pfrmOPDBilling.ShowDialog()
+        pfrmOPDBilling.Dispose()
         ShowList(dtpkFrom.Value, dtpkTo.Value)
     End Sub
 End Class

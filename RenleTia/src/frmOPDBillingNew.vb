@@ -644,6 +644,7 @@ Err1:
         frmPMR.lStrSql = sql
         frmPMR.ShowDialog()
         lPatientID = frmPMR.lRegId       'CONTAIN THE PATIENTID
+        frmPMR.Dispose()
         If lPatientID > 0 Then
             lRegId = Val(objFun.FindField("Registration", "RegID", "PatientId", lPatientID))
             If lRegId > 0 Then
@@ -1023,6 +1024,7 @@ Err1:
             frmSSI.lStartChar = Trim(txtPackage.Text)
             frmSSI.txtName.Focus()
             frmSSI.ShowDialog()
+            frmSSI.Dispose()
             lPackageId = lSingleSearchId
             txtPackage.Text = lSingleSearchName
             txtQty.Text = "1"
@@ -1073,6 +1075,7 @@ Err1:
         frmSSI.lStartChar = Trim(txtName.Text)
         frmSSI.txtName.Focus()
         frmSSI.ShowDialog()
+        frmSSI.Dispose()
         lServiceId = lSingleSearchId
         txtName.Text = lSingleSearchName
         txtQty.Text = "1"
@@ -1093,6 +1096,7 @@ Err1:
         frmSSI.lStartChar = Trim(txtSearch.Text)
         frmSSI.txtName.Focus()
         frmSSI.ShowDialog()
+        frmSSI.Dispose()
         txtPatientID.Text = lSingleSearchId
         txtSearch.Text = lSingleSearchName
         ' This goes through ShowPatientInfoOnly, so a patient found here is billed with the

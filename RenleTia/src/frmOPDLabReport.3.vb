@@ -384,6 +384,7 @@ Partial Public Class frmOPDLabReport
         ' The dialog's lRegId is taken as the patient id. A value of 0 or less means no patient
         ' was picked.
         lPatientID = frm.lRegId
+        frm.Dispose()
         If lPatientID > 0 Then
             ' A registration record decides whether the full registration is shown or only the
             ' patient info.

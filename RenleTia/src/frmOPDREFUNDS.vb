@@ -264,6 +264,7 @@ L0:
         Dim frmRefund As New frmOPDREFUND
         frmRefund.frmId = 1
         frmRefund.ShowDialog()
+        frmRefund.Dispose()
     End Sub
     Private Sub btnClose_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()

@@ -73,6 +73,7 @@ L0:
             f.lPackageID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
 
             f.ShowDialog()
+            f.Dispose()
         End If
     End Sub
 
@@ -81,6 +82,7 @@ L0:
 
         ' The grid keeps its rows after the dialog closes; Show Data reloads them.
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub frmPackageList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

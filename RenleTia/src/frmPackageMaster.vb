@@ -605,6 +605,7 @@ Herr:  MsgBox(Err.Description)
         frmS.lStartChar = Trim(txtName.Text)
         frmS.txtName.Focus()
         frmS.ShowDialog()
+        frmS.Dispose()
         lServiceId = lSingleSearchId
         txtName.Text = lSingleSearchName
         ' The quantity is reset to 1 after each pick so that Add can be pressed at once.
@@ -646,6 +647,7 @@ Herr:  MsgBox(Err.Description)
         frmS.lStartChar = Trim(txtDept.Text)
         frmS.txtName.Focus()
         frmS.ShowDialog()
+        frmS.Dispose()
         lDeptId = lSingleSearchId
         txtDept.Text = lSingleSearchName
         txtName.Focus()

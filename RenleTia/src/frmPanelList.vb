@@ -38,6 +38,7 @@ L0:
             frm.frmId = 2
             frm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frm.ShowDialog()
+            frm.Dispose()
             ShowList()
         End If
     End Sub
@@ -46,6 +47,7 @@ L0:
         Dim frm As New frmPanelAdd
         frm.frmId = 1
         frm.ShowDialog()
+        frm.Dispose()
         ShowList()
     End Sub
 

@@ -139,6 +139,7 @@ L0:
             frmO.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value())
             frmO.frmId = 2
             frmO.ShowDialog()
+            frmO.Dispose()
         End If
     End Sub
 
@@ -158,6 +159,7 @@ L0:
         frmA.REGTag = "N"
         frmA.frmMode = 1
         frmA.ShowDialog()
+        frmA.Dispose()
     End Sub
 
     Private Sub cmdRevisit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -166,6 +168,7 @@ L0:
         frmA.lblHdr.Text = "Patient Re-Visit Entry"
         frmA.frmMode = 1
         frmA.ShowDialog()
+        frmA.Dispose()
     End Sub
 
     ''' <summary>
@@ -175,5 +178,6 @@ L0:
         Dim frmA As New frmPatientMaster
         frmA.frmId = 1
         frmA.ShowDialog()
+        frmA.Dispose()
     End Sub
 End Class

@@ -261,6 +261,7 @@ L0:
             frmRegistration.lRegID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frmRegistration.frmMode = 2
             frmRegistration.ShowDialog()
+            frmRegistration.Dispose()
 
             ' The list is reloaded after the dialog closes, so edits made there show up.
             Call ShowInvoiceList(dtpkFrom.Value, dtpkTo.Value)
@@ -303,6 +304,7 @@ L0:
         frm.REGTag = "N"
         frm.frmMode = 1
         frm.ShowDialog()
+        frm.Dispose()
 
         Call ShowInvoiceList(dtpkFrom.Value, dtpkTo.Value)
 
@@ -320,6 +322,7 @@ L0:
 
         frm.frmMode = 1
         frm.ShowDialog()
+        frm.Dispose()
 
 
     End Sub
@@ -360,6 +363,7 @@ L0:
         frmOPDBillingNew.lRegId = Val(DataGridView1.SelectedCells(0).Value)
         frmOPDBillingNew.Mode = 1
         frmOPDBillingNew.ShowDialog()
+        frmOPDBillingNew.Dispose()
 
         Exit Sub
 L0:
@@ -382,6 +386,7 @@ L0:
         frmOPDBillingNew.lRegId = Val(DataGridView1.SelectedCells(0).Value)
         frmOPDBillingNew.Mode = 1
         frmOPDBillingNew.ShowDialog()
+        frmOPDBillingNew.Dispose()
 
         Exit Sub
 L0:

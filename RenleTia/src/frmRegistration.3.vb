@@ -58,6 +58,7 @@ Partial Public Class frmRegistration
         ' The matching-records dialog leaves the chosen patient in lRegId; zero or less means none
         ' was picked and the form stays as it is.
         lPatientId = frm.lRegId
+        frm.Dispose()
 
         If lPatientId > 0 Then
             ' A Registration row for the patient decides the path: full registration plus visit
@@ -68,6 +69,7 @@ Partial Public Class frmRegistration
                 Dim frm1 As New frmOPDVisitDetails
                 frm1.lPatientId = lPatientId
                 frm1.ShowDialog()
+                frm1.Dispose()
 
             Else
                 ShowPatientInfoOnly(lPatientId)
@@ -362,6 +364,7 @@ err_Handler:
         frm.lStartChar = Trim(txtSearch.Text)
         frm.txtName.Focus()
         frm.ShowDialog()
+        frm.Dispose()
         ' The picker returns its choice through lSingleSearchId and lSingleSearchName, read once
         ' the dialog closes.
         lPatientId = lSingleSearchId
@@ -391,6 +394,7 @@ err_Handler:
         frm.lStartChar = Trim(txtState.Text)
         frm.txtName.Focus()
         frm.ShowDialog()
+        frm.Dispose()
         lStateId = lSingleSearchId
         txtState.Text = lSingleSearchName
 
@@ -414,6 +418,7 @@ err_Handler:
         frm.lStartChar = Trim(txtDiscrict.Text)
         frm.txtName.Focus()
         frm.ShowDialog()
+        frm.Dispose()
         lDistrictID = lSingleSearchId
         txtDiscrict.Text = lSingleSearchName
 

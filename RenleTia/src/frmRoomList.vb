@@ -95,6 +95,7 @@ L0:
             fAdd.frmId = 2
             fAdd.ID = CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
             fAdd.ShowDialog()
+            fAdd.Dispose()
         ElseIf e.ColumnIndex = 0 Then
             MsgBox("Please referesh and try again", MsgBoxStyle.Information)
         End If
@@ -106,6 +107,7 @@ L0:
         Dim f As New frmRoomMasterAd
         f.frmId = 1
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub frmRoomList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

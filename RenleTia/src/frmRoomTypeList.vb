@@ -55,6 +55,7 @@ L0:
             ' Val gives 0 for an empty or non-numeric cell.
             frm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -62,6 +63,7 @@ L0:
         Dim frm As New frmRoomTypeAdd
         frm.frmId = 1
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub frmRoomTypeList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

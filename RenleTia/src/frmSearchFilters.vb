@@ -93,6 +93,7 @@ L0:
                 Dim obj As New frmUserListHelp
                 obj.Id = Val(tgIssue.Rows(e.RowIndex).Cells(0).Value)
                 obj.ShowDialog()
+                obj.Dispose()
                 ' A trimmed selection of one character or less leaves the row unchanged.
                 If Len(Trim(lUserSelectionText)) > 1 Then
                     tgIssue.Rows(e.RowIndex).Cells(2).Value = lUserSelectionText

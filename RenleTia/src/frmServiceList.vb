@@ -137,6 +137,7 @@ L0:
             frm.frmId = 2
             frm.ID = CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value))
             frm.ShowDialog()
+            frm.Dispose()
         ElseIf e.ColumnIndex = 7 Then
             Dim str As String
             str = "Dear Sir, Your Login id is " & DataGridView1.Rows(e.RowIndex).Cells(1).Value & ""
@@ -148,6 +149,7 @@ L0:
     Private Sub cmdUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUser.Click
         Dim frm As New frmServiceAdd
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub frmServiceList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

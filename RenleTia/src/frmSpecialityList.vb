@@ -52,6 +52,7 @@ L0:
             frmold.frmId = 2
             frmold.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frmold.ShowDialog()
+            frmold.Dispose()
         End If
     End Sub
 
@@ -60,6 +61,7 @@ L0:
         ' frmId 1 opens the add form with no ID; the edit path uses frmId 2 with an ID.
         frm.frmId = 1
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub frmSpecialityList_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize

@@ -133,6 +133,7 @@ L0:
             frmNewUser.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             ' The grid is not reloaded after the dialog closes; Show Data refreshes it.
             frmNewUser.ShowDialog()
+            frmNewUser.Dispose()
         ElseIf e.ColumnIndex = 9 Then
             lMsg = "Dear Sir, Your Login id is " & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ""
             lMsg += " Thanks & Regards"
@@ -146,6 +147,7 @@ L0:
 
         Dim frmNewUser As New frmAddNewUser
         frmNewUser.ShowDialog()
+        frmNewUser.Dispose()
     End Sub
 
     Private Sub frmUserList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

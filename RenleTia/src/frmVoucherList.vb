@@ -170,6 +170,7 @@ L0:
                 ' voucher.
                 JV.lVoucherNo = Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
                 JV.ShowDialog()
+                JV.Dispose()
 
             ElseIf Val(CmbAcCat.SelectedValue) = 10 Then 'fEES JOURNAL
 
@@ -178,6 +179,7 @@ L0:
                 JV.MODE = 2
                 JV.lVoucherNo = Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
                 JV.ShowDialog()
+                JV.Dispose()
 
             ElseIf Val(CmbAcCat.SelectedValue) = 2 Or Val(CmbAcCat.SelectedValue) = 3 Then 'CASH RECEIPT/PAYMENT
 
@@ -185,6 +187,7 @@ L0:
                 CV.Mode = 2
                 CV.lVoucherNo = Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
                 CV.ShowDialog()
+                CV.Dispose()
 
 
             ElseIf Val(CmbAcCat.SelectedValue) = 4 Or Val(CmbAcCat.SelectedValue) = 5 Then 'BANK RECEIPT/PAYMENT
@@ -193,6 +196,7 @@ L0:
                 CV.Mode = 2
                 CV.lVoucherNo = Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
                 CV.ShowDialog()
+                CV.Dispose()
 
             End If
 

@@ -89,6 +89,7 @@ Public Class frmbill_books
         frm.frmId = 1
         ' The list is not reloaded after adding. Show Data refreshes it.
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
