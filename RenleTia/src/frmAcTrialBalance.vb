@@ -240,7 +240,7 @@ Public Class frmAcTrialBalance
 
     Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
         DataGridView2.Visible = False
-        If e.ColumnIndex = 0 Or e.ColumnIndex = 1 Then
+        If (e.ColumnIndex = 0 Or e.ColumnIndex = 1) AndAlso e.RowIndex >= 0 Then
             ' The id is read from the clicked row, while the name comes from the current
             ' selection.
             lGroupID = Val(DataGridView2.Rows(e.RowIndex).Cells(0).Value)

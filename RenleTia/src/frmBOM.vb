@@ -139,7 +139,7 @@ Public Class frmBOM
 
         ' Only a click on the name column picks a row, but the popup is hidden on a click in any
         ' column.
-        If (e.ColumnIndex = 1) Then
+        If (e.ColumnIndex = 1) AndAlso e.RowIndex >= 0 Then
 
             If lSearchTag = "U" Then
                 lUnitID = Val(DataGridView2.Rows(e.RowIndex).Cells.Item(0).Value)
@@ -545,6 +545,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Column 8 is the delete image column. The removed row is the selected row, which
         ' FullRowSelect sets on the click.
         If e.ColumnIndex = 8 Then

@@ -210,6 +210,7 @@ Public Class frmBankVoucher
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Column 6 is the delete icon. FullRowSelect means the clicked row is the selected row,
         ' and that is the row removed.
         If e.ColumnIndex = 6 Then

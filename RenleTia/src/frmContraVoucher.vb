@@ -218,6 +218,7 @@ Public Class frmContraVoucher
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
 
         ' Col_SrNo is the delete-image column appended by FillGridItems.
         If e.ColumnIndex = Col_SrNo Then

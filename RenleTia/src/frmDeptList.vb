@@ -125,6 +125,7 @@ ErrHandler:
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         Dim lForm As frmDeptAdd
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 10 Then
             Return
         End If

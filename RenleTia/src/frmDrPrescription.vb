@@ -138,7 +138,7 @@ Public Class frmDrPrescription
     Private Sub DataGridView2_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
         ' Any click hides the list, but a pick is taken only from columns 0 and 1.
         DataGridView2.Visible = False
-        If e.ColumnIndex = 0 Or e.ColumnIndex = 1 Then
+        If (e.ColumnIndex = 0 Or e.ColumnIndex = 1) AndAlso e.RowIndex >= 0 Then
             lAcHeadId = Val(DataGridView2.Rows(e.RowIndex).Cells.Item(0).Value)
             txtName.Text = Trim(DataGridView2.SelectedCells.Item(1).Value)
 
@@ -148,6 +148,7 @@ Public Class frmDrPrescription
 
     End Sub
     Private Sub DataGridView1_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Index 6 is the delete image column added in FillGridItems after the six named columns.
         If e.ColumnIndex = 6 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then

@@ -205,6 +205,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 13 Then
             PdfReports.PrintHtmlIPDBill(CLng(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)), 0)
 

@@ -221,6 +221,7 @@ Public Class frmJournalVoucher
 
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Index 7 is the delete image column. FillGridItems sets ColumnCount to 7 before adding
         ' it, which trims the previous image column, so exactly one stays at index 7.
         If e.ColumnIndex = 7 Then

@@ -581,6 +581,7 @@ L0:
     End Sub
 
     Private Sub tgNormalValues_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgNormalValues.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Index 9 is the delete-image column kept last by FillTestValues.
         If e.ColumnIndex = 9 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
@@ -590,6 +591,7 @@ L0:
     End Sub
 
     Private Sub tgPrecautions_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgPrecautions.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Index 3 is the delete-image column kept last by FillPrecautions.
         If e.ColumnIndex = 3 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
@@ -599,6 +601,7 @@ L0:
     End Sub
 
     Private Sub tgInterpretations_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgInterpretations.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Index 3 is the delete-image column kept last by FillInterPretations.
         If e.ColumnIndex = 3 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then

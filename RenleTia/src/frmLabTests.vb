@@ -185,6 +185,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
 
         ' Column 5 is the edit image column. ShowInvoiceList binds five data columns (indexes 0 to
         ' 4) and then appends the image column, so it always lands at index 5.

@@ -678,7 +678,7 @@ ErrPart:
 
     Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
         DataGridView2.Visible = False
-        If e.ColumnIndex = 1 Then
+        If e.ColumnIndex = 1 AndAlso e.RowIndex >= 0 Then
             If lPopupTag = "I" Then
                 ' The ID picked here stays in lItemId and is what cmdAdd passes to FillGridItems.
                 lItemId = Val(DataGridView2.Rows(e.RowIndex).Cells(0).Value)
@@ -781,6 +781,7 @@ ErrPart:
     End Sub
 
     Private Sub DataGridView1_CellContentClick1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 24 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView1.Rows.RemoveAt(DataGridView1.SelectedRows(0).Index)

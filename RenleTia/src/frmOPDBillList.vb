@@ -199,6 +199,7 @@ Public Class frmOPDBillList
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 9 Then
 
             PrintHtmlOPDBill(Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value), 0)

@@ -912,6 +912,7 @@ Err1:
     ''' e.RowIndex.
     ''' </summary>
     Private Sub DataGridView1_CellContentClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 24 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView1.Rows.RemoveAt(Me.DataGridView1.SelectedRows(0).Index)
@@ -943,6 +944,7 @@ Err1:
     End Sub
 
     Private Sub DataGridView3_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 4 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView3.Rows.RemoveAt(Me.DataGridView3.SelectedRows(0).Index)

@@ -244,6 +244,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Column 10 is the delete image FillGridItems adds after the ten text columns. The totals
         ' are recalculated after removal so the net amount matches the remaining rows.
         If e.ColumnIndex = 10 Then
@@ -277,6 +278,7 @@ L0:
     End Sub
 
     Private Sub DataGridView3_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Column 4 is this grid's delete button.
         If e.ColumnIndex = 4 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then

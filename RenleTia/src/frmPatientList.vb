@@ -133,6 +133,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 9 Then Exit Sub
         If e.ColumnIndex = 7 Then
             Dim frmO As New frmPatientMaster

@@ -243,6 +243,7 @@ L0:
 
     
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
 
         ' Indexes 10 to 12 are the Label, View and Print columns, in the order they are added
         ' after the ten text columns. Adding or removing a text column shifts them.

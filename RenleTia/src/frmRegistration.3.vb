@@ -261,6 +261,7 @@ err_Handler:
         txtBal.Text = Format(Val(txtBillAmt.Text) - Val(lTotalAmt), "0.00") - Val(txtDiscount.Text)
     End Sub
     Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Only a click in the image column deletes. With full-row selection, clicking that cell
         ' selects its row, which is the one removed.
         If e.ColumnIndex = 4 Then

@@ -82,6 +82,7 @@ L0:
     End Sub
 
     Private Sub tgIssue_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgIssue.CellContentDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 1 Then
             On Error GoTo L0
             ' Any text counts as a pick, so a double-click clears it. Apply

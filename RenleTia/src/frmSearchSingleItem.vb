@@ -243,7 +243,7 @@ Public Class frmSearchSingleItem
         DataGridView2.Visible = False
         ' Only a click on the name column picks; clicks on other columns just hide the grid and
         ' leave the form open.
-        If e.ColumnIndex = 1 Then
+        If e.ColumnIndex = 1 AndAlso e.RowIndex >= 0 Then
             ' Here FillGridItems runs before the event, so handlers already see the new shared
             ' values.
             FillGridItems(1, Val(DataGridView2.SelectedCells(0).Value), Trim(DataGridView2.SelectedCells(1).Value), Trim(Convert.ToString(DataGridView2.SelectedCells(2).Value)))

@@ -129,6 +129,7 @@ L0:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 10 Then Exit Sub
         ' Column 6 is the Edit Record button. The service is identified by the hidden ServiceID in
         ' column 0.

@@ -120,6 +120,7 @@ L0:
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         Dim frmNewUser As frmAddNewUser
         Dim lMsg As String
+        If e.RowIndex < 0 Then Exit Sub
 
         If e.ColumnIndex = 10 Then
             Exit Sub
