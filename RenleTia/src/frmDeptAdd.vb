@@ -86,11 +86,6 @@ L0:
         StrSql = ""
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("deptid", "departmentmaster", "")
-        ElseIf frmId = 2 Then
-            ' Editing replaces the row: it is deleted here and re-inserted below under the same ID
-            ' and branch, so edate and userid always reflect the last save.
-            StrSql = " DELETE FROM departmentmaster WHERE deptid=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
         End If
 
         StrSql = " INSERT INTO departmentmaster ("
@@ -123,10 +118,17 @@ L0:
 
         ' The timestamp is kept only to the minute.
         StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & " )"
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' Editing updates the row in place under the same ID and branch, so edate and userid
+        ' always reflect the last save; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE departmentmaster SET DEPTNAME=@p0, DISPORDER=@p1, IPDDETAIL=@p2, OPDDETAILS=@p3, NOtInUse=@p4, edate=@p5, userid=@p6 WHERE deptid=@p7 AND BRANCHID=@p8", _
+                              Trim(txtDeptName.Text), Val(txtDisporder.Text), IIf(ChkIPDDetail.Checked, "Y", "N"), IIf(chkOPDDetail.Checked, "Y", "N"), _
+                              IIf(chkNotInuse.Checked, 1, 0), Date.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
 
-        ' An empty string back from SaveStrSqlFun is taken as success; any text means the insert
-        ' did not go through.
+        ' An empty string back is taken as success; any text means the save did not go through.
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", vbInformation)
 

@@ -86,13 +86,8 @@ Last:
         StrSql = ""
         If frmId = 1 Then
             lItemId = objFun.GetNextIdbyTable("ItemID", "ITEMSMASTER", "")
-            ' Both modes insert using the id held in lblItemid.
+            ' Both modes save using the id held in lblItemid.
             lblItemid.Text = lItemId
-        ElseIf frmId = 2 Then
-            ' Editing rewrites the row: this branch's old row is deleted and the insert below
-            ' recreates it under the same ItemID.
-            StrSql = " DELETE FROM itemsmaster WHERE ITEMID=" & Val(lblItemid.Text) & " AND BRANCHID=" & Boid & ""
-            StrSql = objFun.SaveStrSqlFun(StrSql)
         End If
         StrSql = " INSERT INTO itemsmaster (ITEMID,ITEMNAME,ITEMRATE,UNITID,GROUPID,ITEMCATEGORYID,"
         StrSql += " GSTID,"
@@ -116,7 +111,15 @@ Last:
         End If
         StrSql += "  " & Val(cmbInUnit.SelectedValue) & ")"
 
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' Editing updates this branch's row in place under the same ItemID; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE itemsmaster SET ITEMNAME=@p0, ITEMRATE=@p1, UNITID=@p2, GROUPID=@p3, ITEMCATEGORYID=@p4, GSTID=@p5, USERID=1, EDATE=@p6," & _
+                              " BillOnMRP=@p7, GSTInclusive=@p8, InUnitID=@p9 WHERE ITEMID=@p10 AND BRANCHID=@p11", _
+                              Trim(txtItemName.Text), Val(txtRate.Text), Val(cmbUnit.SelectedValue), Val(cmbGroup.SelectedValue), Val(cmbCat.SelectedValue), Val(cmbGST.SelectedValue), _
+                              DateTime.Now.ToString("yyyy-MM-dd HH:mm"), IIf(chkBillOnMrp.Checked, 1, 0), IIf(chkGstInclusive.Checked, 1, 0), Val(cmbInUnit.SelectedValue), Val(lblItemid.Text), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         ' A non-empty return from SaveStrSqlFun is treated as failure. The form stays open so the
         ' user can try again.
         If Len(StrSql) > 0 Then

@@ -50,11 +50,6 @@ Err_ShowRecord:
         StrSql = ""
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("LabGroupID", "labgroupmaster", "")
-        ElseIf frmId = 2 Then
-            ' Editing removes the branch's current row, and the insert below re-creates it under
-            ' the same ID, so both statements must keep matching on LabGroupID and BRANCHID.
-            StrSql = " DELETE FROM labgroupmaster WHERE LabGroupID=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
         End If
         StrSql = " INSERT INTO labgroupmaster ("
         StrSql = StrSql & " LabGroupID,LabGroupDesc,  "
@@ -65,9 +60,14 @@ Err_ShowRecord:
         StrSql = StrSql & " VALUES (" & Val(ID) & ",'" & MySqlHelper.EscapeString(Trim(txtDeptName.Text)) & "',  "
         ' edate is stored to the minute only.
         StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & "," & Val(txtDisporder.Text) & " )"
-        ' StrSql is reused to hold the helper's result; an empty string means the insert
-        ' succeeded.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' StrSql is reused to hold the helper's result; an empty string means the save
+        ' succeeded. Editing updates the branch's row in place under the same ID; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE labgroupmaster SET LabGroupDesc=@p0, edate=@p1, userid=@p2, disporder=@p3 WHERE LabGroupID=@p4 AND BRANCHID=@p5", _
+                              Trim(txtDeptName.Text), Date.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(txtDisporder.Text), Val(ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         ' On failure the form stays open with the entered text, so the user can retry.
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", MsgBoxStyle.Information)

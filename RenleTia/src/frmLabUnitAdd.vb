@@ -39,11 +39,6 @@ lERR:
         StrSql = ""
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("LABUNITID", "labunitmaster", "")
-        ElseIf frmId = 2 Then
-            ' Editing rewrites the row: the old entry for this branch is deleted, then reinserted
-            ' below under the same ID, so an edited unit keeps its ID.
-            StrSql = " DELETE FROM labunitmaster WHERE LABUNITID=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
         End If
         StrSql = " INSERT INTO labunitmaster ("
         StrSql += " LABUNITID,LABUNITNAME,  "
@@ -54,9 +49,14 @@ lERR:
         StrSql += " VALUES (" & Val(ID) & ",'" & Replace(Replace(Trim(txtDeptName.Text), "\", "\\"), "'", "''") & "',  "
         ' The timestamp has minute precision, with no seconds.
         StrSql += " " & Boid & " ,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & " )"
-        ' A non-empty string returned from SaveStrSqlFun is treated as failure. The form then
-        ' stays open.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' A non-empty string returned is treated as failure. The form then stays open. Editing
+        ' updates the branch's row in place, so an edited unit keeps its ID; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE labunitmaster SET LABUNITNAME=@p0, edate=@p1, userid=@p2 WHERE LABUNITID=@p3 AND BRANCHID=@p4", _
+                              Trim(txtDeptName.Text), DateTime.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", vbInformation)
             Exit Sub

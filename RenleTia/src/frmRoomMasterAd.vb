@@ -73,12 +73,6 @@ L0:
             ' kept.
             ID = objFun.GetNextIdbyTable("RoomID", "RoomMaster", "")
 
-        ElseIf frmId = 2 Then
-
-            ' Editing deletes the existing row and then inserts it again under the same RoomID, so
-            ' this delete must run before the insert below or the insert would duplicate the key.
-            Me.StrSql = " DELETE FROM RoomMaster WHERE RoomID=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
         End If
         StrSql = " Insert into  RoomMaster  (RoomID, RoomName,RooMNo,"
         StrSql = StrSql & "WINGID, ROOMTYPEID, notinuse, "
@@ -94,9 +88,17 @@ L0:
         StrSql = StrSql & "" & Boid & "," & CompanyID & "," & lUserId & ",'" & Format(Now.Date, DateFormatMySqlSave) & "', "
         Me.StrSql = StrSql & " " & Val(txtIPDRate.Text) & ",'" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Trim(txtServiceCode.Text)) & "' "
         StrSql = StrSql & " )"
-        ' SaveStrSqlFun returns an empty string on success; any text it returns is treated as a
-        ' failed save and the form stays open.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' An empty string back means success; any text is treated as a failed save and the form
+        ' stays open. Editing updates the existing row in place under the same RoomID; adding
+        ' inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE RoomMaster SET RoomName=@p0, RooMNo=@p1, WINGID=@p2, ROOMTYPEID=@p3, notinuse=@p4, CompanyID=@p5, userid=@p6, edate=@p7," & _
+                              " roomrate=@p8, RoomCode=@p9 WHERE RoomID=@p10 AND BRANCHID=@p11", _
+                              Trim(txtServiceName.Text), Val(txtRoomNo.Text), Val(tcWing.SelectedValue), Val(tcRoomtype.SelectedValue), IIf(chkNotInUse.Checked = True, 1, 0), _
+                              CompanyID, lUserId, Format(Now.Date, DateFormatMySqlSave), Val(txtIPDRate.Text), Trim(txtServiceCode.Text), Val(ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", MsgBoxStyle.Information)
             Exit Sub

@@ -67,11 +67,6 @@ L0:
             ' A new ID is fetched only when adding.
             ID = objFun.GetNextIdbyTable("RoomtypeID", "roomtypemaster", "")
 
-        ElseIf frmId = 2 Then
-            ' Editing replaces the row by deleting it and inserting again under the same ID, so
-            ' the delete must run before the insert or the key would be taken twice.
-            StrSql = " DELETE FROM roomtypemaster WHERE RoomtypeID=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
         End If
 
 
@@ -87,9 +82,14 @@ L0:
         ' A blank display order is saved as 0, and the date is kept to the minute.
         StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & "," & Val(txtDisporder.Text) & " )"
 
-        ' An empty string back from SaveStrSqlFun means the insert worked; any other text counts
-        ' as an error.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' An empty string back means the save worked; any other text counts as an error. Editing
+        ' updates the row in place under the same ID; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE roomtypemaster SET ROOMTYPE=@p0, serviceid=@p1, HOSPITALUNITID=@p2, edate=@p3, userid=@p4, disporder=@p5 WHERE RoomtypeID=@p6 AND BRANCHID=@p7", _
+                              Trim(txtDeptName.Text), Val(tcService.SelectedValue), Val(tcWing.SelectedValue), Date.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(txtDisporder.Text), Val(ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", MsgBoxStyle.Information)
         Else

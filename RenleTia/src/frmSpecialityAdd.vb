@@ -49,12 +49,6 @@ L0:
             ' In add mode the new id comes from GetNextIdbyTable before the insert is built.
             ID = objFun.GetNextIdbyTable("SPLID", "specialitymaster", "")
 
-        ElseIf frmId = 2 Then
-            ' In edit mode the old row for this id and branch is deleted, and the insert below
-            ' writes it back under the same id, so the row is replaced rather than updated.
-            StrSql = " DELETE FROM specialitymaster WHERE SPLID=" & Val(ID) & " AND BRANCHID=" & Boid & ""
-            objFun.SaveStrSqlFun(StrSql)
-
         End If
         StrSql = " INSERT INTO specialitymaster ("
         StrSql = StrSql & " SPLID,SPLNAME,  "
@@ -67,9 +61,14 @@ L0:
         ' edate is local time to the minute, with seconds dropped.
         StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "'," & lUserId & " )"
 
-        ' SaveStrSqlFun's return value is reused here, and any non-empty text counts as a failed
-        ' save.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' The save's return value is reused here, and any non-empty text counts as a failed
+        ' save. In edit mode the row for this id and branch is updated in place; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE specialitymaster SET SPLNAME=@p0, edate=@p1, userid=@p2 WHERE SPLID=@p3 AND BRANCHID=@p4", _
+                              Trim(txtDeptName.Text), Date.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", MsgBoxStyle.Information)
         Else
