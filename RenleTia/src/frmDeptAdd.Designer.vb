@@ -222,6 +222,7 @@ Partial Class frmDeptAdd
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.lblHdr)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.Name = "frmDeptAdd"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Add/Modify Department"

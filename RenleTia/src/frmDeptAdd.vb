@@ -24,7 +24,7 @@ Public Class frmDeptAdd
 
     End Sub
 
-    Private Sub frmDeptAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmDeptAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, CInt(e.KeyCode)))

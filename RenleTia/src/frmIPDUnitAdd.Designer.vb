@@ -146,6 +146,7 @@ Partial Class frmIPDUnitAdd
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.lblHdr)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.Name = "frmIPDUnitAdd"
         Me.Text = "frmIPDUnitAdd"
         Me.Panel3.ResumeLayout(False)

@@ -15,7 +15,7 @@ Public Class frmIPDUnitAdd
 
     End Sub
 
-    Private Sub frmIPDUnitAdd_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmIPDUnitAdd_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))
     End Sub
 

@@ -16,7 +16,7 @@ Public Class frmLabGroupAdd
         End If
     End Sub
 
-    Private Sub frmLabGroupAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmLabGroupAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))

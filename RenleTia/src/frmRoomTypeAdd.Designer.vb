@@ -190,6 +190,7 @@ Partial Class frmRoomTypeAdd
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.lblHdr)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.Name = "frmRoomTypeAdd"
         Me.Text = "frmRoomTypeAdd"
         Me.GroupBox1.ResumeLayout(False)

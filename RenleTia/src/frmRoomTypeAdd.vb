@@ -33,7 +33,7 @@ Public Class frmRoomTypeAdd
         tcService.SelectedValue = 0
 
     End Sub
-    Private Sub frmRoomTypeAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) 
+    Private Sub frmRoomTypeAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send(objFun.KeyPressed(ActiveControl, e.KeyCode))
     End Sub
 

@@ -146,6 +146,7 @@ Partial Class frmSpecialityAdd
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.lblHdr)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
         Me.Name = "frmSpecialityAdd"
         Me.Text = "frmSpecialityAdd"
         Me.GroupBox1.ResumeLayout(False)

@@ -16,7 +16,7 @@ Public Class frmSpecialityAdd
         End If
 
     End Sub
-    Private Sub frmSpecialityAdd_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub frmSpecialityAdd_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send(objFun.KeyPressed(Me.ActiveControl, e.KeyCode))
         End If
