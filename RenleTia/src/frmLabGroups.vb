@@ -59,6 +59,7 @@ L0:
         FrmEdit.frmId = 1
         FrmEdit.ShowDialog()
         FrmEdit.Dispose()
+        ShowUserList()
     End Sub
 
     Private Sub frmLabGroups_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

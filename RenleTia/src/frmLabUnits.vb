@@ -58,6 +58,7 @@ L0:
         frmUserCreationAdd.frmId = 1
         frmUserCreationAdd.ShowDialog()
         frmUserCreationAdd.Dispose()
+        ShowUserList()
     End Sub
 
     Private Sub frmLabUnits_Resize(sender As Object, e As EventArgs) Handles Me.Resize
