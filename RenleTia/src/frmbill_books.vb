@@ -78,7 +78,7 @@ Public Class frmbill_books
         If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then
             Dim frm As New frmItemCategoryAdd
             frm.frmId = 2
-            frm.lblHdr.Text = "Add Category"
+            frm.lblHdr.Text = "Modify Category"
             frm.ID = Val(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             frm.Show()
         End If
