@@ -156,7 +156,7 @@ Public Class frmOPDREFUNDS
         Col.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
         Col.FlatStyle = FlatStyle.Flat
         Col.CellTemplate.Style.BackColor = Color.Crimson
-        Col.CellTemplate.Style.ForeColor = Color.Crimson
+        Col.CellTemplate.Style.ForeColor = Color.White
         Col.UseColumnTextForButtonValue = True
 
         Col1 = New DataGridViewButtonColumn
