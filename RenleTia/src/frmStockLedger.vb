@@ -260,9 +260,6 @@ Public Class frmStockLedger
             ' lItemId, which filters the ledger query, is set only here, when a suggestion row is
             ' clicked. Until then it stays 0.
             lItemId = Val(DataGridView2.Rows(e.RowIndex).Cells(0).Value)
-            ' If DataGridView1 has no current cell, this line throws. On Error Resume Next then
-            ' carries on, so the name is still copied into txtName.
-            DataGridView1.CurrentCell.Value = Trim(DataGridView2.SelectedCells(1).Value)
             txtName.Text = Trim(DataGridView2.SelectedCells(1).Value)
             DataGridView2.Visible = False
 
