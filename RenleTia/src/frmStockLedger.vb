@@ -169,17 +169,11 @@ Public Class frmStockLedger
     Private Sub txtName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyDown
         On Error Resume Next
 
-        If e.KeyCode = System.Windows.Forms.Keys.Down Then
+        If e.KeyCode = System.Windows.Forms.Keys.Down Or e.KeyCode = System.Windows.Forms.Keys.Up Then
             DataGridView2.Focus()
         ElseIf e.KeyCode = System.Windows.Forms.Keys.Enter Then
 
 
-        End If
-    End Sub
-    Private Sub txtName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtName.KeyPress
-        On Error Resume Next
-        If e.KeyChar = Convert.ToChar(Keys.Up) Then
-            DataGridView2.Focus()
         End If
     End Sub
     Private Sub txtName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyUp
