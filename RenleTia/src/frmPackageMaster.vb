@@ -254,10 +254,10 @@ Public Class frmPackageMaster
 Herr:  MsgBox(Err.Description)
     End Sub
     ''' <summary>
-    ''' Appends one service row. Quantity and rate arrive as Integer, so fractional input is rounded
-    ''' before the amount is computed.
+    ''' Appends one service row. Quantity and rate arrive as Double, so fractional input is kept
+    ''' when the amount is computed.
     ''' </summary>
-    Private Sub FillGridItems(lSr As Integer, pItemId As Integer, ItemName As String, pItemQty As Integer, pItemRATE As Integer, pGSTID As Long, pGSTRate As Double,
+    Private Sub FillGridItems(lSr As Integer, pItemId As Integer, ItemName As String, pItemQty As Double, pItemRATE As Double, pGSTID As Long, pGSTRate As Double,
                               pOrderType As Integer, pAddOnAmt As Long, pItemName As String, pItemNote As String)
         On Error Resume Next
 
