@@ -187,6 +187,10 @@ L0:
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 12 Then
+            If Val(Me.DataGridView1.Rows(e.RowIndex).Cells(2).Value) <= 0 Then
+                MsgBox("Report has not been prepared yet")
+                Exit Sub
+            End If
             PrintHtmlIPDLABReport(Val(Me.DataGridView1.Rows(e.RowIndex).Cells(2).Value), 0)
         ElseIf e.ColumnIndex = 11 Then
             Dim frmss As New frmIPDLabReport
