@@ -54,7 +54,7 @@ Partial Public Class frmIPDLabReport
         DataGridView1.Columns.Add(imgCel)
         imgCel.HeaderText = "Image"
         imgCel.Name = "img"
-        imgCel.DisplayIndex = 24
+        imgCel.DisplayIndex = DataGridView1.Columns.Count - 1
 
         objFun.SetGridFormatting(DataGridView1, 0, 0)
         SetGridColWidth()

@@ -130,7 +130,7 @@ L0:
 
     Private Sub DataGridView1_CellContentClick_1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
-        If e.ColumnIndex = 24 Then
+        If e.ColumnIndex = 10 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 ' This removes the first selected row, not e.RowIndex, so the clicked row must be
                 ' the selected one. With no selection, SelectedRows(0) raises an error.
