@@ -384,7 +384,7 @@ Partial Public Class frmIPDLabReport
                 txtFirstName.Text = objFun.CheckNullSetValue(dt.Rows(0)("FirstName"), "S")
                 txtLastName.Text = objFun.CheckNullSetValue(dt.Rows(0)("LastName"), "S")
             End If
-            cmbSex.Text = objFun.CheckNullSetValue(dt.Rows(0)("Sex"), "S")
+            cmbSex.Text = If(objFun.CheckNullSetValue(dt.Rows(0)("Sex"), "S") = "M", "Male", "FeMale")
             txtAdd.Text = objFun.CheckNullSetValue(dt.Rows(0)("address1"), "S")
 
             ' Both boxes are locked once a patient is loaded, so the search keys cannot be edited
