@@ -74,15 +74,19 @@ Partial Public Class frmOPDLabReport
             ' "OL000042".
             lLABOPDSRNO = "OL" & Trim(objFun.Pad(lLABOPDNO, 6, "L", "0"))
         ElseIf Mode = 2 Then
-            ' Editing deletes the saved header and all its detail rows, then re-inserts them under
-            ' the same lLABOPDID. Detail rows left blank in the grid are therefore dropped, not
-            ' kept.
+            ' Editing deletes the saved header and the detail rows of the tests shown in the grid,
+            ' then re-inserts them under the same lLABOPDID. Grid rows left blank are therefore
+            ' dropped; saved rows the grid could not show are kept.
             sSql = "Delete from OPDLABHEADER Where Branchid=" & Boid & " And LabOPID=" & lLABOPDID
             cmd.CommandText = sSql
             cmd.ExecuteNonQuery()
-            sSql = "Delete from OPDLABDETAIL Where Branchid=" & Boid & " And LabOPID=" & lLABOPDID
+            sSql = "Delete from OPDLABDETAIL Where Branchid=" & Boid & " And LabOPID=" & lLABOPDID & " And LABHEADID=@LabHeadId"
             cmd.CommandText = sSql
-            cmd.ExecuteNonQuery()
+            For r As Integer = 0 To DataGridView1.RowCount - 1
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("@LabHeadId", Val(DataGridView1.Rows(r).Cells(6).Value))
+                cmd.ExecuteNonQuery()
+            Next
         End If
 
         sSql = " Insert into OPDLABHEADER (LABOPID,LABNO,LABDATE,"
