@@ -181,7 +181,10 @@ Public Class frmDrPrescription
         ' id, and the save reads the item id from Cells(5).
         DataGridView1.Rows.Add(New String() {pMedicineName, pNoofDays, pPriodicity, pNarration, pNarration, pItemId, lSrNo})
         Dim myi As New DataGridViewImageColumn
-        Dim im As Image = Image.FromFile(lImgFolderPath & "del.png")
+        Dim im As Image
+        Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+            im = New Bitmap(lTmpImage)
+        End Using
         myi.Image = im
         DataGridView1.Columns.Add(myi)
         myi.HeaderText = "Image"

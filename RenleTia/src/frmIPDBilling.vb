@@ -725,7 +725,10 @@ ErrHand:
         DataGridView3.Rows.Add(row)
 
         sptmp = New DataGridViewImageColumn
-        Dim img1 As Image = System.Drawing.Image.FromFile(lImgFolderPath & "del.png")
+        Dim img1 As Image
+        Using lTmpImage As Image = System.Drawing.Image.FromFile(lImgFolderPath & "del.png")
+            img1 = New Bitmap(lTmpImage)
+        End Using
         sptmp.Image = img1
         DataGridView3.Columns.Add(sptmp)
         sptmp.HeaderText = "Image"

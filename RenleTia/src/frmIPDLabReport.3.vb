@@ -232,8 +232,11 @@ Partial Public Class frmIPDLabReport
         DataGridView3.Rows.Add(Row1)
         Dim col As DataGridViewImageColumn = New DataGridViewImageColumn()
         ' lImgFolderPath must end with a path separator because the file name is appended
-        ' directly. Image.FromFile keeps the file open while the image is alive.
-        Dim lFile As System.Drawing.Image = System.Drawing.Image.FromFile(lImgFolderPath & "del.png")
+        ' directly. The file is closed once its copy is made.
+        Dim lFile As System.Drawing.Image
+        Using lTmpImage As System.Drawing.Image = System.Drawing.Image.FromFile(lImgFolderPath & "del.png")
+            lFile = New System.Drawing.Bitmap(lTmpImage)
+        End Using
         col.Image = lFile
         DataGridView3.Columns.Add(col)
         col.HeaderText = "Image"

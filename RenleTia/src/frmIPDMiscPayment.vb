@@ -113,7 +113,9 @@ Public Class frmIPDMiscPayment
         DataGridView3.Rows.Add(row)
         clmImage = New DataGridViewImageColumn()
         ' The path is joined by plain concatenation, so lImgFolderPath must end with a separator.
-        imgDel = Image.FromFile(lImgFolderPath + "delete.png")
+        Using lTmpImage As Image = Image.FromFile(lImgFolderPath + "delete.png")
+            imgDel = New Bitmap(lTmpImage)
+        End Using
         clmImage.Image = imgDel
         Me.DataGridView3.Columns.Add(clmImage)
         clmImage.HeaderText = "Image"

@@ -358,7 +358,9 @@ Public Class frmMRN
 
         'adding the image column
         Img = New DataGridViewImageColumn
-        imagefiles = Image.FromFile(lImgFolderPath & "del.png")
+        Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+            imagefiles = New Bitmap(lTmpImage)
+        End Using
         Img.Image = imagefiles
         DataGridView1.Columns.Add(Img)
 

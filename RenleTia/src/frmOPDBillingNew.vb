@@ -567,7 +567,10 @@ Public Class frmOPDBillingNew
         btnDel = New DataGridViewImageColumn
         ' The image is loaded from lImgFolderPath on each call. If the file is missing, On Error
         ' Resume Next swallows the exception and the steps after it still run.
-        Dim img As Image = Image.FromFile(lImgFolderPath & "del.png")
+        Dim img As Image
+        Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+            img = New Bitmap(lTmpImage)
+        End Using
         btnDel.Image = img
         DataGridView3.Columns.Add(btnDel)
         btnDel.HeaderText = "Image"

@@ -214,7 +214,10 @@ err_Handler:
             If Not DataGridView3.Columns.Contains("img") Then
             Dim dc As New System.Windows.Forms.DataGridViewImageColumn
 
-            Dim img As Image = Image.FromFile(lImgFolderPath & "del.png")
+            Dim img As Image
+            Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+                img = New Bitmap(lTmpImage)
+            End Using
             dc.Image = img
 
 
