@@ -303,8 +303,9 @@ L0:
         tgLabPayments.Columns.Insert(7, cmdImage)
         tgLabPayments.Columns(7).DisplayIndex = 7
         Exit Sub
-' Errors here are swallowed without a message.
+' Errors here are shown in a message.
 L0:
+        MsgBox(Err.Description)
     End Sub
     Private Sub ShowPatientVisits(ByVal pPatientId As Long)
         lStrSQL = "SELECT RegId,RegSrNo as OPDNo,DATE_FORMAT(regdate,'%d-%m-%Y') as Date,CONCAT(p.prefix ,' ',Patientname) AS Patient_Name,"

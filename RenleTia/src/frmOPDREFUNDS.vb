@@ -47,7 +47,7 @@ Public Class frmOPDREFUNDS
         Return Replace(Replace(pText, "\", "\\"), "'", "''")
     End Function
     Private Sub ShowInvoiceList(ByVal pFromDate As Date, ByVal pToDate As Date, Optional ByVal pAcCatId As Long = 0, Optional ByVal pAcTypeId As Long = 0)
-        ' Any error ends the listing without a message. The grid keeps whatever state it had
+        ' Any error ends the listing with its message. The grid keeps whatever state it had
         ' reached.
         On Error GoTo L0
         Dim Col As DataGridViewButtonColumn
@@ -171,6 +171,7 @@ Public Class frmOPDREFUNDS
         CalListTotal()
         Exit Sub
 L0:
+        MsgBox(Err.Description)
     End Sub
     Private Sub setColWidth()
         ' Before any data is shown there are fewer than 12 columns. The error handler then stops
