@@ -209,8 +209,8 @@ Partial Module PdfReports
             ' returned as 0. Column names come from the first branch, so the values are matched by
             ' position only.
             lComQry = lComQry + " Union All "
-            lComQry = lComQry + " Select ID.IPDID,d.deptname as SERVICENAME ,0 ,0,sum(Amount) ,0,sum(DISCAMT) , "
-            lComQry = lComQry + " sum(NETAMT) ,0 ,0,REPEATORDERTYPE, 0,'', ConsultantName"
+            lComQry = lComQry + " Select ID.IPDID,d.deptname as SERVICENAME ,0 ,0,sum(if(CANCELSTATUS='C',0,Amount)) ,0,sum(if(CANCELSTATUS='C',0,DISCAMT)) , "
+            lComQry = lComQry + " sum(if(CANCELSTATUS='C',0,NETAMT)) ,0 ,0,REPEATORDERTYPE, 0,'', ConsultantName"
             lComQry = lComQry + " FROM IPDDETAIL ID,SERVICEMASTER S,departmentmaster d,PAYMENTDETAIL N,ConsultantMaster C "
             lComQry = lComQry + " where Id.SERVICEID = s.SERVICEID And Id.BRANCHID = s.BRANCHID "
             lComQry = lComQry + " and s.deptid=d.deptid and s.branchid=d.branchid "

@@ -267,8 +267,8 @@ Partial Module PdfReports
             ' Rows with IPDDETAIL='N' are merged into one row per department and consultant,
             ' labelled with the department name. The same department under two consultants prints
             ' as two rows.
-            sSQL = sSQL & " Select ID.IPDID,d.deptname as SERVICENAME ,0 ,0,sum(Amount) ,0,sum(DISCAMT) , "
-            sSQL = sSQL & " sum(NETAMT) ,0 ,0,REPEATORDERTYPE, 0,'', ConsultantName"
+            sSQL = sSQL & " Select ID.IPDID,d.deptname as SERVICENAME ,0 ,0,sum(if(CANCELSTATUS='C',0,Amount)) ,0,sum(if(CANCELSTATUS='C',0,DISCAMT)) , "
+            sSQL = sSQL & " sum(if(CANCELSTATUS='C',0,NETAMT)) ,0 ,0,REPEATORDERTYPE, 0,'', ConsultantName"
             sSQL = sSQL & " FROM IPDDETAIL ID,SERVICEMASTER S,departmentmaster d,PAYMENTDETAIL N,ConsultantMaster C "
             sSQL = sSQL & " where Id.SERVICEID = s.SERVICEID And Id.BRANCHID = s.BRANCHID "
             sSQL = sSQL & " and s.deptid=d.deptid and s.branchid=d.branchid "
