@@ -147,7 +147,7 @@ Partial Module PdfReports
             lHtmlCodeHdr = lHtmlCodeHdr & "<td width='40%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
             ' Name is built with MySQL CONCAT, which gives NULL if the prefix or the name is NULL.
             ' A NULL here leaves the cell empty.
-            lHtmlCodeHdr = lHtmlCodeHdr & "" & dtData.Rows(0)("Name") & ""
+            lHtmlCodeHdr = lHtmlCodeHdr & "" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtData.Rows(0)("Name"))) & ""
             lHtmlCodeHdr = lHtmlCodeHdr & "</td>"
             lHtmlCodeHdr = lHtmlCodeHdr & "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
             lHtmlCodeHdr = lHtmlCodeHdr & "Mobile No."
@@ -182,7 +182,7 @@ Partial Module PdfReports
             lHtmlCodeHdr = lHtmlCodeHdr & "Address"
             lHtmlCodeHdr = lHtmlCodeHdr & "</td>"
             lHtmlCodeHdr = lHtmlCodeHdr & "<td width='40%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
-            lHtmlCodeHdr = lHtmlCodeHdr & "" & dtData.Rows(0)("address") & ""
+            lHtmlCodeHdr = lHtmlCodeHdr & "" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtData.Rows(0)("address"))) & ""
             lHtmlCodeHdr = lHtmlCodeHdr & "</td>"
             lHtmlCodeHdr = lHtmlCodeHdr & "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
             lHtmlCodeHdr = lHtmlCodeHdr & "Panel"
@@ -199,8 +199,8 @@ Partial Module PdfReports
             lHtmlCodeHdr = lHtmlCodeHdr & "</tr>"
 
 
-            lReportFilePath = "  Received with thanks from <b>" & dtData.Rows(0)("Name") & " " & dtData.Rows(0)("GName") _
-                                & " R/o " & objFun.CheckNullSetValue(dtData.Rows(0)("address"), "S") & " </b> a sum of "
+            lReportFilePath = "  Received with thanks from <b>" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtData.Rows(0)("Name"))) & " " & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtData.Rows(0)("GName"))) _
+                                & " R/o " & System.Net.WebUtility.HtmlEncode(Convert.ToString(objFun.CheckNullSetValue(dtData.Rows(0)("address"), "S"))) & " </b> a sum of "
             lReportFilePath = lReportFilePath & "<b> " & objFun.FCurrency(lConsultationFee) & " </b>"
             lReportFilePath = lReportFilePath & " on account of services given below:"
             lHtmlCodeHdr = lHtmlCodeHdr & "<tr height='" & lRowTitleHeight & "'>"

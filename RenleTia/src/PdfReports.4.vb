@@ -158,7 +158,7 @@ Partial Module PdfReports
             lPrintTable = lPrintTable & "</tr>"
 
             ' GName already carries the GPREGIX prefix joined in the query.
-            Dim lstrng As String = "  Received with thanks from " & objds.Rows(0).Item("Name") & " care of " & objds.Rows(0).Item("GName") & " a sum of "
+            Dim lstrng As String = "  Received with thanks from " & System.Net.WebUtility.HtmlEncode(Convert.ToString(objds.Rows(0).Item("Name"))) & " care of " & System.Net.WebUtility.HtmlEncode(Convert.ToString(objds.Rows(0).Item("GName"))) & " a sum of "
 
             lstrng = lstrng + " " & objFun.FCurrency(lPAmount) & " "
 

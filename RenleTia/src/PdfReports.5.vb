@@ -97,7 +97,7 @@ Partial Module PdfReports
             lPrintText = lPrintText & "Patient Name & Address."
             lPrintText = lPrintText & "</td>"
             lPrintText = lPrintText & "<td width='40%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
-            lPrintText = lPrintText & "" & rsItem.Rows(0)!PName & ""
+            lPrintText = lPrintText & "" & System.Net.WebUtility.HtmlEncode(Convert.ToString(rsItem.Rows(0)!PName)) & ""
             lPrintText = lPrintText & "</td>"
             lPrintText = lPrintText & "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
             lPrintText = lPrintText & "Gender / Age"
@@ -255,7 +255,7 @@ Partial Module PdfReports
 
             ' This fixed 31-high row holds the remarks taken from the first result row.
             lPrintText = lPrintText & "<tr height='31'>"
-            lPrintText = lPrintText & "<td colspan=6 style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'> " & lLabRemarks & " </td>"
+            lPrintText = lPrintText & "<td colspan=6 style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'> " & System.Net.WebUtility.HtmlEncode(lLabRemarks) & " </td>"
             lPrintText = lPrintText & "</tr>"
 
             ' These two dot rows add space between the remarks and the signature captions.

@@ -88,7 +88,7 @@ Partial Module PdfReports
             lReportBody = lReportBody & "Patient Name & Address."
             lReportBody = lReportBody & "</td>"
             lReportBody = lReportBody & "<td width='40%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
-            lReportBody = lReportBody & "" & lDtRcd.Rows(0).Item("PName") & ""
+            lReportBody = lReportBody & "" & System.Net.WebUtility.HtmlEncode(Convert.ToString(lDtRcd.Rows(0).Item("PName"))) & ""
             lReportBody = lReportBody & "</td>"
             lReportBody = lReportBody & "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
             lReportBody = lReportBody & "Gender / Age"
@@ -243,7 +243,7 @@ Partial Module PdfReports
             lReportBody = lReportBody & "</tr>"
             lReportBody = lReportBody & "<tr height='31'>"
             ' Remarks come from TESTREMARKS on the first row.
-            lReportBody = lReportBody & "<td colspan=6 style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'> " & Remarks & " </td>"
+            lReportBody = lReportBody & "<td colspan=6 style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'> " & System.Net.WebUtility.HtmlEncode(Remarks) & " </td>"
             lReportBody = lReportBody & "</tr>"
             lReportBody = lReportBody & "<tr height='31'>"
             lReportBody = lReportBody & "<td colspan=6 style='color: black;font-family:Century Gothic;font-size: 8pt;border: 0px solid'>.</td>"

@@ -152,7 +152,7 @@ Partial Module PdfReports
             sHTMLString &= "Patient Name"
             sHTMLString &= "</td>"
             sHTMLString &= "<td width='40%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
-            sHTMLString &= "" & dtBillView.Rows(0).Item("Name") & " " & dtBillView.Rows(0).Item("GName") & ""
+            sHTMLString &= "" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtBillView.Rows(0).Item("Name"))) & " " & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtBillView.Rows(0).Item("GName"))) & ""
             sHTMLString &= "</td>"
 
             sHTMLString &= "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
@@ -197,7 +197,7 @@ Partial Module PdfReports
             sHTMLString &= "Patient Address"
             sHTMLString &= "</td>"
             sHTMLString &= "<td width='20%' style='color: black;font-family:Century Gothic;font-size: 10pt;border: 0px solid'>"
-            sHTMLString &= "" & dtBillView.Rows(0).Item("address1") & ""
+            sHTMLString &= "" & System.Net.WebUtility.HtmlEncode(Convert.ToString(dtBillView.Rows(0).Item("address1"))) & ""
             sHTMLString &= "</td>"
             sHTMLString &= "</tr>"
             '-------------------------------------------------

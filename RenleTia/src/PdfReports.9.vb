@@ -294,7 +294,7 @@ Err_:
                 If IsNothing(cell.Value) Then
                     lStrFin &= "<td  style='color: black;font-family:Century Gothic;font-size: 9pt;border: 0px solid'> - </td>"
                 Else
-                    lStrFin &= "<td  style='color: black;font-family:Century Gothic;font-size: 9pt;border: 0px solid'>" & objFun.CheckNullSetValue(cell.Value.ToString(), "S") & "</td>"
+                    lStrFin &= "<td  style='color: black;font-family:Century Gothic;font-size: 9pt;border: 0px solid'>" & System.Net.WebUtility.HtmlEncode(Convert.ToString(objFun.CheckNullSetValue(cell.Value.ToString(), "S"))) & "</td>"
 
                 End If
             Next
