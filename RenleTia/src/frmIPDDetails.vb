@@ -167,7 +167,7 @@ Public Class frmIPDDetails
             Dim lPatientStr As String
             lPatientStr = objFun.MAKELONG("Name", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("Name"), "S"), 50, False, False) + vbCrLf + vbCrLf
             lPatientStr += objFun.MAKELONG("Age/Gender", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("PAge"), "N") & "/" & objFun.CheckNullSetValue(ldt.Rows(0).Item("Sex"), "S"), 50, False, False) + vbCrLf + vbCrLf
-            lPatientStr += objFun.MAKELONG("Gardian", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("GName"), "N") & "/" & objFun.CheckNullSetValue(ldt.Rows(0).Item("Sex"), "S"), 50, False, False) + vbCrLf + vbCrLf
+            lPatientStr += objFun.MAKELONG("Gardian", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("GName"), "N"), 50, False, False) + vbCrLf + vbCrLf
             lPatientStr += objFun.MAKELONG("Mobile/Email", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("MobileNo"), "N") & "/" & objFun.CheckNullSetValue(ldt.Rows(0).Item("PATIENTEMAIL"), "S"), 50, False, False) + vbCrLf + vbCrLf
             lPatientStr += objFun.MAKELONG("Address", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("Address1"), "N") & "/" & objFun.CheckNullSetValue(ldt.Rows(0).Item("CityName"), "S"), 50, False, False) + vbCrLf + vbCrLf
             lPatientStr += objFun.MAKELONG("Panel", 60, False, False) + objFun.MAKELONG(objFun.CheckNullSetValue(ldt.Rows(0).Item("PANELNAME"), "N"), 50, False, False) + vbCrLf + vbCrLf
