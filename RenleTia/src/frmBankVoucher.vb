@@ -341,7 +341,7 @@ Public Class frmBankVoucher
                     lVtypeId = FAModule.FindVoucherTypeID("B", "P", True)
                     lVoucherNo = FAModule.GenerateVoucherno(VoucherFilter, lVtypeId, dtpkStartDate.Value.ToString("dd-MM-yyyy"), "J", "X")
                 Else
-                    lStr = "Delete from Voucher Where Branchid=" & Boid & " And VoucherNo=" & lVoucherNo
+                    lStr = "Delete from Voucher Where Branchid=" & Boid & " And VoucherNo=" & lVoucherNo & " And VoucherType='B'"
                     objFun.SaveStrSqlFun(lStr)
                     lVoucherNo = lVoucherNo
                 End If
@@ -365,7 +365,7 @@ Public Class frmBankVoucher
                     lVtypeId = FAModule.FindVoucherTypeID("B", "R", True)
                     lVoucherNo = FAModule.GenerateVoucherno(VoucherFilter, lVtypeId, dtpkStartDate.Value.ToString("dd-MM-yyyy"), "J", "X")
                 Else
-                    lStr = "Delete from Voucher Where Branchid=" & Boid & " And VoucherNo=" & lVoucherNo
+                    lStr = "Delete from Voucher Where Branchid=" & Boid & " And VoucherNo=" & lVoucherNo & " And VoucherType='B'"
                     objFun.SaveStrSqlFun(lStr)
                     lVoucherNo = lVoucherNo
                 End If

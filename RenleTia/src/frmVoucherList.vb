@@ -5,6 +5,8 @@ Public Class frmVoucherList
     Dim StrSql As String
     Public lAcCatId As Long
     Public lAcTypeId As Long
+    ''' <summary>The voucher type the grid was last filled with; Delete removes only that type's lines.</summary>
+    Dim lListedVTypeId As Long
     Private Sub frmVoucherList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         dtpkFrom.Value = Now.Date
         dtpkTo.Value = Now.Date
@@ -38,6 +40,7 @@ Public Class frmVoucherList
             Exit Sub
         End If
 
+        lListedVTypeId = Val(CmbAcCat.SelectedValue)
         StrSql = "SELECT V.ACCOUNTID,DRCR,VOUCHERNO,DATE_FORMAT(VOUCHERDATE,'%d-%m-%Y') AS DATE, P.ACCOUNTHEAD,  "
         StrSql = StrSql & " VOUCHERAMOUNT AS Amount,  DESCRIPTION as Narration, LINENO"
         StrSql = StrSql & " FROM VOUCHER V, "
@@ -204,12 +207,12 @@ L0:
             ' DefaultButton2 makes No the default, so pressing Enter never confirms a delete.
             If MsgBox("Sure to delete this voucher No: " & Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value) & "", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
                 If MsgBox("After deletion of Voucher, You will not be able to recover it,Please be sure to delete this voucher", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
-                    ' This removes every line stored under that voucher number in the branch,
-                    ' whatever its type. The grid keeps showing the row until Show Data is pressed
-                    ' again.
-                    StrSql = "Delete From Voucher" & _
-                            " Where VoucherNO=" & Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value) & " And Branchid=" & Boid
-                    objFun.SaveStrSqlFun(StrSql)
+                    ' This removes every line stored under that voucher number in the branch and of
+                    ' the listed voucher type. The grid keeps showing the row until Show Data is
+                    ' pressed again.
+                    SaveSqlP("Delete From Voucher Where VoucherNO=@p0 And Branchid=@p1" &
+                             " And (VoucherType,VoucherCategory)=(Select VtypeChar,VCategory From VoucherTypeMaster Where VtypeID=@p2)",
+                             Val(DataGridView1.Rows(e.RowIndex).Cells(2).Value), Boid, lListedVTypeId)
                     StrSql = ""
                     MsgBox("Voucher  deleted", MsgBoxStyle.Information)
                 Else
