@@ -951,10 +951,7 @@ Err1:
         If e.ColumnIndex = 4 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView3.Rows.RemoveAt(Me.DataGridView3.SelectedRows(0).Index)
-                ' This calls CalListTotal, not CalTotalPyt. After a payment row is removed,
-                ' txtPaid and the balance go back to the bill's net payable rather than the
-                ' remaining payment total.
-                CalListTotal()
+                CalTotalPyt()
             End If
         Else
         End If
