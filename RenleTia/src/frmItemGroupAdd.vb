@@ -70,18 +70,6 @@ err:
         StrSql = ""
         If frmId = 1 Then
             Me.ID = objFun.GetNextIdbyTable("ItemGroupId", "ITEMGROUPMASTER", "")
-        ElseIf frmId = 2 Then
-            ' Editing updates the existing row in place under the same ItemGroupId, so the
-            ' insert below serves only add.
-            StrSql = SaveSqlP(" UPDATE ITEMGROUPMASTER SET ItemGroupDesc=@p0, DISPLAYORDER=@p1, ITEMCATEGORYID=@p2, USERID=@p3, EDATE=@p4 WHERE ItemGroupId=@p5 AND BRANCHID=@p6", _
-                              Trim(txtItemGroup.Text), Val(txtDisporder.Text), Val(cmbCat.SelectedValue), lUserId, Date.Now.ToString("yyyy-MM-dd HH:mm"), Val(Me.ID), Boid)
-            If Len(StrSql) > 0 Then
-                MsgBox("Error in saving the record", MsgBoxStyle.Information)
-                Exit Sub
-            End If
-            MsgBox("Item Record Saved ", MsgBoxStyle.Information)
-            Me.Close()
-            Exit Sub
         End If
         StrSql = " INSERT INTO ITEMGROUPMASTER (  ItemGroupId,  ItemGroupDesc, "
         StrSql = StrSql & " DISPLAYORDER,  ITEMCATEGORYID,  BRANCHID,"
@@ -92,8 +80,14 @@ err:
         StrSql = StrSql & " VALUES (" & Val(Me.ID) & ",'" & Replace(Replace(Trim(txtItemGroup.Text), "\", "\\"), "'", "''") & "'," & Val(txtDisporder.Text) & ", "
         StrSql = StrSql & " " & Val(cmbCat.SelectedValue) & ","
         StrSql = StrSql & " " & Boid & " ," & lUserId & ",'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "' )"
-        ' Any non-empty return counts as a failed save, and the dialog stays open.
-        StrSql = objFun.SaveStrSqlFun(StrSql)
+        ' Any non-empty return counts as a failed save, and the dialog stays open. Editing updates
+        ' the existing row in place under the same ItemGroupId; adding inserts it.
+        If frmId = 2 Then
+            StrSql = SaveSqlP(" UPDATE ITEMGROUPMASTER SET ItemGroupDesc=@p0, DISPLAYORDER=@p1, ITEMCATEGORYID=@p2, USERID=@p3, EDATE=@p4 WHERE ItemGroupId=@p5 AND BRANCHID=@p6", _
+                              Trim(txtItemGroup.Text), Val(txtDisporder.Text), Val(cmbCat.SelectedValue), lUserId, Date.Now.ToString("yyyy-MM-dd HH:mm"), Val(Me.ID), Boid)
+        Else
+            StrSql = objFun.SaveStrSqlFun(StrSql)
+        End If
         If Len(StrSql) > 0 Then
             MsgBox("Error in saving the record", MsgBoxStyle.Information)
             Exit Sub

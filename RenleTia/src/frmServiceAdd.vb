@@ -63,15 +63,9 @@ L0:
     End Sub
     Private Sub cmdSave_Click(sender As System.Object, e As System.EventArgs) Handles cmdSave.Click
         If Not Validata() Then Exit Sub
-        Dim sUpdate As String = ""
         StrSql = ""
         If frmId = 1 Then
             ID = objFun.GetNextIdbyTable("serviceid", "servicemaster", "")
-        ElseIf frmId = 2 Then
-            ' Editing updates the existing row under the same ServiceID in one statement: every
-            ' column the form shows, edate and UserID are rewritten, and SPLID keeps its value.
-            sUpdate = " UPDATE servicemaster SET ServiceNAME=@p0, OPDRate=@p1, IPDRate=@p2, DeptID=@p3, DrReq=@p4,"
-            sUpdate = sUpdate & " NOtInUse=@p5, edate=@p6, UserID=@p7 WHERE serviceid=@p8 AND BRANCHID=@p9"
         End If
         StrSql = " INSERT INTO servicemaster ("
         StrSql = StrSql & " ServiceID, ServiceNAME, OPDRate,"
@@ -96,9 +90,13 @@ L0:
         ' The edit date keeps only minutes, with no seconds.
         StrSql = StrSql & " " & Boid & " ,'" & Date.Now.ToString("yyyy-MM-dd HH:mm") & "' ," & lUserId & ")"
         ' The return value is read as an error text: non-empty means the save failed, empty
-        ' means it was saved.
+        ' means it was saved. Editing updates the existing row under the same ServiceID in one
+        ' statement: every column the form shows, edate and UserID are rewritten, and SPLID keeps
+        ' its value.
         If frmId = 2 Then
-            StrSql = SaveSqlP(sUpdate, Trim(txtUserName.Text), Trim(txtOPRate.Text), Trim(txtIPDRate.Text), Val(cmbUserRole.SelectedValue), _
+            StrSql = SaveSqlP(" UPDATE servicemaster SET ServiceNAME=@p0, OPDRate=@p1, IPDRate=@p2, DeptID=@p3, DrReq=@p4," & _
+                              " NOtInUse=@p5, edate=@p6, UserID=@p7 WHERE serviceid=@p8 AND BRANCHID=@p9", _
+                              Trim(txtUserName.Text), Trim(txtOPRate.Text), Trim(txtIPDRate.Text), Val(cmbUserRole.SelectedValue), _
                               IIf(chkDrReq.Checked, 1, 0), IIf(chkNotInUse.Checked, 1, 0), Date.Now.ToString("yyyy-MM-dd HH:mm"), lUserId, Val(ID), Boid)
         Else
             StrSql = objFun.SaveStrSqlFun(StrSql)
