@@ -15,7 +15,7 @@ Module PosReports
     ''' <summary>
     ''' Replaces the whole menu catalogue with the fixed list below. The insert needs the frmName,
     ''' TCODEorder, IsSubMenu and TCode columns on useractivitiesmaster, which AlterStatement adds.
-    ''' Without them the insert fails after the table has already been emptied.
+    ''' Without them the insert fails, and the catalogue is left as it was.
     ''' </summary>
     Function DefaultUserMenu()
         Dim tstr As String
@@ -25,19 +25,17 @@ Module PosReports
         ' is closed.
         If adocn.State = ConnectionState.Closed Then adocn.Open()
 
-        ' The delete runs before the Try and outside any transaction. If the insert below then
-        ' fails, useractivitiesmaster stays empty until this routine succeeds. An error in the
-        ' delete itself is not caught here.
+        ' The delete and the insert below run on one transaction: if the insert fails, the
+        ' rollback keeps the old catalogue. An error in the delete itself is not caught here.
         tstr = "DELETE FROM useractivitiesmaster"
-        Dim adocmd As New MySqlCommand(tstr, adocn)
+        Dim Tr As MySqlTransaction = adocn.BeginTransaction()
+        Dim adocmd As New MySqlCommand(tstr, adocn, Tr)
         adocmd.ExecuteNonQuery()
-        Dim Tr As MySqlTransaction
         Try
 
 
             ' This is one multi-row statement, and the values in each row follow this column
-            ' order. Any failing row throws to the Catch with nothing inserted to replace the
-            ' deleted catalogue.
+            ' order. Any failing row throws to the Catch, which rolls the delete back.
             tstr = "insert  into useractivitiesmaster("
             tstr = tstr & "activityid,activityname,department,menuname,"
             tstr = tstr & "discountinued,edate,etime,userid,BRANCHID,COMPANYID,"
@@ -113,14 +111,16 @@ Module PosReports
             ' the end of this one.
             tstr = tstr & " ( '56','Lab Heads','LAB',NULL,NULL,NULL,NULL,NULL,NULL,NULL,'frmLabTests',3,2,'3')  "
 
-            adocmd = New MySqlCommand(tstr, adocn)
+            adocmd = New MySqlCommand(tstr, adocn, Tr)
             adocmd.ExecuteNonQuery()
             adocmd.Dispose()
+            Tr.Commit()
         Catch ex As Exception
+            Tr.Rollback()
             MsgBox(Err.Description)
+            Exit Function
         End Try
 
-        ' This line is outside the Try, so the success box also appears after the error box.
         MsgBox("Statement Executed Sucessfully", MsgBoxStyle.Information)
 
     End Function

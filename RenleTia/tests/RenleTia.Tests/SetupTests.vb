@@ -233,7 +233,14 @@ Public Class SetupTests
             ' The forms run their own commands on adocn without opening it.
             Assert.Equal(ConnectionState.Open, adocn.State)
             Assert.Equal({"Statement Executed Sucessfully"}, Ui.Messages)
+            ' Without the TCode column the insert fails: the menus stay and no success is shown.
+            Exec("Alter Table useractivitiesmaster Change TCode TCodeOld varchar(10) Default '-'")
+            Ui.Run(Sub() admin.cmdDefaultUserMenu.PerformClick())
+            Exec("Alter Table useractivitiesmaster Change TCodeOld TCode varchar(10) Default '-'")
+            Assert.Equal({"User Login", "Admin", "Database Setup", "Backup", "Populate Menus"}, MenuOf("btnAdmin"))
+            Assert.Single(Ui.Messages, "Statement Executed Sucessfully")
         Finally
+            Exec("Alter Table useractivitiesmaster Change TCodeOld TCode varchar(10) Default '-'")
             If App.Rows("Select * From useractivitiesmaster").Rows.Count = 0 Then Ui.Run(Sub() PosReports.DefaultUserMenu())
         End Try
     End Sub
