@@ -112,21 +112,25 @@ Public Class frmOPDREFUNDS
         StrSql = StrSql & "   And d.PAYMENTTYPEID=" & Val(lSrRefundTypeID) & ""
 
 
-        ' The filters below follow the last SELECT, so they narrow only the registration refunds.
+        ' The department, consultant, mobile and UHID filters go into each of the three SELECTs.
+        ' The status filter below follows the last SELECT, so it narrows only the registration
+        ' refunds.
+        Dim lFilter As String = ""
         If Val(CmbAcCat.SelectedValue) > 0 Then
-            StrSql = StrSql & " AND I.deptid=" & Val(CmbAcCat.SelectedValue) & ""
+            lFilter = lFilter & " AND I.deptid=" & Val(CmbAcCat.SelectedValue) & ""
         End If
         If Val(cmbAcType.SelectedValue) > 0 Then
-            StrSql = StrSql & " AND I.drinchargeid=" & Val(cmbAcType.SelectedValue) & ""
+            lFilter = lFilter & " AND I.drinchargeid=" & Val(cmbAcType.SelectedValue) & ""
         End If
         ' The mobile filter applies only with more than 3 characters and the UHID filter with more
         ' than 1. Both match any part of the value.
         If Len(txtMobile.Text) > 3 Then
-            StrSql = StrSql & " And mobileno like '%" & SqlText(Trim(txtMobile.Text)) & "%'"
+            lFilter = lFilter & " And mobileno like '%" & SqlText(Trim(txtMobile.Text)) & "%'"
         End If
         If Len(txtUHID.Text) > 1 Then
-            StrSql = StrSql & " And P.PATIENTID like '%" & SqlText(Trim(txtUHID.Text)) & "%'"
+            lFilter = lFilter & " And P.PATIENTID like '%" & SqlText(Trim(txtUHID.Text)) & "%'"
         End If
+        StrSql = Replace(StrSql, " UNION", lFilter & " UNION") & lFilter
         If Mid(cmbStatus.SelectedText, 1, 1) = "P" Then
             StrSql = StrSql & " AND I.Consultationdone=0 "
         ElseIf Mid(cmbStatus.SelectedText, 1, 1) = "C" Then

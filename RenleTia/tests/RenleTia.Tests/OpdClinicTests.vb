@@ -205,6 +205,13 @@ Public Class OpdClinicTests
         Assert.DoesNotContain("Refund Patient", shown("0000000000", "0"))
         Assert.Contains("Refund Patient", shown("", "1"))
         Assert.DoesNotContain("Refund Patient", shown("", "2"))
+        ' An OPD bill's refund is kept to its own patient's mobile too.
+        Dim other = AddVisit("Refund Other", Today, 500)
+        AddBill(other, Today, AddService("Dressing"), 300, 0)
+        Dim opdId = CLng(App.Rows("Select OPDID From OPDHeader Where PatientID=" & other.PatientId).Rows(0)(0))
+        AddPayment(opdId, NewId("PaymentID", "PaymentDetail"), "REF" & opdId, 100, Today, "OPD", 1, lRefundID)
+        Assert.Contains("Refund Other", shown(other.Mobile, "0"))
+        Assert.DoesNotContain("Refund Other", shown(v.Mobile, "0"))
     End Sub
 
     <Fact>
