@@ -242,8 +242,8 @@ Public Class frm2PageDaybook
             ElseIf pCB = "J" Then
                 StrSql = StrSql & "    Where V.accountid = p.AccountId And v.BRANCHID = p.Branchid  and ( VoucherType='" & Trim(pCB) & "' or    VoucherCategory='V') "
             End If
-            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%d-%m-%Y')>='" & Format(pFromDate, "dd-MM-yyyy") & "' "
-            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%d-%m-%Y')<='" & Format(pToDate, "dd-MM-yyyy") & "'"
+            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%Y-%m-%d')>='" & Format(pFromDate, "yyyy-MM-dd") & "' "
+            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%Y-%m-%d')<='" & Format(pToDate, "yyyy-MM-dd") & "'"
             StrSql = StrSql & " Order by VoucherDate"
         ElseIf pCB = "B" Then
             StrSql = " Select p.ACCOUNTID,Concat(VoucherType,'',vouchercategory) as Vtype, VoucherNo,DATE_FORMAT(VoucherDate, '%d-%m-%Y') as VDate,Concat(AccountHead,' - ',Description) as VDesc,  "
@@ -263,8 +263,8 @@ Public Class frm2PageDaybook
                 StrSql = StrSql & "    Where V.accountid = p.AccountId And v.BRANCHID = p.Branchid  and ( VoucherType='" & Trim(pCB) & "' or    VoucherCategory='V' or    VoucherCategory='T') "
                 StrSql = StrSql & "    And VoucherType<>'J' And VouocherCategory="
             End If
-            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%d-%m-%Y')>='" & Format(pFromDate, "dd-MM-yyyy") & "' "
-            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%d-%m-%Y')<='" & Format(pToDate, "dd-MM-yyyy") & "'"
+            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%Y-%m-%d')>='" & Format(pFromDate, "yyyy-MM-dd") & "' "
+            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%Y-%m-%d')<='" & Format(pToDate, "yyyy-MM-dd") & "'"
             ' Only vouchers posted against the chosen bank account itself are listed.
             StrSql = StrSql & " AND v.accountid =" & Val(pBankId)
             StrSql = StrSql & " Order by VoucherDate"
@@ -283,8 +283,8 @@ Public Class frm2PageDaybook
             StrSql = StrSql & " ) p"
             StrSql = StrSql & "   "
             StrSql = StrSql & "    Where V.accountid = p.AccountId And v.BRANCHID = p.Branchid  and   VoucherType='J'   "
-            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%d-%m-%Y')>='" & Format(pFromDate, "dd-MM-yyyy") & "' "
-            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%d-%m-%Y')<='" & Format(pToDate, "dd-MM-yyyy") & "'"
+            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%Y-%m-%d')>='" & Format(pFromDate, "yyyy-MM-dd") & "' "
+            StrSql = StrSql & " AND DATE_FORMAT(VoucherDate,'%Y-%m-%d')<='" & Format(pToDate, "yyyy-MM-dd") & "'"
             StrSql = StrSql & " Order by VoucherDate"
         End If
 
