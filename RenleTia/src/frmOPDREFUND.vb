@@ -74,7 +74,7 @@ err1:
         ElseIf frmId = 2 Then
             ' In edit mode the existing row is deleted first so that the insert below writes it
             ' again under the same lPaymentID.
-            StrSql = " DELETE FROM PAYMENTDETAIL WHERE PaymentDetail=" & Val(lPaymentID) & " AND BRANCHID=" & Boid & ""
+            StrSql = " DELETE FROM PAYMENTDETAIL WHERE PaymentID=" & Val(lPaymentID) & " AND BRANCHID=" & Boid & ""
             objFun.SaveStrSqlFun(StrSql)
         End If
         StrSql = " Insert into PaymentDetail(TRANSID,PAYMENTTYPEID,"
