@@ -114,7 +114,7 @@ Partial Public Class frmIPDLabReport
 
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
-        If e.ColumnIndex = 24 Then
+        If e.ColumnIndex = 10 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes Then
                 DataGridView1.Rows.RemoveAt(DataGridView1.SelectedRows(0).Index)
                 ' Totals are recalculated after each removal so the labels match the rows that
