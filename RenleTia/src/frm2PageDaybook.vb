@@ -666,6 +666,7 @@ PostDrEntriesCashBookErr:
         DataGridView1.RowsDefaultCellStyle.BackColor = Color.White
         DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10)
+        objFun.SetGridRowHeight(DataGridView1)
     End Sub
     ''' <summary>
     ''' Same as FillGridItems, but for the right-hand DataGridView2.
@@ -701,6 +702,7 @@ PostDrEntriesCashBookErr:
         DataGridView2.RowsDefaultCellStyle.BackColor = Color.White
         DataGridView2.AlternatingRowsDefaultCellStyle.BackColor = Color.WhiteSmoke
         DataGridView2.DefaultCellStyle.Font = New Font("Segoe UI", 10)
+        objFun.SetGridRowHeight(DataGridView2)
     End Sub
 
     ''' <summary>

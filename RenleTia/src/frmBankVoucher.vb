@@ -272,6 +272,7 @@ Public Class frmBankVoucher
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DataGridView1.AllowUserToResizeColumns = False
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10)
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.RowsDefaultCellStyle.BackColor = Color.White
         DataGridView1.DefaultCellStyle.SelectionBackColor = Color.Gold
         DataGridView1.DefaultCellStyle.SelectionForeColor = Color.White

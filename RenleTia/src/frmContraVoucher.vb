@@ -267,6 +267,7 @@ Public Class frmContraVoucher
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect 'fullrowselect for whole row selection
         DataGridView1.AllowUserToResizeColumns = False        'disable column resize
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10) 'set font of gridview
+        objFun.SetGridRowHeight(DataGridView1)
         DataGridView1.RowsDefaultCellStyle.BackColor = System.Drawing.Color.White 'set color
         DataGridView1.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.Gold  'color when cell is selected
         DataGridView1.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.White 'foreground color when cell is selected

@@ -309,6 +309,7 @@ L0:
 
         tgNormalValues.AllowUserToResizeColumns = False
         tgNormalValues.DefaultCellStyle.Font = New Font("Century Gothic", 10)
+        objFun.SetGridRowHeight(tgNormalValues)
         tgNormalValues.RowsDefaultCellStyle.BackColor = Color.White
         tgNormalValues.DefaultCellStyle.SelectionBackColor = Color.Gold
         tgNormalValues.DefaultCellStyle.SelectionForeColor = Color.White
@@ -358,6 +359,7 @@ L0:
 
         tgPrecautions.AllowUserToResizeColumns = False
         tgPrecautions.DefaultCellStyle.Font = New Font("Century Gothic", 10)
+        objFun.SetGridRowHeight(tgPrecautions)
         tgPrecautions.RowsDefaultCellStyle.BackColor = Color.White
         tgPrecautions.DefaultCellStyle.SelectionBackColor = Color.Gold
         tgPrecautions.DefaultCellStyle.SelectionForeColor = Color.White
@@ -406,6 +408,7 @@ L0:
 
         tgInterpretations.AllowUserToResizeColumns = False
         tgInterpretations.DefaultCellStyle.Font = New Font("Century Gothic", 10)
+        objFun.SetGridRowHeight(tgInterpretations)
         tgInterpretations.RowsDefaultCellStyle.BackColor = Color.White
         tgInterpretations.DefaultCellStyle.SelectionBackColor = Color.Gold
         tgInterpretations.DefaultCellStyle.SelectionForeColor = Color.White

@@ -139,6 +139,7 @@ Public Class frmStockLedger
         Dim row As String() = New String(6) {lSr, pVDate, pParticulars, pPartName, pDrAmt, pCrAmt, pbalanceAmt}
 
         DataGridView1.Rows.Add(row)
+        objFun.SetGridRowHeight(DataGridView1)
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
         DataGridView1.DefaultCellStyle.WrapMode = 1

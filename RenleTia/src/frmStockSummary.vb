@@ -111,6 +111,7 @@ Public Class frmStockSummary
         DataGridView1.RowsDefaultCellStyle.BackColor = Color.White
         DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.WhiteSmoke
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10)
+        objFun.SetGridRowHeight(DataGridView1)
     End Sub
 
     Private Sub cmdClose_Click(sender As Object, e As EventArgs)

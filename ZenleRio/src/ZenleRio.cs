@@ -186,12 +186,14 @@ namespace ZenleRio
 
 
         // Mono neither grows a row for its cell padding nor draws text that does not fit a row, so
-        // the rows of a padded grid, those there and those to come, are given a height that fits.
+        // the rows of a padded grid, those there and those to come, are given a height that fits:
+        // at least 30, more where the row template's padding and the font need it.
         public void SetGridRowHeight(DataGridView Cntrl)
         {
-            Cntrl.RowTemplate.MinimumHeight = 30;
+            int height = Math.Max(30, Cntrl.RowTemplate.DefaultCellStyle.Padding.Vertical + (Cntrl.DefaultCellStyle.Font ?? Cntrl.Font).Height + 4);
+            Cntrl.RowTemplate.MinimumHeight = height;
             foreach (DataGridViewRow row in Cntrl.Rows)
-                row.MinimumHeight = 30;
+                row.MinimumHeight = height;
         }
 
         public string Encrypt(string clearText)
