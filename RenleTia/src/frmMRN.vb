@@ -65,6 +65,7 @@ Public Class frmMRN
     Dim lInvoiceNo As Long
     Dim adp As MySqlDataAdapter
     Dim cmd As MySqlCommand
+    Dim Transaction As MySqlTransaction
 
     Dim lGSTAmt As Double
     Dim lGSTPer As Double
@@ -164,19 +165,24 @@ Public Class frmMRN
         ' Validation runs before the edit-mode deletes, so a rejected save leaves the stored
         ' receipt untouched.
         If Validata() = False Then Exit Sub
+        If adocn.State = ConnectionState.Closed Then adocn.Open()
+        Transaction = adocn.BeginTransaction()
         Try
             ' In edit mode, the stored header and detail rows for this inward ID and branch are
             ' removed first. The inserts below then rebuild the receipt instead of adding a second
-            ' copy.
+            ' copy, under the ID and number ShowRecord read. The deletes and inserts run on one
+            ' transaction, so a failed insert rolls the deletes back and the stored receipt stays.
             If Mode = 2 Then
                 Dim delStr As String
                 delStr = "Delete from STITEMSINWARDHEADER WHERE INWARDID=" & Id & " AND BRANCHID=" & Boid
                 cmd = New MySql.Data.MySqlClient.MySqlCommand(delStr, adocn)
                 cmd.Connection = adocn
+                cmd.Transaction = Transaction
                 cmd.ExecuteNonQuery()
                 delStr = "Delete from STITEMSINWARDDETAIL WHERE INWARDID=" & Id & " AND BRANCHID=" & Boid
                 cmd = New MySql.Data.MySqlClient.MySqlCommand(delStr, adocn)
                 cmd.Connection = adocn
+                cmd.Transaction = Transaction
                 cmd.ExecuteNonQuery()
             Else
                 ' The new ID and number are read from the header table just before the insert.
@@ -185,72 +191,76 @@ Public Class frmMRN
                 ' Round-tripping through text drops fractions of a second.
                 lKOTDtTime = CDate(Date.Now.ToString("yyyy-MM-dd HH:mm:ss"))
             End If
+
+            Dim strSQL As String
+            strSQL = " Insert into STITEMSINWARDHEADER (InwardID,InwardNo,GrandTotal,InwardDate,"
+            strSQL = strSQL & " BillNo,  BillDate, InWardTime, "
+            strSQL = strSQL & " branchid,COMPANYID,"
+            strSQL = strSQL & " userid,edate,PartyId "
+            strSQL = strSQL & "  ) values "
+            strSQL = strSQL & " (" & lInvoiceID & "," & lInvoiceNo & "," & Val(lblTotalAmt.Text) & ",'" & dtpkInwardDate.Value.ToString("yyyy-MM-dd") & "',"
+            strSQL = strSQL & "  " & Val(txtBillNo.Text) & ", '" & dtpkBillDate.Value.ToString("yyyy-MM-dd") & "' , "
+            strSQL = strSQL & " '" & dtpkInwardtime.Value.ToString("HH:mm") & "', "
+            strSQL = strSQL & " " & Boid & ",  " & CompanyID & "," & lUserId & ",'" & Now.Date.ToString("yyyy-MM-dd") & "',"
+            strSQL = strSQL & " " & Val(lblPartyID.Text) & ""
+            strSQL = strSQL & "  )"
+
+            cmd = New MySql.Data.MySqlClient.MySqlCommand(strSQL, adocn)
+            cmd.Connection = adocn
+            cmd.Transaction = Transaction
+            cmd.ExecuteNonQuery()
+
+
+            For i = 0 To DataGridView1.RowCount - 1
+                ' Rows whose amount is zero or not numeric are left out of the detail table.
+                If Val(DataGridView1.Rows(i).Cells(Col_Amount).Value) > 0 Then
+                    strSQL = " Insert into  STITEMSINWARDDETAIL(InwardID,Itemid,"
+                    strSQL = strSQL & "   rate,Quantity,amount,"
+                    strSQL = strSQL & "    DiscPer,DiscAmt,    "
+                    strSQL = strSQL & "   BasicAmt,    GSTID,"
+                    strSQL = strSQL & "    GSTPer,    GSTAmt,  "
+                    strSQL = strSQL & "     IGSTPer,    IGSTAmt,"
+                    strSQL = strSQL & "    SGSTPer,    SGSTAmt,   "
+                    strSQL = strSQL & "    CGSTPer,    CGSTAmt,"
+                    strSQL = strSQL & "branchid,COMPANYID,userid,"
+                    strSQL = strSQL & "edate,NetAmt,BatchNo,Expiry,MRP  "
+                    strSQL = strSQL & "   ) values "
+                    strSQL = strSQL & "(" & Val(lInvoiceID) & ",'" & Val(DataGridView1.Rows(i).Cells(Col_ItemID).Value) & "',"
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_Rate).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_Qty).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_Amount).Value) & ","
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_DiscPer).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_DiscAmount).Value) & ","
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_BasicAmt).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_GSTID).Value) & ","
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_GSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_GSTAmt).Value) & ","
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_IGSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_IGSTAMT).Value) & ","
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_SGSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_SGSTAMT).Value) & ","
+                    strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_CGSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_CGSTAMT).Value) & ","
+                    strSQL = strSQL & " '" & Boid & "','" & CompanyID & "', '" & lUserId & "', "
+                    strSQL = strSQL & "'" & Now.Date.ToString("yyyy-MM-dd") & "',"
+                    ' Cell 2 is Col_BatchNo. The batch text is escaped because it is joined into the
+                    ' SQL.
+                    strSQL = strSQL & " " & Val(DataGridView1.Rows(i).Cells(Col_NetAmount).Value) & ",'" & MySqlHelper.EscapeString(Trim(DataGridView1.Rows(i).Cells(2).Value)) & "', "
+                    ' The grid keeps expiry as "MM-yyyy" text, the form FillGridItems writes.
+                    ' Prefixing "01-" makes it the first of that month. How a string like "01-03-2025"
+                    ' is read depends on the current culture's day/month order, so the stored text and
+                    ' the culture must agree.
+                    ExpDate = CDate("01-" & DataGridView1.Rows(i).Cells(3).Value)
+                    ' This moves to day 30, or to the last day when the month is shorter. 03-2025
+                    ' gives 30 Mar 2025, 02-2024 gives 29 Feb 2024 and 02-2025 gives 28 Feb 2025. A
+                    ' 31-day month never stores the 31st.
+                    ExpDate = ExpDate.AddDays(Math.Min(30, Date.DaysInMonth(ExpDate.Year, ExpDate.Month)) - 1)
+                    strSQL = strSQL & " '" & Format(ExpDate, DateFormatMySqlSave) & "'," & Val(DataGridView1.Rows(i).Cells(Col_MRP).Value) & " "
+                    strSQL = strSQL & " )"
+                    cmd = New MySql.Data.MySqlClient.MySqlCommand(strSQL, adocn)
+                    cmd.Connection = adocn
+                    cmd.Transaction = Transaction
+                    cmd.ExecuteNonQuery()
+                End If
+            Next
+            Transaction.Commit()
         Catch ex As Exception
+            Transaction.Rollback()
             MsgBox(ex.Message)
             Exit Sub
         End Try
-
-        Dim strSQL As String
-        strSQL = " Insert into STITEMSINWARDHEADER (InwardID,InwardNo,GrandTotal,InwardDate,"
-        strSQL = strSQL & " BillNo,  BillDate, InWardTime, "
-        strSQL = strSQL & " branchid,COMPANYID,"
-        strSQL = strSQL & " userid,edate,PartyId "
-        strSQL = strSQL & "  ) values "
-        strSQL = strSQL & " (" & lInvoiceID & "," & lInvoiceNo & "," & Val(lblTotalAmt.Text) & ",'" & dtpkInwardDate.Value.ToString("yyyy-MM-dd") & "',"
-        strSQL = strSQL & "  " & Val(txtBillNo.Text) & ", '" & dtpkBillDate.Value.ToString("yyyy-MM-dd") & "' , "
-        strSQL = strSQL & " '" & dtpkInwardtime.Value.ToString("HH:mm") & "', "
-        strSQL = strSQL & " " & Boid & ",  " & CompanyID & "," & lUserId & ",'" & Now.Date.ToString("yyyy-MM-dd") & "',"
-        strSQL = strSQL & " " & Val(lblPartyID.Text) & ""
-        strSQL = strSQL & "  )"
-
-        cmd = New MySql.Data.MySqlClient.MySqlCommand(strSQL, adocn)
-        cmd.Connection = adocn
-        cmd.ExecuteNonQuery()
-
-
-        For i = 0 To DataGridView1.RowCount - 1
-            ' Rows whose amount is zero or not numeric are left out of the detail table.
-            If Val(DataGridView1.Rows(i).Cells(Col_Amount).Value) > 0 Then
-                strSQL = " Insert into  STITEMSINWARDDETAIL(InwardID,Itemid,"
-                strSQL = strSQL & "   rate,Quantity,amount,"
-                strSQL = strSQL & "    DiscPer,DiscAmt,    "
-                strSQL = strSQL & "   BasicAmt,    GSTID,"
-                strSQL = strSQL & "    GSTPer,    GSTAmt,  "
-                strSQL = strSQL & "     IGSTPer,    IGSTAmt,"
-                strSQL = strSQL & "    SGSTPer,    SGSTAmt,   "
-                strSQL = strSQL & "    CGSTPer,    CGSTAmt,"
-                strSQL = strSQL & "branchid,COMPANYID,userid,"
-                strSQL = strSQL & "edate,NetAmt,BatchNo,Expiry,MRP  "
-                strSQL = strSQL & "   ) values "
-                strSQL = strSQL & "(" & Val(lInvoiceID) & ",'" & Val(DataGridView1.Rows(i).Cells(Col_ItemID).Value) & "',"
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_Rate).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_Qty).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_Amount).Value) & ","
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_DiscPer).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_DiscAmount).Value) & ","
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_BasicAmt).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_GSTID).Value) & ","
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_GSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_GSTAmt).Value) & ","
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_IGSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_IGSTAMT).Value) & ","
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_SGSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_SGSTAMT).Value) & ","
-                strSQL = strSQL & "" & Val(DataGridView1.Rows(i).Cells(Col_CGSTPER).Value) & "," & Val(DataGridView1.Rows(i).Cells(Col_CGSTAMT).Value) & ","
-                strSQL = strSQL & " '" & Boid & "','" & CompanyID & "', '" & lUserId & "', "
-                strSQL = strSQL & "'" & Now.Date.ToString("yyyy-MM-dd") & "',"
-                ' Cell 2 is Col_BatchNo. The batch text is escaped because it is joined into the
-                ' SQL.
-                strSQL = strSQL & " " & Val(DataGridView1.Rows(i).Cells(Col_NetAmount).Value) & ",'" & MySqlHelper.EscapeString(Trim(DataGridView1.Rows(i).Cells(2).Value)) & "', "
-                ' The grid keeps expiry as "MM-yyyy" text, the form FillGridItems writes.
-                ' Prefixing "01-" makes it the first of that month. How a string like "01-03-2025"
-                ' is read depends on the current culture's day/month order, so the stored text and
-                ' the culture must agree.
-                ExpDate = CDate("01-" & DataGridView1.Rows(i).Cells(3).Value)
-                ' This moves to day 30, or to the last day when the month is shorter. 03-2025
-                ' gives 30 Mar 2025, 02-2024 gives 29 Feb 2024 and 02-2025 gives 28 Feb 2025. A
-                ' 31-day month never stores the 31st.
-                ExpDate = ExpDate.AddDays(Math.Min(30, Date.DaysInMonth(ExpDate.Year, ExpDate.Month)) - 1)
-                strSQL = strSQL & " '" & Format(ExpDate, DateFormatMySqlSave) & "'," & Val(DataGridView1.Rows(i).Cells(Col_MRP).Value) & " "
-                strSQL = strSQL & " )"
-                cmd = New MySql.Data.MySqlClient.MySqlCommand(strSQL, adocn)
-                cmd.Connection = adocn
-                cmd.ExecuteNonQuery()
-            End If
-        Next
 
         ' The form closes after saving, so grid rows, totals and IDs are never reused for a second
         ' receipt.
@@ -260,33 +270,26 @@ Public Class frmMRN
     Private Sub ShowRecord(ByVal pKOTID As Long)
         Dim dt As New DataTable
         Dim strSQL As String
-        strSQL = "SELECT INVOICEID,INVOICENO,INVOICEAMT,K.KotId,KotNo,Kotdate,T.rtableid,"
-        strSQL = strSQL & " Rtablename,WaiterName,KotAmt,K.Waiterid,KOTTime,  "
-        strSQL = strSQL & " K.rTableId,K.Waiterid ,PartyId,RoomId, ITEMNAME,"
-        strSQL = strSQL & " SD.QTY, SD.RATE, SD.GSTID, SD.GSTPER, SD.ITEMID,SD.ADDONAMT,SD.ITEMNOTE "
-        strSQL = strSQL & " FROM SALEHEADER K,WAITERMASTER  W,TABLEMASTER T,SALEDETAIL SD, ITEMSMASTER I"
-        strSQL = strSQL & "        WHERE  K.rtableid = T.rtableid And K.branchid = T.branchid "
-        strSQL = strSQL & " AND K.Waiterid=W.waiterid AND K.branchid=W.branchid   "
-        strSQL = strSQL & " AND K.KOTID=SD.KOTID AND K.BRANCHID=SD.BRANCHID "
-        strSQL = strSQL & "  AND K.BRANCHID=" & Boid & " AND K.KOTID =" & pKOTID
-        strSQL = strSQL & "  AND SD.BRANCHID=I.BRANCHID AND SD.ITEMID=I.ITEMID "
+        strSQL = "SELECT H.InwardID,H.InwardNo,H.InwardDate,H.Billno,H.Billdate,H.InWardTime,H.PartyId,P.NAME,"
+        strSQL = strSQL & " I.ITEMNAME, D.ITEMID, D.BatchNo, D.Expiry, D.Quantity, D.rate, D.GSTID, D.GSTPer, D.MRP "
+        strSQL = strSQL & " FROM STITEMSINWARDHEADER H INNER JOIN STITEMSINWARDDETAIL D ON H.InwardID=D.InwardID AND H.BRANCHID=D.BRANCHID"
+        strSQL = strSQL & " INNER JOIN ITEMSMASTER I ON D.ITEMID=I.ITEMID LEFT JOIN SUPPLIER P ON H.PartyId=P.PartyId "
+        strSQL = strSQL & " WHERE H.BRANCHID=@p0 AND H.InwardID=@p1"
 
-        adp = New MySqlDataAdapter(strSQL, adocn)
-        dt = New DataTable
-        adp.Fill(dt)
+        dt = GetTableP(strSQL, Boid, pKOTID)
         If dt.Rows.Count > 0 Then
-
-            lInvoiceID = objFun.CheckNullSetValue(dt.Rows(0)("InvoiceId"), "N")
-            lInvoiceNo = objFun.CheckNullSetValue(dt.Rows(0)("InvoiceNo"), "N")
-            lKotNo = dt.Rows(0)("KOTNO").ToString
-            lKOTDtTime = dt.Rows(0)("KOTdate")
-            lKOTTime = dt.Rows(0)("KOTTime").ToString
+            ' SaveKOT re-inserts the receipt under this ID and number.
+            lInvoiceID = dt.Rows(0)("InwardID")
+            lInvoiceNo = dt.Rows(0)("InwardNo")
+            dtpkInwardDate.Value = dt.Rows(0)("InwardDate")
+            dtpkBillDate.Value = dt.Rows(0)("Billdate")
+            dtpkInwardtime.Value = Date.Parse(dt.Rows(0)("InWardTime").ToString)
+            txtBillNo.Text = dt.Rows(0)("Billno").ToString
+            lblPartyID.Text = dt.Rows(0)("PartyId").ToString
+            txtPartyName.Text = dt.Rows(0)("NAME").ToString
+            lblAdd.Text = txtPartyName.Text
             For i As Integer = 0 To dt.Rows.Count - 1
-                lItemRate = 0
-                lItemRate = dt.Rows(i)("RATE")
-                If dt.Rows(i)("RATE") Then
-                    lItemRate = lItemRate + dt.Rows(i)("AddonAmt")
-                End If
+                FillGridItems(i + 1, dt.Rows(i)("ITEMID"), dt.Rows(i)("ITEMNAME"), dt.Rows(i)("BatchNo").ToString, dt.Rows(i)("Expiry"), dt.Rows(i)("Quantity"), dt.Rows(i)("rate"), dt.Rows(i)("GSTID"), dt.Rows(i)("GSTPer"), dt.Rows(i)("MRP").ToString)
             Next
 
         End If

@@ -97,6 +97,37 @@ Public Class StoresTests
         Assert.Equal({"2|5.00|5.00", "3|12.00|12.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
+    ''' <summary>An MRN opened again (Mode 2) shows its supplier, bill and lines, and saving it keeps its one header under its own id and number.</summary>
+    <Fact>
+    Public Sub MrnOpenedForEditShowsItsLinesAndSavesUnderItsOwnId()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9480001,'Edit Bandage',3,1)")
+                   objFun.SaveStrSqlFun("Insert into supplier (PartyId,NAME) Values (9480001,'Edit Traders')")
+               End Sub)
+        Dim mrn = CType(App.OpenMenu("btnStore", "MRN"), frmMRN)
+        Ui.Run(Sub()
+                   Search(mrn.txtPartyName, mrn.DataGridView2, "Edit Traders")
+                   mrn.txtBillNo.Text = "5504"
+                   Search(mrn.txtName, mrn.DataGridView2, "Edit Bandage")
+                   mrn.txtBatchNo.Text = "B9"
+                   mrn.txtQty.Text = "4"
+                   mrn.txtRate.Text = "12.50"
+                   mrn.cmdAdd.PerformClick()
+                   mrn.cmdSave.PerformClick()
+               End Sub)
+        Dim ids = String.Join("|", App.Rows("Select InwardID,InwardNo From stitemsinwardheader Where Billno=5504").Rows(0).ItemArray)
+        Dim shown = Ui.Run(Function()
+                               Dim f As New frmMRN With {.Mode = 2, .Id = Val(ids)}
+                               f.Show()
+                               Dim s = f.txtPartyName.Text & "|" & f.lblPartyID.Text & "|" & f.txtBillNo.Text & "|" & f.lblNet.Text & "|" & String.Join(",", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & "/" & r.Cells(2).Value & "/" & r.Cells(4).Value & "/" & r.Cells(5).Value))
+                               f.cmdSave.PerformClick()
+                               Return s
+                           End Function)
+        Assert.Equal("Edit Traders|9480001|5504|56.00|Edit Bandage/B9/4/12.5", shown)
+        Dim saved = App.Rows("Select H.InwardID,H.InwardNo,D.ITEMID,D.Quantity,D.rate,D.BatchNo From stitemsinwardheader H,stitemsinwarddetail D Where H.InwardID=D.InwardID And H.Billno=5504")
+        Assert.Equal({ids & "|9480001|4.00|12.50|B9"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+    End Sub
+
     ''' <summary>After one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
     <Fact>
     Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
