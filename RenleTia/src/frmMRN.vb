@@ -340,8 +340,10 @@ Public Class frmMRN
         objFun.SetGridRowHeight(DataGridView1)
 
         ' For example, with 12% GST, quantity 10 at rate 55 gives 550. Tax is 66.00, CGST and SGST
-        ' are 6% and 33.00 each, and net is 616.00.
+        ' are 6% and 33.00 each, and net is 616.00. Without GST the tax figures are zero, not the
+        ' last row's.
         lAmt = pItemQty * pItemRATE
+        lGSTAmt = 0 : lSGSTPER = 0 : LSGSTAMT = 0 : lCgstPer = 0 : lCgstAmt = 0
         If pGSTRate > 0 Then
             lGSTAmt = Math.Round((lAmt * pGSTRate / 100), 2)
             lSGSTPER = Math.Round((pGSTRate / 2), 2)
@@ -821,6 +823,7 @@ ErrPart:
         ' so 7.5% of 550 (41.25) is applied as 41.
         lDiscAmt = Val(DataGridView1.Rows(e.RowIndex).Cells(9).Value)
         lBasicAmt = lAmt - lDiscAmt
+        lGSTAmt = 0 : LSGSTAMT = 0 : lCgstAmt = 0
         If Val(DataGridView1.Rows(e.RowIndex).Cells(Col_GSTPER).Value) > 0 Then
             ' GST is charged on the amount after discount and split evenly into CGST and SGST. A
             ' basic of 495 at 12% gives 59.40 tax, 29.70 for each half and 554.40 net.

@@ -70,11 +70,11 @@ Public Class StoresTests
         Assert.Equal({"Medicines|Finished Goods|Paracetamol 500|Strip|GST 12%|Stores Pharma|2.50|10.00|25.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
-    ''' <summary>The GST box shows the picked item's rate, and each line is stored with the GSTID and rate of its item.</summary>
+    ''' <summary>The GST box shows the picked item's rate, and each line is stored with the GSTID and rate of its item; a nil-rated line after a taxed one has no tax.</summary>
     <Fact>
     Public Sub MrnLinesTakeTheGstOfTheirItems()
         Ui.Run(Sub()
-                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9350001,'Gst Five Syrup',2,1),(9350002,'Gst Twelve Gel',3,1)")
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9350001,'Gst Five Syrup',2,1),(9350002,'Gst Twelve Gel',3,1),(9350003,'Gst Nil Cream',1,1)")
                    objFun.SaveStrSqlFun("Insert into supplier (PartyId,NAME) Values (9350001,'Gst Traders')")
                End Sub)
         Dim mrn = CType(App.OpenMenu("btnStore", "MRN"), frmMRN)
@@ -82,7 +82,7 @@ Public Class StoresTests
                                Search(mrn.txtPartyName, mrn.DataGridView2, "Gst Traders")
                                mrn.txtBillNo.Text = "5503"
                                Dim boxes As New List(Of String)
-                               For Each item In {"Gst Five Syrup", "Gst Twelve Gel"}
+                               For Each item In {"Gst Five Syrup", "Gst Twelve Gel", "Gst Nil Cream"}
                                    Search(mrn.txtName, mrn.DataGridView2, item)
                                    boxes.Add(mrn.cmbGst.Text)
                                    mrn.txtQty.Text = "10"
@@ -92,9 +92,9 @@ Public Class StoresTests
                                mrn.cmdSave.PerformClick()
                                Return boxes.ToArray()
                            End Function)
-        Assert.Equal({"GST 5%", "GST 12%"}, shown)
-        Dim saved = App.Rows("Select D.GSTID,D.GSTPER,D.GSTAmt From stitemsinwardheader H,stitemsinwarddetail D Where H.InwardID=D.InwardID And H.Billno=5503 Order by D.ITEMID")
-        Assert.Equal({"2|5.00|5.00", "3|12.00|12.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+        Assert.Equal({"GST 5%", "GST 12%", "GST 0%"}, shown)
+        Dim saved = App.Rows("Select D.GSTID,D.GSTPER,D.GSTAmt,D.NetAmt From stitemsinwardheader H,stitemsinwarddetail D Where H.InwardID=D.InwardID And H.Billno=5503 Order by D.ITEMID")
+        Assert.Equal({"2|5.00|5.00|105.00", "3|12.00|12.00|112.00", "1|0.00|0.00|100.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
     ''' <summary>An MRN opened again (Mode 2) shows its supplier, bill and lines, and saving it keeps its one header under its own id and number.</summary>
