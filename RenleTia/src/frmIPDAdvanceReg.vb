@@ -469,12 +469,14 @@ L0:
 
     ''' <summary>
     ''' Saves the booking on one transaction. A new booking gets fresh ids, and an edit replaces the
-    ''' row under the same AdvRegID. The delete and insert become permanent only at Commit.
+    ''' row under the same AdvRegID. The delete and insert become permanent only at Commit. A failure
+    ''' before it rolls both back and is shown, and the form stays open.
     ''' </summary>
     Private Sub SaveIPD()
 
         If adocn.State = ConnectionState.Closed Then adocn.Open()
         Transaction = adocn.BeginTransaction()
+        On Error GoTo L0
         cmd = New MySql.Data.MySqlClient.MySqlCommand
         cmd.Connection = adocn
         cmd.Transaction = Transaction
@@ -514,7 +516,7 @@ L0:
 
         Else
             ' In edit mode lIPDID and lIPDNo keep the values set before the form loaded and by
-            ' ShowRegistration. The reinserted row reuses them, and no new number is drawn.
+            ' Load from the booking. The reinserted row reuses them, and no new number is drawn.
             StrSql = "delete from IPDAdvReg Where Branchid=" & Boid & " And AdvRegID=" & lIPDID
             cmd.CommandText = StrSql
             cmd.ExecuteNonQuery()
@@ -561,6 +563,13 @@ L0:
         ' number.
         Me.Close()
         MsgBox("Advance Registration Number " & "ADv" & Trim(objFun.Pad(lIPDNo, 5, "L", "0")) & "  Generated")
+        Exit Sub
+L0:
+        ' Rolling back frees adocn for the next save's transaction. A new patient added in this
+        ' save is undone too, so the id is cleared for the next save to add them again.
+        Transaction.Rollback()
+        If REGTag = "N" Then lPatientId = 0
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -686,13 +695,26 @@ L0:
     ''' new booking, enables the mobile-number lookup and marks the patient new ("N") for validdata.
     ''' </summary>
     Private Sub frmIPDAdvanceReg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' The combos must be filled before ShowRegistration sets their SelectedValue, or the ids
-        ' find no item.
+        ' The combos must be filled before the booking's ids are set as their SelectedValue, or
+        ' the ids find no item.
         populatecombo()
         bDefaultPayMode = True
 
         If frmMode = 2 Then
-            ShowRegistration(lIPDID, 0)
+            ' lIPDID is the booking's AdvRegID. Its patient fills the form, and its number, dates,
+            ' doctors and department are what the save reinserts.
+            Dim dtAdv As DataTable = GetTableP("Select * From IPDAdvReg Where Branchid=@p0 And AdvRegID=@p1", Boid, lIPDID)
+            If dtAdv.Rows.Count > 0 Then
+                ShowPatientInfoOnly(dtAdv.Rows(0)("PatientID"))
+                lIPDNo = dtAdv.Rows(0)("AdvRegNo")
+                txtRegNo.Text = objFun.CheckNullSetValue(dtAdv.Rows(0)("AdvRegSrNo"), "S")
+                dtpkRegDate.Value = dtAdv.Rows(0)("AdvRegDate")
+                dtpkBookDate.Value = dtAdv.Rows(0)("BookDate")
+                tcDr.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("ConsultantID"), "N")
+                tcReferedBy.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("RefDrID"), "N")
+                tcSurgion.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("SurgionID"), "N")
+                tcDept.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("DeptID"), "N")
+            End If
         Else
 
             frmMode = 1

@@ -109,6 +109,47 @@ Public Class IpdTests
         Assert.Equal("0", Value("Select count(*) From patientmaster Where MobileNo=9171000002"))
     End Sub
 
+    ''' <summary>A booking opened for edit shows its patient and is saved again under its own id and number, with its dates, doctors and department.</summary>
+    <Fact>
+    Public Sub AdvanceBookingOpenedForEditKeepsItsNumberAndData()
+        Exec("Insert into patientmaster (PatientID,PREFIX,FirstName,LastName,PatientName,AGEYRS,SEX,MobileNo,BRANCHID) Values (9169001,'Mr.','Ipd','Edited','Ipd Edited',50,'M',9169000001,1)")
+        Exec("Insert into ipdadvreg (ADVREGID,ADVREGNO,ADVREGDATE,BOOKDATE,PatientID,REFDRID,CONSULTANTID,SURGIONID,deptid,Branchid,ADVREGSRNO,IPDID) Values (9169001,9169,'2026-01-05','2026-01-20',9169001,1,1,1,2,1,'Adv09169',0)")
+        Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
+                                             Assert.Equal("Ipd Edited", f.txtFirstName.Text & " " & f.txtLastName.Text)
+                                             Pick(f.tcIPDType, "General")
+                                             f.Button1.PerformClick()
+                                         End Sub)
+        Ui.Answer("Advance Registration Number", DialogResult.OK)
+        Ui.Run(Sub() Call New frmIPDAdvanceReg With {.frmMode = 2, .lIPDID = 9169001}.ShowDialog())
+        Assert.Equal("9169|Adv09169|2026-01-05|2026-01-20|9169001|1|1|1|2", Value("Select group_concat(concat_ws('|',ADVREGNO,ADVREGSRNO,ADVREGDATE,BOOKDATE,PatientID,REFDRID,CONSULTANTID,SURGIONID,deptid)) From ipdadvreg Where ADVREGID=9169001"))
+    End Sub
+
+    ''' <summary>A save that fails (an age too large for a number) is undone and told; the next save books the patient.</summary>
+    <Fact>
+    Public Sub AdvanceBookingSavesAfterAFailedSave()
+        Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
+                                             f.txtMobile.Text = "9169000002"
+                                             Pick(f.tcPreFix, "Mr.")
+                                             f.txtFirstName.Text = "Ipd"
+                                             f.txtLastName.Text = "Retried"
+                                             f.txtAgeY.Text = "99999999999999999999"
+                                             Pick(f.cmbSex, "Male")
+                                             Pick(f.cmbGradian, "S/o")
+                                             f.txtGName.Text = "Ipd Senior"
+                                             f.txtAdd.Text = "Ward Road"
+                                             Pick(f.tcDept, "General")
+                                             Pick(f.tcDr, "Duty Doctor")
+                                             Pick(f.tcReferedBy, "Duty Doctor")
+                                             f.Button1.PerformClick()
+                                             f.txtAgeY.Text = "40"
+                                             f.Button1.PerformClick()
+                                         End Sub)
+        Ui.Answer("Advance Registration Number", DialogResult.OK)
+        Ui.Run(Sub() Call New frmIPDAdvanceReg().ShowDialog())
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("overflow"))
+        Assert.Equal("1|1", Value("Select concat_ws('|',count(*),count(distinct P.PatientID)) From ipdadvreg A,patientmaster P Where A.PatientID=P.PatientID And P.MobileNo='9169000002'"))
+    End Sub
+
     ''' <summary>The admission's consultant, surgeon, referrer, IPD type, panel and room.</summary>
     Private Shared Sub FillAdmission(ByVal f As frmIPDAddmission, ByVal room As String)
         Pick(f.tcDept, "General")
@@ -161,7 +202,7 @@ Public Class IpdTests
                                          End Sub)
         Ui.Answer("IPD Number", DialogResult.OK)
         Ui.Run(Sub() list.cmdNewVisit.PerformClick())
-        Dim walkin = App.Rows("Select I.ROOMID,I.AdvRegID From ipdheader I,patientmaster P Where I.PatientID=P.PatientID And P.MobileNo=9172000002 And P.PatientName='Ipd Walkin'").Rows(0)
+        Dim walkin = App.Rows("Select I.ROOMID,I.AdvRegID From ipdheader I,patientmaster P Where I.PatientID=P.PatientID And P.MobileNo=9172000002 And P.PatientName='Ipd Walkin' Order by I.IPDID desc").Rows(0)
         Assert.Equal({"9172002", "0"}, {walkin("ROOMID").ToString(), walkin("AdvRegID").ToString()})
 
         ' The booked admission, made two days ago, is edited from the list: its room, date and booking stay.
