@@ -14,7 +14,7 @@ Public Class frmBOM
     Dim lNoOfItemsRows As Double
 
     Private lSrNo As Integer = 1
-    Dim sqlcon As MySqlConnection
+    Dim sqlcon As MySqlConnection = adocn
     Dim Transaction As MySqlTransaction
     Public lProductID As Long
     Dim lListQtyTotal As Integer = 0
@@ -244,6 +244,7 @@ Public Class frmBOM
 
         cmd = New MySqlCommand
         cmd.Connection = sqlcon
+        If sqlcon.State = ConnectionState.Closed Then sqlcon.Open()
 
         ' Every statement below runs inside this transaction, so a failure at any step rolls back
         ' the deletes and inserts together.
@@ -486,14 +487,14 @@ Public Class frmBOM
     Private Sub ShowRecord(ByVal pProductID As Long)
         On Error GoTo L0
 
-        StrSql = " SELECT BH.BOMID,BD.ITEMID,BD.UNITID,ITEMNAME,UM.UNITNAME, UM.UNITQTY,BD.ITEMQTY,("
+        StrSql = " SELECT BH.BOMID,BD.ITEMID,BD.UNITID,ITEMNAME,IFNULL(UM.UNITNAME,'') AS UNITNAME, UM.UNITQTY,BD.ITEMQTY,("
         StrSql += " SELECT U.UNITQTY FROM unitmaster U WHERE U.UNITID=I.INUNITID  "
         StrSql += " ) AS InUnitQty"
-        StrSql += " FROM bomheader BH,bomdetail BD,unitmaster UM,itemsmaster I"
+        ' A line saved with no unit picked (UNITID 0) is still shown, with a blank unit.
+        StrSql += " FROM (bomheader BH,bomdetail BD,itemsmaster I) LEFT JOIN unitmaster UM ON BD.UNITID=UM.UNITID"
         StrSql += " WHERE(BH.BOMID = BD.BOMID And BH.BRANCHID = BD.BRANCHID)"
         StrSql += " AND BH.PRODUCTID=" & Val(pProductID) & ""
         StrSql += " AND BD.ITEMID=I.ITEMID AND BD.BRANCHID=I.BRANCHID "
-        StrSql += " AND BD.UNITID=UM.UNITID"
 
         Dim dt As DataTable
         dt = objFun.GetDataTable(StrSql)

@@ -12,11 +12,13 @@ Public Class frmItemList
 
     Private Sub LOADLISTITEMS()
         ' Clearing stops a second Modify and BOQ column being added on every reload.
+        ' Under Mono, clearing the columns while a button cell is current raises an index error.
+        DataGridView1.CurrentCell = Nothing
         DataGridView1.Columns.Clear()
         StrSql = "SELECT ITEMID,IG.ItemGroupDesc,ITEMNAME,"
         StrSql = StrSql & "  (Select UnitName from unitmaster where unitmaster.unitid=I.InUnitid ) As In_Uom,"
         StrSql = StrSql & "  (Select UnitName from unitmaster where unitmaster.unitid=I.Unitid ) As Out_Uom,ITEMRATE, "
-        StrSql = StrSql & "   IF(bomid>0 ,'Yes','No') as BOQ,bomid "
+        StrSql = StrSql & "   IF(bomid>0 ,'Yes','No') as BOQ,IFNULL(bomid,0) as bomid "
         StrSql = StrSql & "  FROM ITEMSMASTER I,ITEMGROUPMASTER IG"
         StrSql = StrSql & "  WHERE  I.GROUPID = IG.ItemGroupId And I.BRANCHID = IG.BRANCHID "
         ' With no group selected, Val gives 0 and all groups are listed.

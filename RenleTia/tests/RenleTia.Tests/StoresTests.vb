@@ -144,4 +144,39 @@ Public Class StoresTests
                            End Function)
         Assert.Equal({"Receipt Against MRN 5502 Dated " & Today.ToString("dd-MM-yyyy") & "|20|0"}, shown)
     End Sub
+
+    ''' <summary>A click on the BOQ button of an item with no bill yet opens its bill: a searched line with a quantity and no unit picked is saved as the item's bill, and the bill opened again shows that line and keeps it on saving.</summary>
+    <Fact>
+    Public Sub BoqFromTheItemListIsSavedAndKeptWhenReopened()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemgroupmaster (ItemGroupId,ItemGroupDesc,BRANCHID) Values (9480001,'Boq Kits',1)")
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GROUPID,BRANCHID) Values (9480001,'Boq Dressing Kit',9480001,1),(9480002,'Boq Cotton Roll',9480001,1)")
+               End Sub)
+        Dim list = CType(App.OpenMenu("btnStore", "Items"), frmItemList)
+        Ui.Run(Sub()
+                   Pick(list.ComboBox1, "Boq Kits")
+                   list.cmdShow.PerformClick()
+               End Sub)
+        Dim clickBoq = Sub() Ui.Run(Sub()
+                                        Dim cell = list.DataGridView1.GetCellDisplayRectangle(9, list.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = 9480001).Index, False)
+                                        Raise(list.DataGridView1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0))
+                                    End Sub)
+        Ui.OnDialog(Of frmBOM)(Sub(f)
+                                   Search(f.txtName, f.DataGridView2, "Boq Cotton")
+                                   f.txtQty.Text = "3"
+                                   f.Button1.PerformClick()
+                                   f.cmdSave.PerformClick()
+                               End Sub)
+        clickBoq()
+        Dim shown As String = Nothing
+        Ui.OnDialog(Of frmBOM)(Sub(f)
+                                   shown = String.Join(",", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & "|" & r.Cells(3).Value))
+                                   f.cmdSave.PerformClick()
+                               End Sub)
+        clickBoq()
+        Assert.Equal("Boq Cotton Roll|3.00", shown)
+        Assert.Empty(Ui.Messages)
+        Dim saved = App.Rows("Select H.PRODUCTID,D.ITEMID,D.ITEMQTY From itemsmaster I,bomheader H,bomdetail D Where I.ITEMID=9480001 And H.BOMID=I.bomid And D.BOMID=H.BOMID")
+        Assert.Equal({"9480001|9480002|3.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+    End Sub
 End Class
