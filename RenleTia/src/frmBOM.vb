@@ -437,6 +437,7 @@ Public Class frmBOM
         DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Crimson
         DataGridView1.AlternatingRowsDefaultCellStyle.ForeColor = Color.White
         DataGridView1.DefaultCellStyle.Font = New Font("Segoe UI", 10)
+        objFun.SetGridRowHeight(DataGridView1)
 
     End Sub
 
