@@ -149,8 +149,8 @@ Public Class StoresTests
     <Fact>
     Public Sub BoqFromTheItemListIsSavedAndKeptWhenReopened()
         Ui.Run(Sub()
-                   objFun.SaveStrSqlFun("Insert into itemgroupmaster (ItemGroupId,ItemGroupDesc,BRANCHID) Values (9480001,'Boq Kits',1)")
-                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GROUPID,BRANCHID) Values (9480001,'Boq Dressing Kit',9480001,1),(9480002,'Boq Cotton Roll',9480001,1)")
+                   objFun.SaveStrSqlFun("Insert into itemgroupmaster (ItemGroupId,ItemGroupDesc,BRANCHID) Values (9490001,'Boq Kits',1)")
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GROUPID,BRANCHID) Values (9490001,'Boq Dressing Kit',9490001,1),(9490002,'Boq Cotton Roll',9490001,1)")
                End Sub)
         Dim list = CType(App.OpenMenu("btnStore", "Items"), frmItemList)
         Ui.Run(Sub()
@@ -158,7 +158,7 @@ Public Class StoresTests
                    list.cmdShow.PerformClick()
                End Sub)
         Dim clickBoq = Sub() Ui.Run(Sub()
-                                        Dim cell = list.DataGridView1.GetCellDisplayRectangle(9, list.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = 9480001).Index, False)
+                                        Dim cell = list.DataGridView1.GetCellDisplayRectangle(9, list.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = 9490001).Index, False)
                                         Raise(list.DataGridView1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0))
                                     End Sub)
         Ui.OnDialog(Of frmBOM)(Sub(f)
@@ -176,7 +176,7 @@ Public Class StoresTests
         clickBoq()
         Assert.Equal("Boq Cotton Roll|3.00", shown)
         Assert.Empty(Ui.Messages)
-        Dim saved = App.Rows("Select H.PRODUCTID,D.ITEMID,D.ITEMQTY From itemsmaster I,bomheader H,bomdetail D Where I.ITEMID=9480001 And H.BOMID=I.bomid And D.BOMID=H.BOMID")
-        Assert.Equal({"9480001|9480002|3.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+        Dim saved = App.Rows("Select H.PRODUCTID,D.ITEMID,D.ITEMQTY From itemsmaster I,bomheader H,bomdetail D Where I.ITEMID=9490001 And H.BOMID=I.bomid And D.BOMID=H.BOMID")
+        Assert.Equal({"9490001|9490002|3.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 End Class
