@@ -58,23 +58,28 @@ Public Class IpdTests
         Return p.StandardOutput.ReadToEnd()
     End Function
 
+    ''' <summary>Fills a new patient's booking: Mr. Ipd lastName of age, with General's Duty Doctor as doctor, referrer and surgeon.</summary>
+    Private Shared Sub FillBooking(ByVal f As frmIPDAdvanceReg, ByVal mobile As String, ByVal lastName As String, ByVal age As String)
+        f.txtMobile.Text = mobile
+        Pick(f.tcPreFix, "Mr.")
+        f.txtFirstName.Text = "Ipd"
+        f.txtLastName.Text = lastName
+        f.txtAgeY.Text = age
+        Pick(f.cmbSex, "Male")
+        Pick(f.cmbGradian, "S/o")
+        f.txtGName.Text = "Ipd Senior"
+        f.txtAdd.Text = "Ward Road"
+        Pick(f.tcDept, "General")
+        Pick(f.tcDr, "Duty Doctor")
+        Pick(f.tcReferedBy, "Duty Doctor")
+        Pick(f.tcSurgion, "Duty Doctor")
+    End Sub
+
     <Fact>
     Public Sub AdvanceBookingForANewPatientIsListedAsPending()
         Dim list = CType(App.OpenMenu("btnIPD", "Advance Admission"), frmIPDAdvRegList)
         Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
-                                             f.txtMobile.Text = "9171000001"
-                                             Pick(f.tcPreFix, "Mr.")
-                                             f.txtFirstName.Text = "Ipd"
-                                             f.txtLastName.Text = "Booked"
-                                             f.txtAgeY.Text = "40"
-                                             Pick(f.cmbSex, "Male")
-                                             Pick(f.cmbGradian, "S/o")
-                                             f.txtGName.Text = "Ipd Senior"
-                                             f.txtAdd.Text = "Ward Road"
-                                             Pick(f.tcDept, "General")
-                                             Pick(f.tcDr, "Duty Doctor")
-                                             Pick(f.tcReferedBy, "Duty Doctor")
-                                             Pick(f.tcSurgion, "Duty Doctor")
+                                             FillBooking(f, "9171000001", "Booked", "40")
                                              f.dtpkBookDate.Value = Today.AddDays(3)
                                              f.Button1.PerformClick()
                                          End Sub)
@@ -128,18 +133,7 @@ Public Class IpdTests
     <Fact>
     Public Sub AdvanceBookingSavesAfterAFailedSave()
         Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
-                                             f.txtMobile.Text = "9169000002"
-                                             Pick(f.tcPreFix, "Mr.")
-                                             f.txtFirstName.Text = "Ipd"
-                                             f.txtLastName.Text = "Retried"
-                                             f.txtAgeY.Text = "99999999999999999999"
-                                             Pick(f.cmbSex, "Male")
-                                             Pick(f.cmbGradian, "S/o")
-                                             f.txtGName.Text = "Ipd Senior"
-                                             f.txtAdd.Text = "Ward Road"
-                                             Pick(f.tcDept, "General")
-                                             Pick(f.tcDr, "Duty Doctor")
-                                             Pick(f.tcReferedBy, "Duty Doctor")
+                                             FillBooking(f, "9169000002", "Retried", "99999999999999999999")
                                              f.Button1.PerformClick()
                                              f.txtAgeY.Text = "40"
                                              f.Button1.PerformClick()
