@@ -360,9 +360,8 @@ Partial Module PdfReports
             lHtml = lHtml & "</tr>"
 
             lHtml = lHtml & "<tr bgcolor='Grey' height='31'>"
-            ' The words come from lBillNetAmt, the line net total before the bill discount. They
-            ' therefore match the Sub-Total net column, not the Net Amount row.
-            lHtml = lHtml & "<td colspan='7' style=" & lRowBgClrBlack & "> Rs. " & objFun.AmtInWord(lBillNetAmt) & " </td>"
+            ' The words are the Net Amount row's figure, the line nets less the bill discount.
+            lHtml = lHtml & "<td colspan='7' style=" & lRowBgClrBlack & "> Rs. " & objFun.AmtInWord(lBillNetAmt - lTotalBillDisc) & " </td>"
             lHtml = lHtml & "</tr>"
 
             lHtml = lHtml & "<tr height='31'>"

@@ -355,7 +355,7 @@ Public Class IpdTests
         Exec("Insert into servicemaster (SERVICEID,SERVICENAME,IPDRate,deptid,NOTINUSE,BRANCHID) Values (9177001,'Ipd Plaster',750,1,0,1)")
         Exec("Insert into ipddetail (IPDID,IPDDATE,BRANCHID,SERVICEID,quantity,Rate,AMOUNT,NETAMT,CONSULTANTID,PaymentId) Values (9177001,CURDATE(),1,9177001,1,750,750,750,1,9177001)")
         Exec("Insert into paymentdetail (TransID,PAYMENTTYPEID,PAYMENTMODEID,PaidAmount,PAYMENTID,RECEIPTNO,OLDReceiptNo,receiptdate,userid,BRANCHID,TRANSNAME,IPDLabBilling) Values (9177001,1,1,600,9177001,9177001,'R9177001',CURDATE(),1,1,'IPD',0)")
-        Exec("Update ipdheader Set DISCHARGEFLAG='Y',billno=9177001,billdate=CURDATE(),discharged=CURDATE(),IPDAmt=750,PAIDAMT=600,IPDBALAMT=150 Where IPDID=9177001")
+        Exec("Update ipdheader Set DISCHARGEFLAG='Y',billno=9177001,billdate=CURDATE(),discharged=CURDATE(),IPDAmt=750,PAIDAMT=600,IPDBALAMT=100,BILLDISCAMT=50 Where IPDID=9177001")
         Dim d = OpenDetails("IPD9177001")
         Dim receipt = PdfText(Sub()
                                   d.TabControl1.SelectedTab = d.TabPage2
@@ -370,7 +370,9 @@ Public Class IpdTests
             Assert.Contains(part, bill)
         Next
         Assert.Contains("R9177001", receipt)
-        Assert.Matches("Balance\(if any\)\s+150.00", bill)
+        Assert.Matches("Balance\(if any\)\s+100.00", bill)
+        ' The amount in words is the Net Amount, after the bill discount.
+        Assert.Contains("Rupees Seven Hundred Only", bill)
         Assert.Equal(bill, listed)
     End Sub
 
