@@ -175,10 +175,11 @@ Public Class frm2PageDaybook
                 End If
             Next
 
+            FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(lDayTotalDr), objFun.FCurrency(lDayTotalCr), "", "")
             If lStdAmt > 0 Then
-                FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
             Else
-                FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lStartdate.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
             End If
 
             DataGridView1.Columns(0).Width = DataGridView1.Width * 5 / 100
@@ -359,9 +360,8 @@ Public Class frm2PageDaybook
                     lCrTotal = lCrTotal + lCrAmt
 
                     ' Credit vouchers go to the left grid (DataGridView1); debit or zero-amount
-                    ' vouchers go to the right grid (DataGridView2). Only rows on an unchanged
-                    ' date reach this test. The first voucher of each later date goes through
-                    ' FillGridItems at the end of the Else branch and lands in DataGridView1.
+                    ' vouchers go to the right grid (DataGridView2). The first voucher of each
+                    ' later date is placed by the same test at the end of the Else branch.
                     If lCrAmt > 0 Then
                         FillGridItems(lc + 1, Dt.Rows(lc).Item("Vtype").ToString, Dt.Rows(lc).Item("VoucherNo").ToString, Dt.Rows(lc).Item("VDate").ToString, Dt.Rows(lc).Item("VDesc").ToString, lDrAmt, lCrAmt, "", "")
                     Else
@@ -412,7 +412,11 @@ Public Class frm2PageDaybook
                     lStdAmt = lStdAmt + IIf(pCB = "C", lCrAmt - lDrAmt, lDrAmt - lCrAmt)
                     lDrTotal = lDrTotal + lDrAmt
                     lCrTotal = lCrTotal + lCrAmt
-                    FillGridItems(lc + 1, Dt.Rows(lc).Item("Vtype").ToString, Dt.Rows(lc).Item("VoucherNo").ToString, Dt.Rows(lc).Item("VDate").ToString, Dt.Rows(lc).Item("VDesc").ToString, objFun.FCurrency(lDrAmt), objFun.FCurrency(lCrAmt), "", "")
+                    If lCrAmt > 0 Then
+                        FillGridItems(lc + 1, Dt.Rows(lc).Item("Vtype").ToString, Dt.Rows(lc).Item("VoucherNo").ToString, Dt.Rows(lc).Item("VDate").ToString, Dt.Rows(lc).Item("VDesc").ToString, objFun.FCurrency(lDrAmt), objFun.FCurrency(lCrAmt), "", "")
+                    Else
+                        FillGridItems1(lc + 1, Dt.Rows(lc).Item("Vtype").ToString, Dt.Rows(lc).Item("VoucherNo").ToString, Dt.Rows(lc).Item("VDate").ToString, Dt.Rows(lc).Item("VDesc").ToString, objFun.FCurrency(lDrAmt), objFun.FCurrency(lCrAmt), "", "")
+                    End If
                 End If
             Next
 
@@ -606,10 +610,11 @@ PostDrEntriesCashBookErr:
                 End If
             Next
 
+            FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(lDayTotalDr), objFun.FCurrency(lDayTotalCr), "", "")
             If lStdAmt > 0 Then
-                FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lStartdate.ToString("dd-MM-yyyy"), objFun.FCurrency(Math.Abs(lStdAmt)), "", "", "")
             Else
-                FillGridItems("", "", "", "", "Day Total " & lStartdate.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
+                FillGridItems("", "", "", "", "Closing Balance : " & lStartdate.ToString("dd-MM-yyyy"), "", objFun.FCurrency(Math.Abs(lStdAmt)), "", "")
             End If
 
             DataGridView1.Columns(0).Width = DataGridView1.Width * 5 / 100
