@@ -1253,10 +1253,10 @@ namespace ZenleRio
                 {
           URL,
           "sendhttp.php?authkey=AUTH_KEY_PLACEHOLDER&mobiles=",
-          mobile,
-          " &message='",
+          Uri.EscapeDataString(mobile),
+          "&message=",
           Uri.EscapeDataString(msg),
-          "' &sender=TXTSND&route=4&country=0"
+          "&sender=TXTSND&route=4&country=0"
                 };
                 URL = string.Concat(strArray);
                 if (Operators.CompareString(mobile, "", false) == 0 & Operators.CompareString(msg, "", false) == 0)

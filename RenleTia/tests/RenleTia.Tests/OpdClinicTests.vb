@@ -431,8 +431,8 @@ Public Class OpdClinicTests
         Assert.False(String.IsNullOrEmpty(log), "SMS_LOG names the gateway stand-in's log (scripts/test.sh)")
         lastMobile += 1
         Dim mobile = CStr(lastMobile)
-        Ui.Run(Sub() objFun.SendSMS(mobile, "Your appointment is confirmed"))
+        Ui.Run(Sub() objFun.SendSMS(mobile, "Your appointment is confirmed & paid"))
         Dim line = IO.File.ReadAllLines(log).Single(Function(l) l.Contains(mobile))
-        Assert.Contains("Your appointment is confirmed", line)
+        Assert.Equal({mobile, "Your appointment is confirmed & paid"}, line.Split(vbTab(0)).Skip(1))
     End Sub
 End Class
