@@ -137,8 +137,13 @@ err1:
             lMessage = lMessage & " Refund Amount Can't be blank" & vbCrLf
         End If
         ' Val reads digits only up to the first character it cannot parse, so "1,200" counts as 1.
-        ' An empty paid box counts as 0, so any refund above zero fails here.
-        If Val(txtRefundAmt.Text) > Val(txtPaid.Text) Then
+        ' An empty paid box counts as 0, so any refund above zero fails here. The entry's earlier
+        ' refunds that are not cancelled are taken off the paid amount; in edit mode the refund
+        ' being rewritten (lPaymentID) is not one of them.
+        StrSql = "Select ifnull(sum(PaidAmount),0) From PaymentDetail Where RPREFIX='REF' And TransID=@p0 And TRANSNAME=@p1"
+        StrSql = StrSql & " And BRANCHID=@p2 And ifnull(cancelstatus,'N')<>'C' And PaymentID<>@p3"
+        Dim lRefunded As Double = Val(GetTableP(StrSql, lOPDId, If(lSelectionTag = "R", "REG", If(lSelectionTag = "O", "OPD", "IPD")), Val(Boid), If(frmId = 2, lPaymentID, 0)).Rows(0)(0).ToString)
+        If Val(txtRefundAmt.Text) > Val(txtPaid.Text) - lRefunded Then
             Validata = False
             lMessage = lMessage & " Refund Amount Can't be more than Paid Amount" & vbCrLf
         End If

@@ -163,25 +163,33 @@ Public Class OpdClinicTests
                End Sub)
     End Sub
 
-    ''' <summary>Issues a refund against a registration through OPD Refund's New Refund dialog.</summary>
-    Private Shared Sub IssueRefund(ByVal list As frmOPDREFUNDS, ByVal v As Visit, ByVal amount As Integer)
+    ''' <summary>Issues a refund from the list's New Refund: picks the option, looks up each number in turn as leaving the field does, and saves; returns the paid amount shown.</summary>
+    Private Shared Function IssueRefund(ByVal list As frmOPDREFUNDS, ByVal amount As Integer, ByVal opt As String, ParamArray nos() As String) As String
+        Dim paid As String = Nothing
         Ui.OnDialog(Of frmOPDREFUND)(Sub(f)
-                                         f.optReg.Checked = True
-                                         f.txtOPDNo.Text = v.SrNo
-                                         Raise(f.txtOPDNo, "OnValidated", EventArgs.Empty)
+                                         CType(f.Controls.Find(opt, True)(0), RadioButton).Checked = True
+                                         For Each no In nos
+                                             f.txtOPDNo.Text = no
+                                             Raise(f.txtOPDNo, "OnValidated", EventArgs.Empty)
+                                         Next
+                                         paid = f.txtPaid.Text
                                          f.txtRefundAmt.Text = CStr(amount)
                                          f.txtRemarks.Text = "Doctor on leave"
                                          f.cmdSave.PerformClick()
                                      End Sub)
         Ui.Run(Sub() list.cmdNewVisit.PerformClick())
-    End Sub
+        Return paid
+    End Function
 
     <Fact>
     Public Sub RefundsAreNumberedInTheirOwnSeriesAndListedWithTheListsFilters()
         Dim v = AddVisit("Refund Patient", Today, 500)
         Dim list = CType(App.OpenMenu("btnOPD", "OPD Refund"), frmOPDREFUNDS)
-        IssueRefund(list, v, 100)
-        IssueRefund(list, v, 50)
+        IssueRefund(list, 100, "optReg", v.SrNo)
+        IssueRefund(list, 50, "optReg", v.SrNo)
+        ' Refused: more than the 350 left after the two refunds.
+        IssueRefund(list, 400, "optReg", v.SrNo)
+        Assert.Equal(1, Ui.Messages.Where(Function(m) m.Contains("Refund Amount Can't be more than Paid Amount")).Count())
 
         Dim refunds = App.Rows("Select * From PaymentDetail Where TransID=" & v.RegId & " And RPREFIX='REF' Order by PaymentID")
         Assert.Equal(2, refunds.Rows.Count)
