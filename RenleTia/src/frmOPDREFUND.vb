@@ -169,6 +169,14 @@ err1:
             MsgBox("Please select Registration / OPD /IPD Option", MsgBoxStyle.Information)
             Exit Sub
         End If
+        ' The previous lookup's entry, patient and amounts are cleared first, so a number that
+        ' matches no row leaves nothing to refund against.
+        lOPDId = 0
+        lPatientID = 0
+        txtTotalAmount.Text = ""
+        txtPaid.Text = ""
+        txtBal.Text = ""
+        lblPatient.Text = ""
         If lSelectionTag = "R" Then
             ' Registration returns RegAmount in every amount column, so total equals paid and the
             ' balance is always 0.
@@ -218,7 +226,7 @@ err1:
                 lPatientID = dtItem.Rows(0).Item("PatientID")
             End If
         End If
-        ' When no row matches, the amount boxes and lPatientID keep their earlier values.
+        ' When no row matches, the amount boxes and the patient details stay empty.
         If lPatientID > 0 Then
             lblPatient.Text = GetPatientInfoStr(lPatientID)
         End If

@@ -187,9 +187,11 @@ Public Class OpdClinicTests
         Dim list = CType(App.OpenMenu("btnOPD", "OPD Refund"), frmOPDREFUNDS)
         IssueRefund(list, 100, "optReg", v.SrNo)
         IssueRefund(list, 50, "optReg", v.SrNo)
-        ' Refused: more than the 350 left after the two refunds.
+        ' Refused: more than the 350 left after the two refunds, and a number that matches nothing
+        ' after one that matched.
         IssueRefund(list, 400, "optReg", v.SrNo)
-        Assert.Equal(1, Ui.Messages.Where(Function(m) m.Contains("Refund Amount Can't be more than Paid Amount")).Count())
+        IssueRefund(list, 10, "optReg", v.SrNo, "OC0")
+        Assert.Equal(2, Ui.Messages.Where(Function(m) m.Contains("Refund Amount Can't be more than Paid Amount")).Count())
 
         Dim refunds = App.Rows("Select * From PaymentDetail Where TransID=" & v.RegId & " And RPREFIX='REF' Order by PaymentID")
         Assert.Equal(2, refunds.Rows.Count)
