@@ -38,23 +38,31 @@ Public Class frmOPDREFUND
         On Error GoTo err1
 
         Dim dtItem As DataTable
+        ' Loads the refund's own PaymentDetail row: the values the save writes again.
         StrSql = " SELECT "
-        StrSql = StrSql & "  CONSULTANTID, Prefix, CONSULTANTNAME, CONSULTANTADDRESS,"
-        StrSql = StrSql & "  CONSULTANTADDRESS1, CONSULTANTCITY, CONSULTANTSTATEID,"
-        StrSql = StrSql & "  CONSULTANTPIN, CONSULTANTPHONE1, CONSULTANTPHONE2,"
-        StrSql = StrSql & "  CONSULTANTOPDRATE, CONSULTANTREVISITRATE, CONSULTANTHALFVISITRATE,"
-        StrSql = StrSql & "  CONSULTANTIPDRATE, CONSULTANTNIGHTRATE, CONSULTANTEMERGENCYRATE,"
-        StrSql = StrSql & "  CONSULTANTTYPEID, CONSULTANTSPECIALITY, CONSULTANTEMAILID,"
-        StrSql = StrSql & "  CONSULTANTVISITTYPE, CONSULTANTDOB, CONSULTANTDOJ,"
-        StrSql = StrSql & "  c.DEPTID, c.NOTINUSE, REFERENCEONLY,"
-        StrSql = StrSql & "  DrSpl1, DrSpl2, c.DispOrder, EmpUserId"
-        StrSql = StrSql & "  FROM consultantmaster c,departmentmaster d "
-        StrSql = StrSql & "  Where c.deptid=d.deptid and c.branchid=d.branchid"
-        StrSql = StrSql & "  And c.ConsultantID=" & ID & ""
-        StrSql = StrSql & "  AND C.Branchid=" & Val(Boid)
+        StrSql = StrSql & "  PaymentID, RECEIPTNO, OLDRECEIPTNO, TRANSID, TRANSNAME,"
+        StrSql = StrSql & "  PaidAmount, PYTREMARKS, RECEIPTDATE, PAYMENTMODEID"
+        StrSql = StrSql & "  FROM PaymentDetail "
+        StrSql = StrSql & "  Where PaymentID=@p0 AND BRANCHID=@p1"
 
-        dtItem = objFun.GetDataTable(StrSql)
+        dtItem = GetTableP(StrSql, pItemID, Val(Boid))
         If dtItem.Rows.Count > 0 Then
+            With dtItem.Rows(0)
+                lPaymentID = .Item("PaymentID")
+                lPaymentNo = .Item("RECEIPTNO")
+                lRefundSrno = .Item("OLDRECEIPTNO").ToString
+                lOPDId = .Item("TRANSID")
+                ' Checking the option sets lSelectionTag, as a click does.
+                Select Case .Item("TRANSNAME").ToString
+                    Case "REG" : optReg.Checked = True
+                    Case "OPD" : optOPD.Checked = True
+                    Case "IPD" : opdIPD.Checked = True
+                End Select
+                txtRefundAmt.Text = objFun.CheckNullSetValue(.Item("PaidAmount"), "N")
+                txtRemarks.Text = .Item("PYTREMARKS").ToString
+                dtpkRefundDate.Value = .Item("RECEIPTDATE")
+                SelectComboValue(cmbPayMode, .Item("PAYMENTMODEID"))
+            End With
         End If
         Exit Sub
 err1:

@@ -203,6 +203,25 @@ Public Class OpdClinicTests
                                                    End Sub)
         Assert.Contains("Refund Receipt Number REF" & first.ToString("00000") & " Generated", Ui.Messages)
 
+        ' Rewriting the first refund (frmId 2) up to 400, what the other refund leaves, keeps its
+        ' receipt number and serial.
+        Dim firstId = CLng(refunds.Rows(0)("PaymentID"))
+        Ui.OnDialog(Of frmOPDREFUND)(Sub(f)
+                                         Assert.True(f.optReg.Checked)
+                                         f.txtOPDNo.Text = v.SrNo
+                                         Raise(f.txtOPDNo, "OnValidated", EventArgs.Empty)
+                                         f.txtRefundAmt.Text = "400"
+                                         f.cmdSave.PerformClick()
+                                     End Sub)
+        Ui.Run(Sub()
+                   Using f As New frmOPDREFUND With {.frmId = 2, .ID = firstId}
+                       f.ShowDialog()
+                   End Using
+               End Sub)
+        Dim rewritten = App.Rows("Select RECEIPTNO,OLDReceiptNo,PaidAmount,TRANSNAME From PaymentDetail Where TransID=" & v.RegId & " And RPREFIX='REF' And PaymentID=" & firstId).Rows
+        Assert.Equal(1, rewritten.Count)
+        Assert.Equal(first & "|REF" & first.ToString("00000") & "|400.00|REG", String.Join("|", rewritten(0).ItemArray))
+
         Dim shown = Function(mobile As String, dept As String) Ui.Run(Function()
                                                                            list.txtMobile.Text = mobile
                                                                            list.CmbAcCat.SelectedValue = dept
