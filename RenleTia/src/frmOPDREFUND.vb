@@ -202,16 +202,17 @@ err1:
                 lPatientID = dtItem.Rows(0).Item("PatientID")
             End If
         ElseIf lSelectionTag = "O" Then
-            ' Grouping by paidamount can return one row per distinct paid amount. Only the first
-            ' row is shown.
-            StrSql = " Select ID.OPDID,PatientID,sum(Amount) as SAmt,0,sum(DISCAMT) as DAMT, sum(NETAMT) as NAMT,paidamount"
-            StrSql = StrSql & " FROM OPDDETAIL ID,SERVICEMASTER S,PaymentDetail p,OPDHeader OD "
+            ' The total is the bill's whole service total. Paid is the sum of all its receipts
+            ' (a bill can be paid in several), less refund (RPREFIX 'REF') and cancelled rows.
+            StrSql = " Select OD.OPDID,OD.PatientID,sum(Amount) as SAmt,0,sum(DISCAMT) as DAMT, sum(NETAMT) as NAMT,"
+            StrSql = StrSql & " (Select ifnull(sum(p.PaidAmount),0) From PaymentDetail p Where p.TransID=OD.OPDID and p.branchid=OD.branchid"
+            StrSql = StrSql & " and p.TRANSNAME in ('OPD','LAB') and ifnull(p.RPREFIX,'')<>'REF' and ifnull(p.cancelstatus,'N')<>'C') as paidamount"
+            StrSql = StrSql & " FROM OPDDETAIL ID,SERVICEMASTER S,OPDHeader OD "
             StrSql = StrSql & "  Where id.SERVICEID = s.SERVICEID And id.BRANCHID = s.BRANCHID "
-            StrSql = StrSql & " AND ID.BRANCHID=" & Boid & "  AND oD.OPDSRNO='" & MySqlHelper.EscapeString(pOPDSrNo) & "' "
-            StrSql = StrSql & " and id.paymentid=p.paymentid and id.branchid=p.branchid "
+            StrSql = StrSql & " AND ID.BRANCHID=@p0  AND oD.OPDSRNO=@p1 "
             StrSql = StrSql & " and od.opdid=id.opdid and od.branchid=id.branchid "
-            StrSql = StrSql & " group by  ID.OPDID,paidamount,PatientID"
-            dtItem = objFun.GetDataTable(StrSql)
+            StrSql = StrSql & " group by OD.OPDID,OD.PatientID,OD.branchid"
+            dtItem = GetTableP(StrSql, Val(Boid), pOPDSrNo)
             If dtItem.Rows.Count > 0 Then
                 lOPDId = dtItem.Rows(0).Item("OPDID")
                 txtTotalAmount.Text = objFun.CheckNullSetValue(dtItem.Rows(0).Item("SAmt"), "N")

@@ -222,6 +222,13 @@ Public Class OpdClinicTests
         Assert.Equal(1, rewritten.Count)
         Assert.Equal(first & "|REF" & first.ToString("00000") & "|400.00|REG", String.Join("|", rewritten(0).ItemArray))
 
+        ' An OPD bill paid in two receipts shows both as paid.
+        AddBill(v, Today, AddService("Plaster"), 300, 0)
+        Dim billId = CLng(App.Rows("Select OPDID From OPDHeader Where PatientID=" & v.PatientId).Rows(0)(0))
+        Exec("Insert into OPDDetail (OPDID,OPDDATE,BRANCHID,SERVICEID,QUANTITY,Rate,AMOUNT,NETAMT,CONSULTANTID,PAYMENTID) Select OPDID,OPDDATE,BRANCHID,SERVICEID,1,200,200,200,1,PAYMENTID From OPDDetail Where OPDID=" & billId)
+        AddPayment(billId, NewId("PaymentID", "PaymentDetail"), "RO" & billId, 200, Today, "OPD")
+        Assert.Equal("500.00", IssueRefund(list, 450, "optOPD", "OB" & billId))
+
         Dim shown = Function(mobile As String, dept As String) Ui.Run(Function()
                                                                            list.txtMobile.Text = mobile
                                                                            list.CmbAcCat.SelectedValue = dept
