@@ -131,9 +131,9 @@ Public Class frmOPDREFUNDS
             lFilter = lFilter & " And P.PATIENTID like '%" & SqlText(Trim(txtUHID.Text)) & "%'"
         End If
         StrSql = Replace(StrSql, " UNION", lFilter & " UNION") & lFilter
-        If Mid(cmbStatus.SelectedText, 1, 1) = "P" Then
+        If Mid(cmbStatus.Text, 1, 1) = "P" Then
             StrSql = StrSql & " AND I.Consultationdone=0 "
-        ElseIf Mid(cmbStatus.SelectedText, 1, 1) = "C" Then
+        ElseIf Mid(cmbStatus.Text, 1, 1) = "C" Then
             StrSql = StrSql & " AND I.Consultationdone=1 "
         End If
         objRs = objFun.GetDataTable(StrSql)

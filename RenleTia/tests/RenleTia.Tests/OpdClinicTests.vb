@@ -241,6 +241,17 @@ Public Class OpdClinicTests
         Assert.DoesNotContain("Refund Patient", shown("0000000000", "0"))
         Assert.Contains("Refund Patient", shown("", "1"))
         Assert.DoesNotContain("Refund Patient", shown("", "2"))
+        ' Status Consulted keeps the registration refunds of visits not yet consulted out. It is
+        ' picked in the focused combo; clicking Show Data then moves the focus off it.
+        Ui.Run(Sub()
+                   list.cmbStatus.Focus()
+                   list.cmbStatus.SelectedIndex = 1
+                   list.cmdShow.Focus()
+               End Sub)
+        mine = shown(v.Mobile, "0")
+        Assert.Contains("OB" & billId, mine)
+        Assert.DoesNotContain(v.SrNo, mine)
+        Ui.Run(Sub() list.cmbStatus.SelectedIndex = -1)
         ' An OPD bill's refund is kept to its own patient's mobile too.
         Dim other = AddVisit("Refund Other", Today, 500)
         AddBill(other, Today, AddService("Dressing"), 300, 0)
