@@ -252,8 +252,8 @@ Public Class frmStockLedger
         ' Column 0 holds the hidden ItemID, so in practice clicks arrive on column 1, the item
         ' name.
         If e.ColumnIndex = 0 Or e.ColumnIndex = 1 Then
-            ' lItemId, which filters the ledger query, is set only here, when a suggestion row is
-            ' clicked. Until then it stays 0.
+            ' lItemId, which filters the ledger query, is set here when a suggestion row is clicked,
+            ' and in DataGridView2_KeyDown when one is picked with Enter. Until then it stays 0.
             lItemId = Val(DataGridView2.Rows(e.RowIndex).Cells(0).Value)
             txtName.Text = Trim(DataGridView2.SelectedCells(1).Value)
             DataGridView2.Visible = False
@@ -265,10 +265,10 @@ Public Class frmStockLedger
     Private Sub DataGridView2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView2.KeyDown
         On Error Resume Next
 
-        Dim idx As Long
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
-            ' Enter copies the name back into txtName but does not change lItemId.
-            idx = Val(DataGridView2.SelectedCells(0).Value)
+            ' Enter, like a click, takes the highlighted row's ItemID into lItemId and copies its
+            ' name back into txtName.
+            lItemId = Val(DataGridView2.SelectedCells(0).Value)
             txtName.Text = Trim(DataGridView2.SelectedCells(1).Value)
             DataGridView1.Columns(2).Selected = True
             DataGridView2.Visible = False

@@ -145,6 +145,27 @@ Public Class StoresTests
         Assert.Equal({"Receipt Against MRN 5502 Dated " & Today.ToString("dd-MM-yyyy") & "|20|0"}, shown)
     End Sub
 
+    ''' <summary>An item picked from the suggestions with Enter, after another was clicked, is the one the ledger shows.</summary>
+    <Fact>
+    Public Sub StockLedgerShowsTheItemPickedWithEnter()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,BRANCHID) Values (9500001,'Enter Pick Lint',1),(9500002,'Enter Pick Swab',1)")
+                   objFun.SaveStrSqlFun("Insert into stitemsinwardheader (InwardID,InwardNo,InwardDate,Billno,Billdate,branchid) Values (9500001,9500001,CurDate(),5511,CurDate(),1),(9500002,9500002,CurDate(),5512,CurDate(),1)")
+                   objFun.SaveStrSqlFun("Insert into stitemsinwarddetail (InwardID,ITEMID,rate,Quantity,Amount,branchid) Values (9500001,9500001,8,20,160,1),(9500002,9500002,5,7,35,1)")
+               End Sub)
+        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
+        Dim shown = Ui.Run(Function()
+                               Search(ledger.txtName, ledger.DataGridView2, "Enter Pick Lint")
+                               ledger.txtName.Text = "Enter Pick"
+                               Raise(ledger.txtName, "OnKeyUp", New KeyEventArgs(Keys.K))
+                               ledger.DataGridView2.CurrentCell = ledger.DataGridView2.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value = "Enter Pick Swab").Cells(1)
+                               Raise(ledger.DataGridView2, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                               ledger.Button3.PerformClick()
+                               Return ledger.txtName.Text & ": " & String.Join(",", ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(4).Value))
+                           End Function)
+        Assert.Equal("Enter Pick Swab: Receipt Against MRN 5512 Dated " & Today.ToString("dd-MM-yyyy") & "|7", shown)
+    End Sub
+
     ''' <summary>A click on the BOQ button of an item with no bill yet opens its bill: a searched line with a quantity and no unit picked is saved as the item's bill, and the bill opened again shows that line and keeps it on saving.</summary>
     <Fact>
     Public Sub BoqFromTheItemListIsSavedAndKeptWhenReopened()
