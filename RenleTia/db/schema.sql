@@ -1061,7 +1061,7 @@ CREATE TABLE stitemsinwardheader (
   InwardNo decimal(18,0),
   GrandTotal decimal(18,2) DEFAULT 0,
   InwardDate date,
-  Billno decimal(18,0),
+  Billno varchar(50),
   Billdate date,
   InWardTime varchar(10),
   branchid decimal(18,0),

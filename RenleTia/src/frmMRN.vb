@@ -199,7 +199,7 @@ Public Class frmMRN
             strSQL = strSQL & " userid,edate,PartyId "
             strSQL = strSQL & "  ) values "
             strSQL = strSQL & " (" & lInvoiceID & "," & lInvoiceNo & "," & Val(lblTotalAmt.Text) & ",'" & dtpkInwardDate.Value.ToString("yyyy-MM-dd") & "',"
-            strSQL = strSQL & "  " & Val(txtBillNo.Text) & ", '" & dtpkBillDate.Value.ToString("yyyy-MM-dd") & "' , "
+            strSQL = strSQL & "  @BillNo, '" & dtpkBillDate.Value.ToString("yyyy-MM-dd") & "' , "
             strSQL = strSQL & " '" & dtpkInwardtime.Value.ToString("HH:mm") & "', "
             strSQL = strSQL & " " & Boid & ",  " & CompanyID & "," & lUserId & ",'" & Now.Date.ToString("yyyy-MM-dd") & "',"
             strSQL = strSQL & " " & Val(lblPartyID.Text) & ""
@@ -208,6 +208,8 @@ Public Class frmMRN
             cmd = New MySql.Data.MySqlClient.MySqlCommand(strSQL, adocn)
             cmd.Connection = adocn
             cmd.Transaction = Transaction
+            ' The supplier's bill number is kept as typed, letters and leading zeros included.
+            cmd.Parameters.AddWithValue("@BillNo", Trim(txtBillNo.Text))
             cmd.ExecuteNonQuery()
 
 

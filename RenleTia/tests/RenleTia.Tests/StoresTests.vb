@@ -128,6 +128,37 @@ Public Class StoresTests
         Assert.Equal({ids & "|9480001|4.00|12.50|B9"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
+    ''' <summary>A supplier bill number with letters and leading zeros is stored and shown in the ledger as typed, and a second MRN of that supplier with the same bill number is refused.</summary>
+    <Fact>
+    Public Sub MrnKeepsABillNumberWithLettersAndRefusesItTwice()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9510001,'Bill Text Gloves',1,1)")
+                   objFun.SaveStrSqlFun("Insert into supplier (PartyId,NAME) Values (9510001,'Bill Text Traders')")
+               End Sub)
+        For Each k In {1, 2}
+            Dim mrn = CType(App.OpenMenu("btnStore", "MRN"), frmMRN)
+            Ui.Run(Sub()
+                       Search(mrn.txtPartyName, mrn.DataGridView2, "Bill Text Traders")
+                       mrn.txtBillNo.Text = "INV-0042"
+                       Search(mrn.txtName, mrn.DataGridView2, "Bill Text Gloves")
+                       mrn.txtQty.Text = "3"
+                       mrn.txtRate.Text = "4"
+                       mrn.cmdAdd.PerformClick()
+                       mrn.cmdSave.PerformClick()
+                   End Sub)
+        Next
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("Supplier Bill No already exist"))
+        Dim saved = App.Rows("Select H.Billno,D.Quantity From stitemsinwardheader H,stitemsinwarddetail D Where H.InwardID=D.InwardID And H.PartyId=9510001")
+        Assert.Equal({"INV-0042|3.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
+        Dim shown = Ui.Run(Function()
+                               Search(ledger.txtName, ledger.DataGridView2, "Bill Text Gloves")
+                               ledger.Button3.PerformClick()
+                               Return ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(4).Value).ToArray()
+                           End Function)
+        Assert.Equal({"Receipt Against MRN INV-0042 Dated " & Today.ToString("dd-MM-yyyy") & "|3"}, shown)
+    End Sub
+
     ''' <summary>After one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
     <Fact>
     Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
