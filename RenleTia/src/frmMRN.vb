@@ -363,16 +363,19 @@ Public Class frmMRN
         Me.DataGridView1.Rows.Add(New String() {lSr, ItemName, BatchNo, Format(Expiry, "MM-yyyy"), pItemQty, pItemRATE, lAmt, pItemId, 0, 0, lAmt, "", pGSTID, pGSTRate, lGSTAmt _
                                                , 0, 0, lCgstPer, lCgstAmt, lSGSTPER, LSGSTAMT, lNetAmt, pMRP})
 
-        'adding the image column
-        Img = New DataGridViewImageColumn
-        Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
-            imagefiles = New Bitmap(lTmpImage)
-        End Using
-        Img.Image = imagefiles
-        DataGridView1.Columns.Add(Img)
+        ' The delete icon column is added with the first row only, after the 23 of SetGridCols, so
+        ' it is column 23, the one DataGridView1_CellContentClick1 deletes on.
+        If Not DataGridView1.Columns.Contains("img") Then
+            Img = New DataGridViewImageColumn
+            Using lTmpImage As Image = Image.FromFile(lImgFolderPath & "del.png")
+                imagefiles = New Bitmap(lTmpImage)
+            End Using
+            Img.Image = imagefiles
+            DataGridView1.Columns.Add(Img)
 
-        Img.HeaderText = "Image"
-        Img.Name = "img"
+            Img.HeaderText = "Image"
+            Img.Name = "img"
+        End If
 
         SetGridColWidth()
         Me.DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
@@ -791,7 +794,7 @@ ErrPart:
 
     Private Sub DataGridView1_CellContentClick1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
-        If e.ColumnIndex = 24 Then
+        If e.ColumnIndex = 23 Then
             If MessageBox.Show("Do you want to delete this row ?", "Delete", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 DataGridView1.Rows.RemoveAt(DataGridView1.SelectedRows(0).Index)
                 CalListTotal()

@@ -159,6 +159,32 @@ Public Class StoresTests
         Assert.Equal({"Receipt Against MRN INV-0042 Dated " & Today.ToString("dd-MM-yyyy") & "|3"}, shown)
     End Sub
 
+    ''' <summary>A click on the delete icon of an MRN line, answered Yes, removes that line and its amount; the grid keeps one icon column however many lines it has.</summary>
+    <Fact>
+    Public Sub MrnLineIsDeletedWithItsIcon()
+        Ui.Run(Sub() objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9520001,'Icon Splint',1,1),(9520002,'Icon Sling',1,1)"))
+        Dim mrn = CType(App.OpenMenu("btnStore", "MRN"), frmMRN)
+        Ui.Answer("delete this row", DialogResult.Yes)
+        Dim shown = Ui.Run(Function()
+                               For Each item In {"Icon Splint", "Icon Sling"}
+                                   Search(mrn.txtName, mrn.DataGridView2, item)
+                                   mrn.txtQty.Text = "2"
+                                   mrn.txtRate.Text = If(item = "Icon Splint", "10", "7")
+                                   mrn.cmdAdd.PerformClick()
+                               Next
+                               Dim grid = mrn.DataGridView1
+                               Dim columns = grid.ColumnCount
+                               grid.FirstDisplayedScrollingColumnIndex = 23
+                               Dim cell = grid.GetCellDisplayRectangle(23, 1, False)
+                               Dim at As New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)
+                               Raise(grid, "OnMouseDown", at)
+                               Raise(grid, "OnMouseUp", at)
+                               Raise(grid, "OnMouseClick", at)
+                               Return columns & "|" & String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value)) & "|" & mrn.lblNet.Text
+                           End Function)
+        Assert.Equal("24|Icon Splint|20.00", shown)
+    End Sub
+
     ''' <summary>After one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
     <Fact>
     Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
