@@ -1068,7 +1068,9 @@ CREATE TABLE stitemsinwardheader (
   COMPANYID decimal(18,0),
   userid decimal(18,0),
   edate datetime,
-  PartyId decimal(18,0)
+  PartyId decimal(18,0),
+  CancelKOT int DEFAULT 0,
+  CancelKOTRemarks varchar(250)
 );
 CREATE TABLE stitemsinwarddetail (
   InwardID decimal(18,0),

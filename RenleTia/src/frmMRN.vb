@@ -474,11 +474,12 @@ Public Class frmMRN
             Exit Sub
         End If
         Try
-            lInvoiceID = objFun.GetNextIdbyTable("INVOICEID", "SALEHEADER", "")
-            lInvoiceNo = objFun.GetNextIdbyTable("INVOICENO", "SALEHEADER", "")
-            lSQL = "Update SALEHEADER Set CancelKOT=1  ,CancelKOTRemarks='" & MySqlHelper.EscapeString(sReasone) & "'"
-            lSQL = lSQL & " Where Branchid=" & Boid & " And KOTID=" & Id & ""
-            objFun.SaveStrSqlFun(lSQL)
+            ' The receipt opened for edit (Id is its InwardID) is marked cancelled, and the stock
+            ' ledger, stock summary and purchase list leave it out. A new receipt has no stored row.
+            lSQL = "Update STITEMSINWARDHEADER Set CancelKOT=1  ,CancelKOTRemarks=@p0"
+            lSQL = lSQL & " Where Branchid=@p1 And InwardID=@p2"
+            lSQL = SaveSqlP(lSQL, sReasone, Boid, Id)
+            If lSQL <> "" Then Throw New Exception(lSQL)
             MsgBox("Order Cancelled")
             Me.Close()
         Catch ex As Exception

@@ -30,9 +30,9 @@ Public Class frmPurchaseList
         StrSql = "SELECT Sh.InwardID,InwardNo as MRN_No,InwardDate as MRN_Date,'' AS NAME,Billno,Billdate,Amt as Amount,GST,GrandTotal as Bill_Amt"
         StrSql = StrSql & " FROM STITEMSINWARDHEADER Sh,"
         ' Detail lines are summed once per InwardID and inner-joined to the header, so a receipt
-        ' with no detail lines is not listed.
+        ' with no detail lines is not listed. Nor is a cancelled one (CancelKOT=1).
         StrSql = StrSql & " ( SELECT InwardID,sum(Amount) as Amt,SUM(GSTamt) AS GSt FROM  STITEMSINWARDDETAIL GROUP BY INWARDID) AS SD"
-        StrSql = StrSql & "  WHERE Sh.InwardId = SD.InwardID "
+        StrSql = StrSql & "  WHERE Sh.InwardId = SD.InwardID AND Sh.CancelKOT=0 "
         ' Both dates are compared as 'yyyy-MM-dd' text, so time of day is ignored and both ends
         ' are inclusive: From = To = today keeps a receipt dated today at 23:59.
         StrSql = StrSql & " AND DATE_FORMAT(InwardDate,'%Y-%m-%d')>='" & Format(dtpkFrom.Value, "yyyy-MM-dd") & "' "

@@ -33,7 +33,8 @@ Public Class frmStockLedger
         DataGridView1.Columns.Clear()
         ssql = "SELECT Sh.InwardID AS ACCOUNTID,0 As OpBal,Billno AS VoucherNo,DATE_FORMAT(Billdate , '%d-%m-%Y') as VDate ,qty AS DrAmt,0 AS CrAmt FROM STITEMSINWARDHEADER Sh, "
         ssql = ssql & " ( SELECT InwardID,SUM(Quantity) AS Qty FROM  STITEMSINWARDDETAIL Where   itemid=" & lItemId & " GROUP BY INWARDID) AS SD  "
-        ssql = ssql & " WHERE Sh.InwardId = SD.InwardID   "
+        ' A cancelled receipt (CancelKOT=1) brings nothing into stock.
+        ssql = ssql & " WHERE Sh.InwardId = SD.InwardID AND Sh.CancelKOT=0 "
         ' Both sides are 'yyyy-MM-dd' text, which sorts the same as the dates do. Dropping the
         ' time makes both ends inclusive for the whole day, so an inward at 18:00 on the end date
         ' still counts.

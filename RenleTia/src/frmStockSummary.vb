@@ -37,8 +37,9 @@ Public Class frmStockSummary
         ' UNION ALL keeps both rows even when an item's receipt and sale totals happen to be
         ' equal. Each side puts 0 in the other column, so the outer SUM keeps receipts and issues
         ' apart.
+        ' The lines of a cancelled receipt (CancelKOT=1) are not received.
         strSql = strSql & " SELECT ID.ITEMID,SUM(Quantity) AS rQty,0 AS IQty FROM  STITEMSINWARDDETAIL ID "
-        strSql = strSql & " GROUP BY ID.ITEMID"
+        strSql = strSql & " WHERE ID.InwardID NOT IN (SELECT InwardID FROM STITEMSINWARDHEADER WHERE CancelKOT=1) GROUP BY ID.ITEMID"
         strSql = strSql & "          UNION ALL "
         strSql = strSql & "          SELECT SD.ITEMID,0,SUM(qty) AS IQty FROM  SALEDETAIL SD "
         strSql = strSql & "         GROUP BY SD.ITEMID   "

@@ -185,6 +185,46 @@ Public Class StoresTests
         Assert.Equal("24|Icon Splint|20.00", shown)
     End Sub
 
+    ''' <summary>An MRN opened again and cancelled with a reason is marked cancelled with that reason, and the stock ledger, the stock summary and the purchase list leave it out.</summary>
+    <Fact>
+    Public Sub MrnCancelledFromItsFormLeavesTheStockAndThePurchaseList()
+        Ui.Run(Sub()
+                   objFun.SaveStrSqlFun("Insert into itemsmaster (ITEMID,ITEMNAME,GSTID,BRANCHID) Values (9530001,'Cancel Crepe',1,1)")
+                   objFun.SaveStrSqlFun("Insert into stitemsinwardheader (InwardID,InwardNo,InwardDate,Billno,Billdate,InWardTime,branchid) Values (9530001,9530001,CurDate(),5531,CurDate(),'10:00',1),(9530002,9530002,CurDate(),5532,CurDate(),'11:00',1)")
+                   objFun.SaveStrSqlFun("Insert into stitemsinwarddetail (InwardID,ITEMID,rate,Quantity,Amount,GSTID,Expiry,branchid) Values (9530001,9530001,8,20,160,1,CurDate(),1),(9530002,9530001,5,7,35,1,CurDate(),1)")
+               End Sub)
+        Ui.Answer("Are you sure to cancel", DialogResult.Yes)
+        Ui.OnDialog(Of Form)(Sub(f)
+                                 f.Controls.OfType(Of TextBox)().First().Text = "Wrong supplier"
+                                 f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                             End Sub)
+        Ui.Run(Sub()
+                   Dim f As New frmMRN With {.Mode = 2, .Id = 9530002}
+                   f.Show()
+                   f.Button8.PerformClick()
+               End Sub)
+        Assert.Contains("Order Cancelled", Ui.Messages)
+        Dim saved = App.Rows("Select InwardID,CancelKOT,CancelKOTRemarks From stitemsinwardheader Where InwardID In (9530001,9530002) Order by InwardID")
+        Assert.Equal({"9530001|0|", "9530002|1|Wrong supplier"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
+        Dim inLedger = Ui.Run(Function()
+                                  Search(ledger.txtName, ledger.DataGridView2, "Cancel Crepe")
+                                  ledger.Button3.PerformClick()
+                                  Return ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(4).Value).ToArray()
+                              End Function)
+        Assert.Equal({"Receipt Against MRN 5531 Dated " & Today.ToString("dd-MM-yyyy") & "|20"}, inLedger)
+        Dim summary = CType(App.OpenMenu("btnStore", "Stock Summary"), frmStockSummary)
+        Dim inSummary = Ui.Run(Function()
+                                   summary.Button3.PerformClick()
+                                   Return summary.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells(0).Value = "9530001").Select(Function(r) r.Cells(2).Value & "|" & r.Cells(3).Value).ToArray()
+                               End Function)
+        Assert.Equal({"Cancel Crepe|20"}, inSummary)
+        Dim list = CType(App.OpenMenu("btnStore", "Purchase List"), frmPurchaseList)
+        Dim listed = Ui.Run(Function() list.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Billno").Value)).ToArray())
+        Assert.Contains("5531", listed)
+        Assert.DoesNotContain("5532", listed)
+    End Sub
+
     ''' <summary>After one MRN the ledger shows its receipt and no issue that no transaction made.</summary>
     <Fact>
     Public Sub StockLedgerAfterOneMrnShowsOnlyItsReceipt()
