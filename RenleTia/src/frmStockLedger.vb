@@ -140,6 +140,9 @@ Public Class frmStockLedger
         Dim row As String() = New String(6) {lSr, pVDate, pParticulars, pPartName, pDrAmt, pCrAmt, pbalanceAmt}
 
         DataGridView1.Rows.Add(row)
+        ' SetGridRowHeight measures DefaultCellStyle's font: given the rows' own (Segoe UI 9.75),
+        ' the rows are tall enough for their padding and text, which Mono otherwise leaves blank.
+        DataGridView1.DefaultCellStyle.Font = DataGridView1.RowsDefaultCellStyle.Font
         objFun.SetGridRowHeight(DataGridView1)
 
         DataGridView1.CellBorderStyle = DataGridViewCellBorderStyle.None
