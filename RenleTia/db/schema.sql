@@ -638,7 +638,8 @@ CREATE TABLE ipdadvreg (
   deptid decimal(18,0),
   ADVREGSRNO varchar(20),
   ADVCANCEL int DEFAULT 0,
-  IPDID decimal(18,0) DEFAULT 0
+  IPDID decimal(18,0) DEFAULT 0,
+  IPDTYPE decimal(18,0) DEFAULT 0
 );
 CREATE TABLE ipdroomdetail (
   IPDID decimal(18,0),

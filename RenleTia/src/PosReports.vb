@@ -336,6 +336,10 @@ Module PosReports
         cmd.CommandText = str
         cmd.ExecuteNonQuery()
 
+        str = "Alter table ipdadvreg Add IPDTYPE decimal(18,0) Default 0 "
+        cmd.CommandText = str
+        cmd.ExecuteNonQuery()
+
         ' End terminates the whole application as soon as this box is closed. Nothing after this
         ' call runs, and control never returns to the caller.
         MsgBox("Statement Executed Sucessfully" & vbCrLf & " Please re-Start Software", MsgBoxStyle.Information)

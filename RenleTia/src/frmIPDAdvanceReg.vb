@@ -530,7 +530,7 @@ L0:
         StrSql = StrSql & " EDATE, SURGIONID,  "
 
         StrSql = StrSql & " DEPTID,"
-        StrSql = StrSql & " ADVREGSRNO"
+        StrSql = StrSql & " ADVREGSRNO,IPDTYPE"
         StrSql = StrSql & " "
 
         StrSql = StrSql & "    )"
@@ -545,10 +545,11 @@ L0:
         StrSql = StrSql & " " & Val(tcDept.SelectedValue) & ","
         ' The serial is "Adv" followed by lIPDNo as padded to 5 by objFun.Pad. The closing message
         ' builds its number the same way, so change both together.
-        StrSql = StrSql & " 'Adv" & Trim(objFun.Pad(lIPDNo, 5, "L", "0")) & "'"
+        StrSql = StrSql & " 'Adv" & Trim(objFun.Pad(lIPDNo, 5, "L", "0")) & "',@IPDType"
         StrSql = StrSql & ")"
 
         cmd.CommandText = StrSql
+        cmd.Parameters.AddWithValue("@IPDType", Val(tcIPDType.SelectedValue))
         cmd.ExecuteNonQuery()
         ' The SMS goes out only after Commit, so a failed save never texts the patient. Only new
         ' bookings (frmMode 1) are texted, and edits send nothing.
@@ -702,7 +703,7 @@ L0:
 
         If frmMode = 2 Then
             ' lIPDID is the booking's AdvRegID. Its patient fills the form, and its number, dates,
-            ' doctors and department are what the save reinserts.
+            ' doctors, department and IPD type are what the save reinserts.
             Dim dtAdv As DataTable = GetTableP("Select * From IPDAdvReg Where Branchid=@p0 And AdvRegID=@p1", Boid, lIPDID)
             If dtAdv.Rows.Count > 0 Then
                 ShowPatientInfoOnly(dtAdv.Rows(0)("PatientID"))
@@ -714,6 +715,7 @@ L0:
                 tcReferedBy.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("RefDrID"), "N")
                 tcSurgion.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("SurgionID"), "N")
                 tcDept.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("DeptID"), "N")
+                tcIPDType.SelectedValue = objFun.CheckNullSetValue(dtAdv.Rows(0)("IPDTYPE"), "N")
             End If
         Else
 

@@ -80,6 +80,7 @@ Public Class IpdTests
         Dim list = CType(App.OpenMenu("btnIPD", "Advance Admission"), frmIPDAdvRegList)
         Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
                                              FillBooking(f, "9171000001", "Booked", "40")
+                                             Pick(f.tcIPDType, "Emergency")
                                              f.dtpkBookDate.Value = Today.AddDays(3)
                                              f.Button1.PerformClick()
                                          End Sub)
@@ -92,8 +93,8 @@ Public Class IpdTests
                                Return {row.Cells(4).Value, row.Cells(6).Value, row.Cells(7).Value, row.Cells(8).Value}
                            End Function)
         Assert.Equal({Today.AddDays(3).ToString("dd-MM-yyyy"), "9171000001", "General", "Dr. Duty Doctor"}, shown)
-        Dim booking = App.Rows("Select A.ADVREGSRNO,A.IPDID,P.PatientName,P.PatientID From ipdadvreg A,patientmaster P Where A.PatientID=P.PatientID And P.MobileNo='9171000001'")
-        Assert.Equal({"Ipd Booked", "0"}, {booking.Rows(0)("PatientName"), booking.Rows(0)("IPDID").ToString()})
+        Dim booking = App.Rows("Select A.ADVREGSRNO,A.IPDID,A.IPDTYPE,P.PatientName,P.PatientID From ipdadvreg A,patientmaster P Where A.PatientID=P.PatientID And P.MobileNo='9171000001'")
+        Assert.Equal({"Ipd Booked", "0", "2"}, {booking.Rows(0)("PatientName"), booking.Rows(0)("IPDID").ToString(), booking.Rows(0)("IPDTYPE").ToString()})
         ' The new patient's id comes from the counter registrations and admissions draw theirs from, so no two patients share one.
         Assert.Equal(CompanyCode & Value("Select EmpID From idcontrol").PadLeft(4, "0"c), booking.Rows(0)("PatientID").ToString())
         Assert.Contains(Ui.Messages, Function(m) m.Contains("Advance Registration Number ADv" & Mid(booking.Rows(0)("ADVREGSRNO"), 4)))
@@ -114,19 +115,19 @@ Public Class IpdTests
         Assert.Equal("0", Value("Select count(*) From patientmaster Where MobileNo=9171000002"))
     End Sub
 
-    ''' <summary>A booking opened for edit shows its patient and is saved again under its own id and number, with its dates, doctors and department.</summary>
+    ''' <summary>A booking opened for edit shows its patient and IPD type and is saved again under its own id and number, with its dates, doctors, department and IPD type.</summary>
     <Fact>
     Public Sub AdvanceBookingOpenedForEditKeepsItsNumberAndData()
         Exec("Insert into patientmaster (PatientID,PREFIX,FirstName,LastName,PatientName,AGEYRS,SEX,MobileNo,BRANCHID) Values (9169001,'Mr.','Ipd','Edited','Ipd Edited',50,'M',9169000001,1)")
-        Exec("Insert into ipdadvreg (ADVREGID,ADVREGNO,ADVREGDATE,BOOKDATE,PatientID,REFDRID,CONSULTANTID,SURGIONID,deptid,Branchid,ADVREGSRNO,IPDID) Values (9169001,9169,'2026-01-05','2026-01-20',9169001,1,1,1,2,1,'Adv09169',0)")
+        Exec("Insert into ipdadvreg (ADVREGID,ADVREGNO,ADVREGDATE,BOOKDATE,PatientID,REFDRID,CONSULTANTID,SURGIONID,deptid,Branchid,ADVREGSRNO,IPDID,IPDTYPE) Values (9169001,9169,'2026-01-05','2026-01-20',9169001,1,1,1,2,1,'Adv09169',0,2)")
         Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
                                              Assert.Equal("Ipd Edited", f.txtFirstName.Text & " " & f.txtLastName.Text)
-                                             Pick(f.tcIPDType, "General")
+                                             Assert.Equal("Emergency", f.tcIPDType.Text)
                                              f.Button1.PerformClick()
                                          End Sub)
         Ui.Answer("Advance Registration Number", DialogResult.OK)
         Ui.Run(Sub() Call New frmIPDAdvanceReg With {.frmMode = 2, .lIPDID = 9169001}.ShowDialog())
-        Assert.Equal("9169|Adv09169|2026-01-05|2026-01-20|9169001|1|1|1|2", Value("Select group_concat(concat_ws('|',ADVREGNO,ADVREGSRNO,ADVREGDATE,BOOKDATE,PatientID,REFDRID,CONSULTANTID,SURGIONID,deptid)) From ipdadvreg Where ADVREGID=9169001"))
+        Assert.Equal("9169|Adv09169|2026-01-05|2026-01-20|9169001|1|1|1|2|2", Value("Select group_concat(concat_ws('|',ADVREGNO,ADVREGSRNO,ADVREGDATE,BOOKDATE,PatientID,REFDRID,CONSULTANTID,SURGIONID,deptid,IPDTYPE)) From ipdadvreg Where ADVREGID=9169001"))
     End Sub
 
     ''' <summary>A save that fails (an age too large for a number) is undone and told; the next save books the patient.</summary>
