@@ -167,7 +167,7 @@ Partial Public Class frmIPDAddmission
 
         If lSearch = True And Len(txtMobile.Text) = 10 Then
 
-            StrSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text)
+            StrSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & " And Branchid=" & Boid
             If objFun.GetTableRecordCountByQuery(StrSql) > 0 Then
                 ShowPatientData()
             End If
@@ -184,7 +184,7 @@ Partial Public Class frmIPDAddmission
         StrSql = StrSql & " CONCAT_WS( '-',P.AGEYRS,P.PATIENTAGEMONTHS,P.PATIENTAGEDAYS) AS PAge,  P.SEX AS Gender,ADDRESS1,  "
         StrSql = StrSql & " CITYNAME, P.dob, P.PATIENTEMAIL"
         StrSql = StrSql & " FROM PatientMaster P "
-        StrSql = StrSql & " WHERE MobileNo =" & Val(txtMobile.Text) & ""
+        StrSql = StrSql & " WHERE MobileNo =" & Val(txtMobile.Text) & " And P.Branchid=" & Boid
         StrSql = StrSql & " "
         frm = New frmPatientMatchingRecords
         frm.lStrSql = StrSql

@@ -583,9 +583,8 @@ L0:
         Dim vSql As String
         If lSearch = True And Len(txtMobile.Text) = 10 Then
             ' MobileNo is compared as a number, so leading zeros drop: "0987654321" matches
-            ' 987654321. This count has no branch filter, so a patient from any branch opens the
-            ' picker.
-            vSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text)
+            ' 987654321. Only this branch's patients count, as the picker lists only them.
+            vSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & " And Branchid=" & Boid
             If objFun.GetTableRecordCountByQuery(vSql) > 0 Then
 
                 ShowPatientData()
@@ -660,8 +659,9 @@ L0:
         MsgBox(Err.Description)
     End Sub
     ''' <summary>
-    ''' Lists every patient with this mobile number and takes the picker's lRegId as the patient id,
-    ''' since the UHID column holds PatientId.
+    ''' Lists this branch's patients with this mobile number, as the loaders below read only this
+    ''' branch's, and takes the picker's lRegId as the patient id, since the UHID column holds
+    ''' PatientId.
     ''' </summary>
     Private Sub ShowPatientData()
         Dim vSql As String
@@ -671,7 +671,7 @@ L0:
         vSql = vSql & " CONCAT_WS( '-',P.AGEYRS,P.PATIENTAGEMONTHS,P.PATIENTAGEDAYS) AS PAge,  P.SEX AS Gender,ADDRESS1,  "
         vSql = vSql & " CITYNAME, P.dob, P.PATIENTEMAIL"
         vSql = vSql & " FROM PatientMaster P "
-        vSql = vSql & " WHERE MobileNo =" & Val(txtMobile.Text)
+        vSql = vSql & " WHERE MobileNo =" & Val(txtMobile.Text) & " And P.Branchid=" & Boid
         vSql = vSql & " "
 
         Dim frmShowList As New frmPatientMatchingRecords

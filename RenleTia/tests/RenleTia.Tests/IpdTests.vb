@@ -75,11 +75,21 @@ Public Class IpdTests
         Pick(f.tcSurgion, "Duty Doctor")
     End Sub
 
+    ''' <summary>A new patient's booking is listed; a patient of another branch with the same mobile number is not offered for it.</summary>
     <Fact>
     Public Sub AdvanceBookingForANewPatientIsListedAsPending()
+        Exec("Insert into patientmaster (PatientID,PREFIX,PatientName,AGEYRS,SEX,MobileNo,BRANCHID) Values (9171901,'Mr.','Ipd Elsewhere',60,'M',9171000001,2)")
         Dim list = CType(App.OpenMenu("btnIPD", "Advance Admission"), frmIPDAdvRegList)
+        Dim offered As New List(Of String)
+        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(m)
+                                                      offered.AddRange(m.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                                      m.DialogResult = DialogResult.Cancel
+                                                  End Sub)
         Ui.OnDialog(Of frmIPDAdvanceReg)(Sub(f)
                                              FillBooking(f, "9171000001", "Booked", "40")
+                                             Raise(f.txtMobile, "OnLostFocus", EventArgs.Empty)
+                                             ' The other branch's patient is not offered.
+                                             Assert.Empty(offered)
                                              Pick(f.tcIPDType, "Emergency")
                                              f.dtpkBookDate.Value = Today.AddDays(3)
                                              f.Button1.PerformClick()
@@ -162,8 +172,13 @@ Public Class IpdTests
         Exec("Insert into roommaster (ROOMID,ROOMNAME,ROOMRATE,NOTINUSE,BRANCHID) Values (9172001,'Ipd Room 21',1200,0,1),(9172002,'Ipd Room 22',800,0,1)")
         Exec("Insert into patientmaster (PatientID,PREFIX,FirstName,LastName,PatientName,AGEYRS,SEX,MobileNo,GPREGIX,GARDIANNAME,ADDRESS1,BRANCHID) Values (9172001,'Mrs.','Ipd','Mother','Ipd Mother',30,'F',9172000001,'W/o','Ipd Father','Ward Road',1)")
         Exec("Insert into ipdadvreg (ADVREGID,ADVREGNO,PatientID,CONSULTANTID,deptid,Branchid,IPDID) Values (9172001,9172001,9172001,1,1,1,0)")
+        Exec("Insert into patientmaster (PatientID,PREFIX,PatientName,AGEYRS,SEX,MobileNo,BRANCHID) Values (9172901,'Mrs.','Ipd Elsewhere',60,'F',9172000001,2)")
         Dim f = CType(App.OpenMenu("btnIPD", "IPD Admission"), frmIPDAddmission)
-        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(m) m.cmdSelect.PerformClick())
+        Dim offered As New List(Of String)
+        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(m)
+                                                      offered.AddRange(m.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                                      m.cmdSelect.PerformClick()
+                                                  End Sub)
         Ui.Answer("IPD Number", DialogResult.OK)
         Ui.Run(Sub()
                    ' Leaving the mobile box looks the number up.
@@ -175,6 +190,8 @@ Public Class IpdTests
                    FillAdmission(f, "Ipd Room 21")
                    f.Button1.PerformClick()
                End Sub)
+        ' Only this branch's patient with the number is offered.
+        Assert.Equal({"9172001"}, offered)
         Dim booked = App.Rows("Select IPDID,ROOMID,AdvRegID,OLDIPDNO From ipdheader Where PatientID=9172001").Rows(0)
         Assert.Equal({"9172001", "9172001"}, {booked("ROOMID").ToString(), booked("AdvRegID").ToString()})
         Assert.Equal(booked("IPDID").ToString(), Value("Select IPDID From ipdadvreg Where ADVREGID=9172001"))
