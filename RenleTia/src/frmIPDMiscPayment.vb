@@ -94,9 +94,9 @@ Public Class frmIPDMiscPayment
     End Sub
 
     ''' <summary>
-    ''' pPaidAmt is an Integer, so a Val result is rounded on the way in; 150.75 is stored as 151.
+    ''' pPaidAmt is a Double, so an amount is kept as typed: 150.75 is stored as 150.75.
     ''' </summary>
-    Private Sub FillPytGrid(ByVal lSr As Integer, pPayModeID As Integer, pPayMode As String, pPaidAmt As Integer, pChqNo As Long, pChDt As Date, pCardNo As String, pCardHolderName As String, pCardExpiry As String)
+    Private Sub FillPytGrid(ByVal lSr As Integer, pPayModeID As Integer, pPayMode As String, pPaidAmt As Double, pChqNo As Long, pChDt As Date, pCardNo As String, pCardHolderName As String, pCardExpiry As String)
         On Error Resume Next
         DataGridView3.ColumnCount = 4
         DataGridView3.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells

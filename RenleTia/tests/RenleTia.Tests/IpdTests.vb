@@ -353,6 +353,9 @@ Public Class IpdTests
                                               Pick(p.ComboBox1, "Cash")
                                               p.txtPytPaidAmt.Text = "2000"
                                               p.cmdAddtoGrid.PerformClick()
+                                              p.txtPytPaidAmt.Text = "150.75"
+                                              p.cmdAddtoGrid.PerformClick()
+                                              Assert.Equal("2150.75", p.txtGrdPytTotal.Text)
                                               p.cmdPaid.PerformClick()
                                               p.txtPaymentRemarks.Text = "Ipd advance"
                                               p.cmdPaid.PerformClick()
@@ -361,8 +364,9 @@ Public Class IpdTests
                    d.TabControl1.SelectedTab = d.TabPage2
                    d.Button3.PerformClick()
                End Sub)
-        Assert.Equal("2000.00|1|IPD|Ipd advance", Value("Select concat_ws('|',PaidAmount,PAYMENTMODEID,TRANSNAME,PYTREMARKS) From paymentdetail Where TransID=9176001"))
-        Assert.Equal("2000.00|-2000.00", Value("Select concat_ws('|',PAIDAMT,IPDBALAMT) From ipdheader Where IPDID=9176001"))
+        ' An amount with a fraction is paid as typed, not rounded.
+        Assert.Equal("150.75|1|IPD|Ipd advance,2000.00|1|IPD|Ipd advance", Value("Select group_concat(concat_ws('|',PaidAmount,PAYMENTMODEID,TRANSNAME,PYTREMARKS) Order by PaidAmount) From paymentdetail Where TransID=9176001"))
+        Assert.Equal("2150.75|-2150.75", Value("Select concat_ws('|',PAIDAMT,IPDBALAMT) From ipdheader Where IPDID=9176001"))
         Assert.Equal({"Payment Remarks not given", "Payment Posted ", "IPD information updated"}, Ui.Messages)
     End Sub
 
