@@ -692,8 +692,8 @@ ErrHand:
         PanelPyt.Hide()
     End Sub
     ''' <summary>
-    ''' Only positive amounts become payment rows. FillPytGrid takes the amount as Integer, so
-    ''' 250.75 becomes 251.
+    ''' Only positive amounts become payment rows. FillPytGrid takes the amount as Double, so
+    ''' 250.75 stays 250.75.
     ''' </summary>
     Private Sub cmdAddtoGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddtoGrid.Click
         If Val(txtPytPaidAmt.Text) > 0 Then
@@ -708,7 +708,7 @@ ErrHand:
     ''' 4.
     ''' </summary>
     Private Sub FillPytGrid(ByVal lSr As Integer, ByVal pPayModeID As Integer, _
-                                ByVal pPayMode As String, ByVal pPaidAmt As Integer)
+                                ByVal pPayMode As String, ByVal pPaidAmt As Double)
         On Error Resume Next
         Dim sptmp As DataGridViewImageColumn
         ' Setting ColumnCount to 4 removes the image column added by the previous call before a

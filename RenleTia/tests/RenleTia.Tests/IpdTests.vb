@@ -322,7 +322,7 @@ Public Class IpdTests
                                           b.cmdAdd.PerformClick()
                                           b.Button4.PerformClick()
                                           Pick(b.ComboBox1, "Cash")
-                                          b.txtPytPaidAmt.Text = "300"
+                                          b.txtPytPaidAmt.Text = "299.50"
                                           b.cmdAddtoGrid.PerformClick()
                                           b.cmdPaid.PerformClick()
                                           b.cmdSave.PerformClick()
@@ -341,8 +341,9 @@ Public Class IpdTests
                    d.cmdLabOrder.PerformClick()
                End Sub)
         Dim lines = App.Rows("Select concat_ws('|',D.SERVICEID,D.quantity,D.NETAMT,P.PaidAmount,P.TRANSNAME,P.IPDLabBilling) From ipddetail D,paymentdetail P Where D.PaymentID=P.PAYMENTID And D.IPDID=9175001 Order by P.PAYMENTID")
-        Assert.Equal({"9175001|2.00|1000.00|0.00|IPD|0", "9175001|1.00|300.00|300.00|IPD|0", "9175002|1.00|120.00|0.00|LAB|1"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
-        Assert.Equal("1420.00|300.00|1120.00", Value("Select concat_ws('|',IPDAmt,PAIDAMT,IPDBALAMT) From ipdheader Where IPDID=9175001"))
+        ' The payment with a fraction is saved as typed, not rounded.
+        Assert.Equal({"9175001|2.00|1000.00|0.00|IPD|0", "9175001|1.00|300.00|299.50|IPD|0", "9175002|1.00|120.00|0.00|LAB|1"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+        Assert.Equal("1420.00|299.50|1120.50", Value("Select concat_ws('|',IPDAmt,PAIDAMT,IPDBALAMT) From ipdheader Where IPDID=9175001"))
     End Sub
 
     <Fact>
