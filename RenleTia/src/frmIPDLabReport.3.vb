@@ -294,7 +294,7 @@ Partial Public Class frmIPDLabReport
         lStrSql += " FROM PatientMaster P "
         ' Val makes an empty box search for MobileNo = 0, and it drops anything after the leading
         ' digits.
-        lStrSql += " WHERE MobileNo =" & Val(txtMobile.Text)
+        lStrSql += " WHERE MobileNo =" & Val(txtMobile.Text) & " And P.Branchid=" & Boid
         lStrSql += " "
 
         Dim FRef As New frmPatientMatchingRecords
@@ -313,10 +313,19 @@ Partial Public Class frmIPDLabReport
             If lRegId > 0 Then
                 ShowRegistration(0, lPatientID)
             Else
-                ShowPatientInfoOnly(lPatientID)
+                ShowPatientInfoOnly(PatientIPDID(lPatientID))
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' The admission ShowPatientInfoOnly loads for a patient chosen by mobile number or search: the
+    ''' one still open (not discharged) in this branch, else the latest; 0 when there is none.
+    ''' </summary>
+    Private Function PatientIPDID(ByVal pPatientID As Long) As Long
+        Dim dt As DataTable = GetTableP("Select IPDID From IPDHeader Where PatientID=@p0 And Branchid=@p1 Order by ifnull(DISCHARGEFLAG,'N')='N' Desc, IPDID Desc Limit 1", pPatientID, Boid)
+        If dt.Rows.Count = 0 Then Return 0
+        Return dt.Rows(0)("IPDID")
+    End Function
     ''' <summary>
     ''' These are inner joins across six tables in the same branch. If the admission's panel,
     ''' consultant, IPD type or department is missing, no row comes back and the fields are left as

@@ -84,7 +84,7 @@ L0:
         If lRegId > 0 Then Exit Sub
         If Len(Trim(txtMobile.Text)) = 10 And Len(txtPatientID.Text) = 0 Then
             Dim lSubQrystr As String
-            lSubQrystr = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text)
+            lSubQrystr = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & " And Branchid=" & Boid
             If objFun.GetTableRecordCountByQuery(lSubQrystr) > 0 Then
                 ShowPatientData()
             End If
@@ -214,7 +214,7 @@ L0:
         objFrm.Dispose()
         txtPatientID.Text = lSingleSearchId
         txtSearch.Text = lSingleSearchName
-        ShowPatientInfoOnly(lSingleSearchId)
+        ShowPatientInfoOnly(PatientIPDID(lSingleSearchId))
         txtDept.Focus()
     End Sub
 

@@ -219,6 +219,52 @@ Public Class LabTests
         Assert.Equal({"3.80", "47.00"}, BoldResults(pdf))
     End Sub
 
+    ''' <summary>
+    ''' The IPD lab report's mobile number and search boxes load the chosen patient with their open
+    ''' admission; a patient of another branch with the same number is not offered.
+    ''' </summary>
+    <Fact>
+    Public Sub IpdLabReportLoadsAPatientFoundByMobileOrSearchWithTheirOpenAdmission()
+        Dim key = Unique()
+        Dim mobile = "9184" & key.Substring(0, 6)
+        ' The patient's id is none of the admissions' ids, which come from the key counter.
+        Dim patient = 9184001
+        Insert("patientmaster", "", "PatientID,prefix,FIRSTNAME,LASTNAME,PatientName,AGEYRS,SEX,ADDRESS1,MobileNo,BRANCHID", patient, "Mr.", "Mohan", key, "Mohan " & key, 40, "M", "Main Road", mobile, 1)
+        Insert("patientmaster", "", "PatientID,prefix,FIRSTNAME,PatientName,AGEYRS,SEX,ADDRESS1,MobileNo,BRANCHID", 9184002, "Mr.", "Elsewhere", "Elsewhere " & key, 60, "M", "Far Road", mobile, 2)
+        ' An earlier stay in General, discharged, then the open one in Laboratory.
+        For Each stay In {"1 Y", "2 N"}
+            Dim p = stay.Split(" "c)
+            Dim ipd = Ui.Run(Function() objFun.GetNextId("KeyIdValue"))
+            Insert("ipdheader", "", "IPDID,IPDNO,IPDdate,ADMISSIONDATE,PatientID,AGEYRS,REFDRID,PANELID,DRINCHARGEID,BRANCHID,IPDTYPE,deptid,INSURANCEID,OLDIPDNO,cFyID,IPDCANCELSTATUS,DISCHARGEFLAG",
+                   ipd, ipd, Today, Today, patient, 40, 1, 1, 1, 1, 1, p(0), 1, "IP" & ipd, 0, 0, p(1))
+        Next
+        Dim offered As New List(Of String)
+        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(m)
+                                                      offered.AddRange(m.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                                      m.cmdSelect.PerformClick()
+                                                  End Sub)
+        Ui.OnDialog(Of frmSearchSingleItem)(Sub(s)
+                                                Raise(s.txtName, "OnKeyUp", New KeyEventArgs(Keys.N))
+                                                s.DataGridView2.CurrentCell = s.DataGridView2.Rows(RowWith(s.DataGridView2, 0, patient)).Cells(1)
+                                                Raise(s.DataGridView2, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                            End Sub)
+        Dim shown = Ui.Run(Function()
+                               Dim byMobile As New frmIPDLabReport, bySearch As New frmIPDLabReport
+                               byMobile.Show()
+                               byMobile.txtMobile.Text = mobile
+                               Raise(byMobile.txtMobile, "OnLostFocus", EventArgs.Empty)
+                               bySearch.Show()
+                               bySearch.txtSearch.Text = "Mohan " & key
+                               Raise(bySearch.txtSearch, "OnKeyUp", New KeyEventArgs(Keys.N))
+                               Dim texts = {byMobile, bySearch}.Select(Function(f) f.txtFirstName.Text & " " & f.txtLastName.Text & "|" & f.txtDept.Text).ToArray()
+                               byMobile.Dispose()
+                               bySearch.Dispose()
+                               Return texts
+                           End Function)
+        Assert.Equal({CStr(patient)}, offered)
+        Assert.Equal({"Mohan " & key & "|Laboratory", "Mohan " & key & "|Laboratory"}, shown)
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>A lab service whose three tests share a group and a unit, each with a men's and a women's range.</summary>
