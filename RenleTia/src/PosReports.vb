@@ -164,9 +164,9 @@ Module PosReports
     End Sub
 
     ''' <summary>
-    ''' Adds columns one ALTER at a time. Once a column exists, its ALTER raises a duplicate-column
-    ''' error that On Error Resume Next skips, so the routine can be run again. Any other failure is
-    ''' skipped the same way and no message is shown.
+    ''' Adds columns one ALTER at a time, and makes the MRN's Billno text. Once a column exists, its
+    ''' ALTER raises a duplicate-column error that On Error Resume Next skips, so the routine can be
+    ''' run again. Any other failure is skipped the same way and no message is shown.
     ''' </summary>
     Sub AlterStatement()
         On Error Resume Next
@@ -337,6 +337,15 @@ Module PosReports
         cmd.ExecuteNonQuery()
 
         str = "Alter table ipdadvreg Add IPDTYPE decimal(18,0) Default 0 "
+        cmd.CommandText = str
+        cmd.ExecuteNonQuery()
+        str = "Alter table STITEMSINWARDHEADER Modify Billno varchar(50) "
+        cmd.CommandText = str
+        cmd.ExecuteNonQuery()
+        str = "Alter table STITEMSINWARDHEADER Add CancelKOT int Default 0 "
+        cmd.CommandText = str
+        cmd.ExecuteNonQuery()
+        str = "Alter table STITEMSINWARDHEADER Add CancelKOTRemarks varchar(250) "
         cmd.CommandText = str
         cmd.ExecuteNonQuery()
 
