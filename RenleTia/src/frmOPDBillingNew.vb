@@ -631,8 +631,8 @@ Err1:
     End Sub
 
     ''' <summary>
-    ''' Lists patients sharing the mobile number. The chosen patient is loaded through the
-    ''' registration path when one exists.
+    ''' Lists this branch's patients sharing the mobile number. The chosen patient is loaded
+    ''' through the registration path when one exists.
     ''' </summary>
     Private Sub ShowPatientData()
         Dim sql As String
@@ -642,7 +642,7 @@ Err1:
         sql = sql + " CONCAT_WS( '-',P.AGEYRS,P.PATIENTAGEMONTHS,P.PATIENTAGEDAYS) AS PAge,  P.SEX AS Gender,ADDRESS1,  "
         sql = sql + " CITYNAME, P.dob, P.PATIENTEMAIL"
         sql = sql + " FROM PatientMaster P "
-        sql = sql + " WHERE MobileNo =" & Val(txtMobile.Text) & " "
+        sql = sql + " WHERE MobileNo =" & Val(txtMobile.Text) & " And P.Branchid=" & Boid
         frmPMR = New frmPatientMatchingRecords
         frmPMR.lStrSql = sql
         frmPMR.ShowDialog()
@@ -781,7 +781,7 @@ Err1:
         ' Searches only when the trimmed text is exactly 10 characters and the UHID box is empty.
         ' The number is compared through Val.
         If Len(Trim(txtMobile.Text)) = 10 And Len(Me.txtPatientID.Text) = 0 Then
-            sql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & ""
+            sql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & " And Branchid=" & Boid
             If objFun.GetTableRecordCountByQuery(sql) > 0 Then
                 ShowPatientData()
             End If

@@ -373,7 +373,7 @@ Partial Public Class frmOPDLabReport
         lSql = lSql & " FROM PatientMaster P "
 
         ' Val keeps only the leading numeric part of the mobile text. Empty text gives 0.
-        lSql = lSql & " WHERE MobileNo =" & Val(txtMobile.Text)
+        lSql = lSql & " WHERE MobileNo =" & Val(txtMobile.Text) & " And P.Branchid=" & Boid
 
         lSql = lSql & " "
 

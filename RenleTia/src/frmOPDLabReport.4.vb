@@ -190,7 +190,7 @@ L0:
         ' The lookup runs only for exactly 10 trimmed characters, and only while no patient id is
         ' shown. A patient picked from search or already loaded is not overwritten.
         If Len(Trim(txtMobile.Text)) = 10 And Len(txtPatientID.Text) = 0 Then
-            sSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text)
+            sSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & " And Branchid=" & Boid
             lCnt = objFun.GetTableRecordCountByQuery(sSql)
             If lCnt > 0 Then
                 Call ShowPatientData()

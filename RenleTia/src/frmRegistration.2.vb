@@ -235,7 +235,7 @@ ErrHandller:
         ' The lookup runs only for exactly 10 characters and only until a patient is loaded,
         ' because loading sets lSearch to False. Val compares the number numerically.
         If lSearch = True And Len(txtMobile.Text) = 10 Then
-            strSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text)
+            strSql = "Select Count(*) from PatientMaster  WHERE MobileNo =" & Val(txtMobile.Text) & " And Branchid=" & Boid
             lccount = objFun.GetTableRecordCountByQuery(strSql)
             If lccount > 0 Then
                 Call ShowPatientData()

@@ -49,7 +49,7 @@ Partial Public Class frmRegistration
         strSql = strSql & " FROM PatientMaster P "
         ' Val turns the typed mobile into a number, so blank or non-numeric text searches for
         ' MobileNo = 0.
-        strSql = strSql & " WHERE MobileNo =" & Val(txtMobile.Text) & " "
+        strSql = strSql & " WHERE MobileNo =" & Val(txtMobile.Text) & " And P.Branchid=" & Boid
 
         Dim frm = New frmPatientMatchingRecords
         frm.lStrSql = strSql

@@ -199,10 +199,13 @@ Public Class OpdRegistrationTests
         Next
     End Sub
 
+    ''' <summary>A re-visit by mobile offers this branch's patient, not another branch's with the same number, and adds a visit.</summary>
     <Fact>
     Public Sub ReVisitByMobilePicksThePatientAndAddsAVisit()
         Dim mobile = NewMobile()
         Dim list = Register(mobile, "Chetan", "300")
+        Ui.Run(Sub() objFun.SaveStrSqlFun("Insert into patientmaster (PatientID,PREFIX,PatientName,AGEYRS,SEX,MobileNo,BRANCHID) Values (9203901,'Mr.','Opd Elsewhere',60,'M'," & mobile & ",2)"))
+        Dim offered As New List(Of String)
         Dim visits As Integer = -1
         Ui.OnDialog(Of frmRegistration)(Sub(f)
                                             TypeAndLeave(f.txtMobile, mobile, f.txtFirstName)
@@ -210,12 +213,17 @@ Public Class OpdRegistrationTests
                                             Assert.Equal(300, Val(f.txtPaid.Text))
                                             f.Button1.PerformClick()
                                         End Sub)
-        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(f) f.cmdSelect.PerformClick())
+        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(f)
+                                                      offered.AddRange(f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(0).Value)))
+                                                      f.cmdSelect.PerformClick()
+                                                  End Sub)
         Ui.OnDialog(Of frmOPDVisitDetails)(Sub(f) visits = f.grdRegVisit.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
         Ui.Run(Sub() list.cmdNewVisit.PerformClick())
 
+        ' Only this branch's patient with the number is offered.
+        Assert.Equal({CStr(Registrations(mobile).Rows(0)("PatientID"))}, offered)
         Assert.Equal(1, visits)
-        Assert.Equal(1, App.Rows("Select * From PatientMaster Where MobileNo=" & mobile).Rows.Count)
+        Assert.Equal(1, App.Rows("Select * From PatientMaster Where MobileNo=" & mobile & " And BranchID=1").Rows.Count)
         Dim r = Registrations(mobile).Rows
         Assert.Equal(2, r.Count)
         Assert.StartsWith("GE", CStr(r(1)("RegSrNo")))
