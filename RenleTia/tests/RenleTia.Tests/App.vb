@@ -79,6 +79,16 @@ Public Module App
                       End Function)
     End Function
 
+    ''' <summary>Answers the next patient picker (frmPatientMatchingRecords) and returns the UHIDs it offers: it selects the highlighted patient, or is cancelled when pick is False.</summary>
+    Public Function PatientsOffered(Optional ByVal pick As Boolean = True) As List(Of String)
+        Dim offered As New List(Of String)
+        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(m)
+                                                      offered.AddRange(m.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                                      If pick Then m.cmdSelect.PerformClick() Else m.DialogResult = DialogResult.Cancel
+                                                  End Sub)
+        Return offered
+    End Function
+
     ''' <summary>The rows a query returns from the test database.</summary>
     Public Function Rows(ByVal sql As String) As DataTable
         Return Ui.Run(Function() objFun.GetDataTable(sql))

@@ -238,11 +238,7 @@ Public Class LabTests
             Insert("ipdheader", "", "IPDID,IPDNO,IPDdate,ADMISSIONDATE,PatientID,AGEYRS,REFDRID,PANELID,DRINCHARGEID,BRANCHID,IPDTYPE,deptid,INSURANCEID,OLDIPDNO,cFyID,IPDCANCELSTATUS,DISCHARGEFLAG",
                    ipd, ipd, Today, Today, patient, 40, 1, 1, 1, 1, 1, p(0), 1, "IP" & ipd, 0, 0, p(1))
         Next
-        Dim offered As New List(Of String)
-        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(m)
-                                                      offered.AddRange(m.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
-                                                      m.cmdSelect.PerformClick()
-                                                  End Sub)
+        Dim offered = PatientsOffered()
         Ui.OnDialog(Of frmSearchSingleItem)(Sub(s)
                                                 Raise(s.txtName, "OnKeyUp", New KeyEventArgs(Keys.N))
                                                 s.DataGridView2.CurrentCell = s.DataGridView2.Rows(RowWith(s.DataGridView2, 0, patient)).Cells(1)

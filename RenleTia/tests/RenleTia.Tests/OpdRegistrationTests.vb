@@ -205,7 +205,6 @@ Public Class OpdRegistrationTests
         Dim mobile = NewMobile()
         Dim list = Register(mobile, "Chetan", "300")
         Ui.Run(Sub() objFun.SaveStrSqlFun("Insert into patientmaster (PatientID,PREFIX,PatientName,AGEYRS,SEX,MobileNo,BRANCHID) Values (9203901,'Mr.','Opd Elsewhere',60,'M'," & mobile & ",2)"))
-        Dim offered As New List(Of String)
         Dim visits As Integer = -1
         Ui.OnDialog(Of frmRegistration)(Sub(f)
                                             TypeAndLeave(f.txtMobile, mobile, f.txtFirstName)
@@ -213,10 +212,7 @@ Public Class OpdRegistrationTests
                                             Assert.Equal(300, Val(f.txtPaid.Text))
                                             f.Button1.PerformClick()
                                         End Sub)
-        Ui.OnDialog(Of frmPatientMatchingRecords)(Sub(f)
-                                                      offered.AddRange(f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(0).Value)))
-                                                      f.cmdSelect.PerformClick()
-                                                  End Sub)
+        Dim offered = PatientsOffered()
         Ui.OnDialog(Of frmOPDVisitDetails)(Sub(f) visits = f.grdRegVisit.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
         Ui.Run(Sub() list.cmdNewVisit.PerformClick())
 

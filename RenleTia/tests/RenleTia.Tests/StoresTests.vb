@@ -128,6 +128,16 @@ Public Class StoresTests
         Assert.Equal({ids & "|9480001|4.00|12.50|B9"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
+    ''' <summary>Opens STORES › Stock Ledger for the item picked from its suggestions and returns each row as "particulars|receipt".</summary>
+    Private Shared Function LedgerOf(ByVal item As String) As String()
+        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
+        Return Ui.Run(Function()
+                          Search(ledger.txtName, ledger.DataGridView2, item)
+                          ledger.Button3.PerformClick()
+                          Return ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value & "|" & r.Cells(4).Value)).ToArray()
+                      End Function)
+    End Function
+
     ''' <summary>A supplier bill number with letters and leading zeros is stored and shown in the ledger as typed, and a second MRN of that supplier with the same bill number is refused.</summary>
     <Fact>
     Public Sub MrnKeepsABillNumberWithLettersAndRefusesItTwice()
@@ -150,13 +160,7 @@ Public Class StoresTests
         Assert.Contains(Ui.Messages, Function(m) m.Contains("Supplier Bill No already exist"))
         Dim saved = App.Rows("Select H.Billno,D.Quantity From stitemsinwardheader H,stitemsinwarddetail D Where H.InwardID=D.InwardID And H.PartyId=9510001")
         Assert.Equal({"INV-0042|3.00"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
-        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
-        Dim shown = Ui.Run(Function()
-                               Search(ledger.txtName, ledger.DataGridView2, "Bill Text Gloves")
-                               ledger.Button3.PerformClick()
-                               Return ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(4).Value).ToArray()
-                           End Function)
-        Assert.Equal({"Receipt Against MRN INV-0042 Dated " & Today.ToString("dd-MM-yyyy") & "|3"}, shown)
+        Assert.Equal({"Receipt Against MRN INV-0042 Dated " & Today.ToString("dd-MM-yyyy") & "|3"}, LedgerOf("Bill Text Gloves"))
     End Sub
 
     ''' <summary>A click on the delete icon of an MRN line, answered Yes, removes that line and its amount; the grid keeps one icon column however many lines it has.</summary>
@@ -206,13 +210,7 @@ Public Class StoresTests
         Assert.Contains("Order Cancelled", Ui.Messages)
         Dim saved = App.Rows("Select InwardID,CancelKOT,CancelKOTRemarks From stitemsinwardheader Where InwardID In (9530001,9530002) Order by InwardID")
         Assert.Equal({"9530001|0|", "9530002|1|Wrong supplier"}, saved.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
-        Dim ledger = CType(App.OpenMenu("btnStore", "Stock Ledger"), frmStockLedger)
-        Dim inLedger = Ui.Run(Function()
-                                  Search(ledger.txtName, ledger.DataGridView2, "Cancel Crepe")
-                                  ledger.Button3.PerformClick()
-                                  Return ledger.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "|" & r.Cells(4).Value).ToArray()
-                              End Function)
-        Assert.Equal({"Receipt Against MRN 5531 Dated " & Today.ToString("dd-MM-yyyy") & "|20"}, inLedger)
+        Assert.Equal({"Receipt Against MRN 5531 Dated " & Today.ToString("dd-MM-yyyy") & "|20"}, LedgerOf("Cancel Crepe"))
         Dim summary = CType(App.OpenMenu("btnStore", "Stock Summary"), frmStockSummary)
         Dim inSummary = Ui.Run(Function()
                                    summary.Button3.PerformClick()
